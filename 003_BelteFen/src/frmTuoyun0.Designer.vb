@@ -1,0 +1,1051 @@
+Partial Class frmTuoyun0
+    Inherits System.Windows.Forms.Form
+
+    'NOTE: The following procedure is required by the Windows Form Designer
+    'It can be modified using the Windows Form Designer.  
+    'Do not modify it using the code editor.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(frmTuoyun0))
+        Dim dgStyleHeaderDetail As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Dim DataGridViewCellStyle1 As System.Windows.Forms.DataGridViewCellStyle = New System.Windows.Forms.DataGridViewCellStyle
+        Me.ToolStrip1 = New System.Windows.Forms.ToolStrip
+        Me.tsbNewYD = New System.Windows.Forms.ToolStripButton
+        Me.tsbGuests = New System.Windows.Forms.ToolStripButton
+        Me.tsbRiqing = New System.Windows.Forms.ToolStripButton
+        Me.tsmGoodsName = New System.Windows.Forms.ToolStripButton
+        Me.tsbRefreshData = New System.Windows.Forms.ToolStripButton
+        Me.tsbClose = New System.Windows.Forms.ToolStripButton
+        Me.pnlBox = New System.Windows.Forms.Panel
+        Me.txtBQSL = New System.Windows.Forms.TextBox
+        Me.chkPrintBQ = New System.Windows.Forms.CheckBox
+        Me.chkPrintXP = New System.Windows.Forms.CheckBox
+        Me.GroupBox1 = New System.Windows.Forms.GroupBox
+        Me.txtshTel = New System.Windows.Forms.TextBox
+        Me.cbotyUnit = New System.Windows.Forms.ComboBox
+        Me.cboshUnit = New System.Windows.Forms.ComboBox
+        Me.Label5 = New System.Windows.Forms.Label
+        Me.Label8 = New System.Windows.Forms.Label
+        Me.Label6 = New System.Windows.Forms.Label
+        Me.Label7 = New System.Windows.Forms.Label
+        Me.txttyUnitTel = New System.Windows.Forms.TextBox
+        Me.dgView = New System.Windows.Forms.DataGridView
+        Me.GNo = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GName = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.GNameAll = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Telephone = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Fax = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.Address = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DCardNo = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DYFYF = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DTFYF = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DDSKQCJE = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DJianshu = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DDSKYFJE = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DDSKSFJE = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DDSKYE = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DDSYF = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DDSHK = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DZSF = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DBJF = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.DYDNote = New System.Windows.Forms.DataGridViewTextBoxColumn
+        Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
+        Me.tsmdelete = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmupdate = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmPrintXP = New System.Windows.Forms.ToolStripMenuItem
+        Me.btnCancel = New System.Windows.Forms.Button
+        Me.btnSave = New System.Windows.Forms.Button
+        Me.GroupBox5 = New System.Windows.Forms.GroupBox
+        Me.txtCardNo = New System.Windows.Forms.TextBox
+        Me.txtNote = New System.Windows.Forms.TextBox
+        Me.Label23 = New System.Windows.Forms.Label
+        Me.chkZZ = New System.Windows.Forms.CheckBox
+        Me.txtHDContent = New System.Windows.Forms.TextBox
+        Me.chkHD = New System.Windows.Forms.CheckBox
+        Me.txtBJF = New System.Windows.Forms.TextBox
+        Me.Label22 = New System.Windows.Forms.Label
+        Me.txtBJE = New System.Windows.Forms.TextBox
+        Me.chkBJ = New System.Windows.Forms.CheckBox
+        Me.cboZSFWay = New System.Windows.Forms.ComboBox
+        Me.Label21 = New System.Windows.Forms.Label
+        Me.txtZSF = New System.Windows.Forms.TextBox
+        Me.chkZS = New System.Windows.Forms.CheckBox
+        Me.GroupBox4 = New System.Windows.Forms.GroupBox
+        Me.cboGoodsName = New System.Windows.Forms.ComboBox
+        Me.cboDSFWay = New System.Windows.Forms.ComboBox
+        Me.Label13 = New System.Windows.Forms.Label
+        Me.txtDSK = New System.Windows.Forms.TextBox
+        Me.Label20 = New System.Windows.Forms.Label
+        Me.txtDSF = New System.Windows.Forms.TextBox
+        Me.Label17 = New System.Windows.Forms.Label
+        Me.txtTFYF = New System.Windows.Forms.TextBox
+        Me.Label16 = New System.Windows.Forms.Label
+        Me.cboYFWay = New System.Windows.Forms.ComboBox
+        Me.Label15 = New System.Windows.Forms.Label
+        Me.txtYFYF = New System.Windows.Forms.TextBox
+        Me.Label14 = New System.Windows.Forms.Label
+        Me.cboPackage = New System.Windows.Forms.ComboBox
+        Me.Label11 = New System.Windows.Forms.Label
+        Me.txtJianshu = New System.Windows.Forms.TextBox
+        Me.Label10 = New System.Windows.Forms.Label
+        Me.Label9 = New System.Windows.Forms.Label
+        Me.GroupBox2 = New System.Windows.Forms.GroupBox
+        Me.Label27 = New System.Windows.Forms.Label
+        Me.Label26 = New System.Windows.Forms.Label
+        Me.Label25 = New System.Windows.Forms.Label
+        Me.txtDay = New System.Windows.Forms.TextBox
+        Me.txtMonth = New System.Windows.Forms.TextBox
+        Me.txtYear = New System.Windows.Forms.TextBox
+        Me.Label24 = New System.Windows.Forms.Label
+        Me.cboEndLtd = New System.Windows.Forms.ComboBox
+        Me.lblYDNo = New System.Windows.Forms.Label
+        Me.Label1 = New System.Windows.Forms.Label
+        Me.Label2 = New System.Windows.Forms.Label
+        Me.Label4 = New System.Windows.Forms.Label
+        Me.txtAttachID = New System.Windows.Forms.TextBox
+        Me.cboDaozhan = New System.Windows.Forms.ComboBox
+        Me.Label3 = New System.Windows.Forms.Label
+        Me.ToolStrip1.SuspendLayout()
+        Me.pnlBox.SuspendLayout()
+        Me.GroupBox1.SuspendLayout()
+        CType(Me.dgView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.ContextMenuStrip1.SuspendLayout()
+        Me.GroupBox5.SuspendLayout()
+        Me.GroupBox4.SuspendLayout()
+        Me.GroupBox2.SuspendLayout()
+        Me.SuspendLayout()
+        '
+        'ToolStrip1
+        '
+        Me.ToolStrip1.BackColor = System.Drawing.Color.WhiteSmoke
+        Me.ToolStrip1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.ToolStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsbNewYD, Me.tsbGuests, Me.tsbRiqing, Me.tsmGoodsName, Me.tsbRefreshData, Me.tsbClose})
+        Me.ToolStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.ToolStrip1.Name = "ToolStrip1"
+        Me.ToolStrip1.RenderMode = System.Windows.Forms.ToolStripRenderMode.System
+        Me.ToolStrip1.Size = New System.Drawing.Size(809, 25)
+        Me.ToolStrip1.TabIndex = 1
+        Me.ToolStrip1.Text = "ToolStrip1"
+        '
+        'tsbNewYD
+        '
+        Me.tsbNewYD.Image = CType(resources.GetObject("tsbNewYD.Image"), System.Drawing.Image)
+        Me.tsbNewYD.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbNewYD.Name = "tsbNewYD"
+        Me.tsbNewYD.Size = New System.Drawing.Size(83, 22)
+        Me.tsbNewYD.Text = "最新运单"
+        '
+        'tsbGuests
+        '
+        Me.tsbGuests.Image = CType(resources.GetObject("tsbGuests.Image"), System.Drawing.Image)
+        Me.tsbGuests.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbGuests.Name = "tsbGuests"
+        Me.tsbGuests.Size = New System.Drawing.Size(83, 22)
+        Me.tsbGuests.Text = "客户列表"
+        '
+        'tsbRiqing
+        '
+        Me.tsbRiqing.Image = CType(resources.GetObject("tsbRiqing.Image"), System.Drawing.Image)
+        Me.tsbRiqing.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbRiqing.Name = "tsbRiqing"
+        Me.tsbRiqing.Size = New System.Drawing.Size(83, 22)
+        Me.tsbRiqing.Text = "柜员日清"
+        '
+        'tsmGoodsName
+        '
+        Me.tsmGoodsName.Image = CType(resources.GetObject("tsmGoodsName.Image"), System.Drawing.Image)
+        Me.tsmGoodsName.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsmGoodsName.Name = "tsmGoodsName"
+        Me.tsmGoodsName.Size = New System.Drawing.Size(83, 22)
+        Me.tsmGoodsName.Text = "货物名称"
+        '
+        'tsbRefreshData
+        '
+        Me.tsbRefreshData.Image = CType(resources.GetObject("tsbRefreshData.Image"), System.Drawing.Image)
+        Me.tsbRefreshData.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbRefreshData.Name = "tsbRefreshData"
+        Me.tsbRefreshData.Size = New System.Drawing.Size(83, 22)
+        Me.tsbRefreshData.Text = "刷新数据"
+        '
+        'tsbClose
+        '
+        Me.tsbClose.Image = CType(resources.GetObject("tsbClose.Image"), System.Drawing.Image)
+        Me.tsbClose.ImageTransparentColor = System.Drawing.Color.Magenta
+        Me.tsbClose.Name = "tsbClose"
+        Me.tsbClose.Size = New System.Drawing.Size(55, 22)
+        Me.tsbClose.Text = "关闭"
+        '
+        'pnlBox
+        '
+        Me.pnlBox.Controls.Add(Me.txtBQSL)
+        Me.pnlBox.Controls.Add(Me.chkPrintBQ)
+        Me.pnlBox.Controls.Add(Me.chkPrintXP)
+        Me.pnlBox.Controls.Add(Me.GroupBox1)
+        Me.pnlBox.Controls.Add(Me.dgView)
+        Me.pnlBox.Controls.Add(Me.btnCancel)
+        Me.pnlBox.Controls.Add(Me.btnSave)
+        Me.pnlBox.Controls.Add(Me.GroupBox5)
+        Me.pnlBox.Controls.Add(Me.GroupBox4)
+        Me.pnlBox.Controls.Add(Me.GroupBox2)
+        Me.pnlBox.Location = New System.Drawing.Point(14, 31)
+        Me.pnlBox.Name = "pnlBox"
+        Me.pnlBox.Size = New System.Drawing.Size(795, 648)
+        Me.pnlBox.TabIndex = 2
+        '
+        'txtBQSL
+        '
+        Me.txtBQSL.Location = New System.Drawing.Point(218, 361)
+        Me.txtBQSL.Name = "txtBQSL"
+        Me.txtBQSL.Size = New System.Drawing.Size(47, 23)
+        Me.txtBQSL.TabIndex = 53
+        Me.txtBQSL.TabStop = False
+        '
+        'chkPrintBQ
+        '
+        Me.chkPrintBQ.AutoSize = True
+        Me.chkPrintBQ.Location = New System.Drawing.Point(130, 363)
+        Me.chkPrintBQ.Name = "chkPrintBQ"
+        Me.chkPrintBQ.Size = New System.Drawing.Size(82, 18)
+        Me.chkPrintBQ.TabIndex = 52
+        Me.chkPrintBQ.TabStop = False
+        Me.chkPrintBQ.Text = "打印标签"
+        Me.chkPrintBQ.UseVisualStyleBackColor = True
+        '
+        'chkPrintXP
+        '
+        Me.chkPrintXP.AutoSize = True
+        Me.chkPrintXP.Location = New System.Drawing.Point(34, 363)
+        Me.chkPrintXP.Name = "chkPrintXP"
+        Me.chkPrintXP.Size = New System.Drawing.Size(82, 18)
+        Me.chkPrintXP.TabIndex = 51
+        Me.chkPrintXP.TabStop = False
+        Me.chkPrintXP.Text = "打印小票"
+        Me.chkPrintXP.UseVisualStyleBackColor = True
+        '
+        'GroupBox1
+        '
+        Me.GroupBox1.Controls.Add(Me.txtshTel)
+        Me.GroupBox1.Controls.Add(Me.cbotyUnit)
+        Me.GroupBox1.Controls.Add(Me.cboshUnit)
+        Me.GroupBox1.Controls.Add(Me.Label5)
+        Me.GroupBox1.Controls.Add(Me.Label8)
+        Me.GroupBox1.Controls.Add(Me.Label6)
+        Me.GroupBox1.Controls.Add(Me.Label7)
+        Me.GroupBox1.Controls.Add(Me.txttyUnitTel)
+        Me.GroupBox1.Location = New System.Drawing.Point(1, 85)
+        Me.GroupBox1.Name = "GroupBox1"
+        Me.GroupBox1.Size = New System.Drawing.Size(794, 80)
+        Me.GroupBox1.TabIndex = 1
+        Me.GroupBox1.TabStop = False
+        '
+        'txtshTel
+        '
+        Me.txtshTel.Location = New System.Drawing.Point(480, 49)
+        Me.txtshTel.MaxLength = 50
+        Me.txtshTel.Name = "txtshTel"
+        Me.txtshTel.Size = New System.Drawing.Size(242, 23)
+        Me.txtshTel.TabIndex = 10
+        '
+        'cbotyUnit
+        '
+        Me.cbotyUnit.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cbotyUnit.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cbotyUnit.FormattingEnabled = True
+        Me.cbotyUnit.Location = New System.Drawing.Point(97, 20)
+        Me.cbotyUnit.Name = "cbotyUnit"
+        Me.cbotyUnit.Size = New System.Drawing.Size(287, 22)
+        Me.cbotyUnit.TabIndex = 7
+        '
+        'cboshUnit
+        '
+        Me.cboshUnit.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.Suggest
+        Me.cboshUnit.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cboshUnit.FormattingEnabled = True
+        Me.cboshUnit.Location = New System.Drawing.Point(97, 50)
+        Me.cboshUnit.Name = "cboshUnit"
+        Me.cboshUnit.Size = New System.Drawing.Size(287, 22)
+        Me.cboshUnit.TabIndex = 9
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(28, 23)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Size = New System.Drawing.Size(63, 14)
+        Me.Label5.TabIndex = 16
+        Me.Label5.Text = "发货人："
+        '
+        'Label8
+        '
+        Me.Label8.AutoSize = True
+        Me.Label8.Location = New System.Drawing.Point(397, 54)
+        Me.Label8.Name = "Label8"
+        Me.Label8.Size = New System.Drawing.Size(77, 14)
+        Me.Label8.TabIndex = 19
+        Me.Label8.Text = "收货电话："
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(397, 25)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(77, 14)
+        Me.Label6.TabIndex = 17
+        Me.Label6.Text = "发货电话："
+        '
+        'Label7
+        '
+        Me.Label7.AutoSize = True
+        Me.Label7.Location = New System.Drawing.Point(28, 54)
+        Me.Label7.Name = "Label7"
+        Me.Label7.Size = New System.Drawing.Size(63, 14)
+        Me.Label7.TabIndex = 18
+        Me.Label7.Text = "收货人："
+        '
+        'txttyUnitTel
+        '
+        Me.txttyUnitTel.Location = New System.Drawing.Point(480, 18)
+        Me.txttyUnitTel.MaxLength = 50
+        Me.txttyUnitTel.Name = "txttyUnitTel"
+        Me.txttyUnitTel.Size = New System.Drawing.Size(242, 23)
+        Me.txttyUnitTel.TabIndex = 8
+        '
+        'dgView
+        '
+        Me.dgView.AllowUserToAddRows = False
+        Me.dgView.AllowUserToDeleteRows = False
+        Me.dgView.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.dgView.BackgroundColor = System.Drawing.SystemColors.ControlLightLight
+        Me.dgView.ColumnHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        dgStyleHeaderDetail.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        dgStyleHeaderDetail.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        dgStyleHeaderDetail.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        dgStyleHeaderDetail.ForeColor = System.Drawing.SystemColors.WindowText
+        dgStyleHeaderDetail.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        dgStyleHeaderDetail.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        dgStyleHeaderDetail.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgView.ColumnHeadersDefaultCellStyle = dgStyleHeaderDetail
+        Me.dgView.ColumnHeadersHeight = 25
+        Me.dgView.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.GNo, Me.GName, Me.GNameAll, Me.Telephone, Me.Fax, Me.Address, Me.DCardNo, Me.DYFYF, Me.DTFYF, Me.DDSKQCJE, Me.DJianshu, Me.DDSKYFJE, Me.DDSKSFJE, Me.DDSKYE, Me.DDSYF, Me.DDSHK, Me.DZSF, Me.DBJF, Me.DYDNote})
+        Me.dgView.ContextMenuStrip = Me.ContextMenuStrip1
+        Me.dgView.Location = New System.Drawing.Point(0, 395)
+        Me.dgView.Name = "dgView"
+        Me.dgView.RowHeadersBorderStyle = System.Windows.Forms.DataGridViewHeaderBorderStyle.[Single]
+        DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleLeft
+        DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.GradientActiveCaption
+        DataGridViewCellStyle1.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        DataGridViewCellStyle1.ForeColor = System.Drawing.SystemColors.WindowText
+        DataGridViewCellStyle1.SelectionBackColor = System.Drawing.SystemColors.Highlight
+        DataGridViewCellStyle1.SelectionForeColor = System.Drawing.SystemColors.HighlightText
+        DataGridViewCellStyle1.WrapMode = System.Windows.Forms.DataGridViewTriState.[True]
+        Me.dgView.RowHeadersDefaultCellStyle = DataGridViewCellStyle1
+        Me.dgView.RowHeadersWidth = 30
+        Me.dgView.RowTemplate.Height = 23
+        Me.dgView.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.dgView.Size = New System.Drawing.Size(792, 250)
+        Me.dgView.TabIndex = 43
+        Me.dgView.TabStop = False
+        '
+        'GNo
+        '
+        Me.GNo.HeaderText = "运单号"
+        Me.GNo.Name = "GNo"
+        Me.GNo.ReadOnly = True
+        '
+        'GName
+        '
+        Me.GName.HeaderText = "序号"
+        Me.GName.Name = "GName"
+        Me.GName.ReadOnly = True
+        Me.GName.Width = 40
+        '
+        'GNameAll
+        '
+        Me.GNameAll.HeaderText = "附件号"
+        Me.GNameAll.Name = "GNameAll"
+        Me.GNameAll.ReadOnly = True
+        Me.GNameAll.Width = 80
+        '
+        'Telephone
+        '
+        Me.Telephone.DataPropertyName = "Telephone"
+        Me.Telephone.HeaderText = "受理日期"
+        Me.Telephone.Name = "Telephone"
+        Me.Telephone.ReadOnly = True
+        Me.Telephone.Width = 80
+        '
+        'Fax
+        '
+        Me.Fax.HeaderText = "到站"
+        Me.Fax.Name = "Fax"
+        Me.Fax.ReadOnly = True
+        Me.Fax.Width = 50
+        '
+        'Address
+        '
+        Me.Address.DataPropertyName = "Address"
+        Me.Address.HeaderText = "发货人"
+        Me.Address.Name = "Address"
+        Me.Address.ReadOnly = True
+        Me.Address.Width = 60
+        '
+        'DCardNo
+        '
+        Me.DCardNo.HeaderText = "发货电话"
+        Me.DCardNo.Name = "DCardNo"
+        Me.DCardNo.ReadOnly = True
+        Me.DCardNo.Width = 80
+        '
+        'DYFYF
+        '
+        Me.DYFYF.HeaderText = "收货人"
+        Me.DYFYF.Name = "DYFYF"
+        Me.DYFYF.ReadOnly = True
+        Me.DYFYF.Width = 60
+        '
+        'DTFYF
+        '
+        Me.DTFYF.HeaderText = "收货电话"
+        Me.DTFYF.Name = "DTFYF"
+        Me.DTFYF.ReadOnly = True
+        Me.DTFYF.Width = 90
+        '
+        'DDSKQCJE
+        '
+        Me.DDSKQCJE.HeaderText = "货名"
+        Me.DDSKQCJE.Name = "DDSKQCJE"
+        Me.DDSKQCJE.ReadOnly = True
+        Me.DDSKQCJE.Width = 50
+        '
+        'DJianshu
+        '
+        Me.DJianshu.HeaderText = "件数"
+        Me.DJianshu.Name = "DJianshu"
+        Me.DJianshu.ReadOnly = True
+        Me.DJianshu.Width = 46
+        '
+        'DDSKYFJE
+        '
+        Me.DDSKYFJE.HeaderText = "已付运费"
+        Me.DDSKYFJE.Name = "DDSKYFJE"
+        Me.DDSKYFJE.ReadOnly = True
+        Me.DDSKYFJE.Width = 70
+        '
+        'DDSKSFJE
+        '
+        Me.DDSKSFJE.HeaderText = "付款方式"
+        Me.DDSKSFJE.Name = "DDSKSFJE"
+        Me.DDSKSFJE.ReadOnly = True
+        Me.DDSKSFJE.Width = 70
+        '
+        'DDSKYE
+        '
+        Me.DDSKYE.HeaderText = "提付运费"
+        Me.DDSKYE.Name = "DDSKYE"
+        Me.DDSKYE.ReadOnly = True
+        Me.DDSKYE.Width = 70
+        '
+        'DDSYF
+        '
+        Me.DDSYF.HeaderText = "代收运费"
+        Me.DDSYF.Name = "DDSYF"
+        Me.DDSYF.ReadOnly = True
+        Me.DDSYF.Width = 70
+        '
+        'DDSHK
+        '
+        Me.DDSHK.HeaderText = "代收货款"
+        Me.DDSHK.Name = "DDSHK"
+        Me.DDSHK.ReadOnly = True
+        Me.DDSHK.Width = 70
+        '
+        'DZSF
+        '
+        Me.DZSF.HeaderText = "直送费"
+        Me.DZSF.Name = "DZSF"
+        Me.DZSF.ReadOnly = True
+        Me.DZSF.Width = 60
+        '
+        'DBJF
+        '
+        Me.DBJF.HeaderText = "保价费"
+        Me.DBJF.Name = "DBJF"
+        Me.DBJF.ReadOnly = True
+        Me.DBJF.Width = 60
+        '
+        'DYDNote
+        '
+        Me.DYDNote.HeaderText = "备注"
+        Me.DYDNote.Name = "DYDNote"
+        Me.DYDNote.ReadOnly = True
+        '
+        'ContextMenuStrip1
+        '
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmdelete, Me.tsmupdate, Me.tsmPrintXP})
+        Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
+        Me.ContextMenuStrip1.Size = New System.Drawing.Size(99, 70)
+        '
+        'tsmdelete
+        '
+        Me.tsmdelete.Name = "tsmdelete"
+        Me.tsmdelete.Size = New System.Drawing.Size(98, 22)
+        Me.tsmdelete.Text = "删除"
+        '
+        'tsmupdate
+        '
+        Me.tsmupdate.Name = "tsmupdate"
+        Me.tsmupdate.Size = New System.Drawing.Size(98, 22)
+        Me.tsmupdate.Text = "修改"
+        '
+        'tsmPrintXP
+        '
+        Me.tsmPrintXP.Name = "tsmPrintXP"
+        Me.tsmPrintXP.Size = New System.Drawing.Size(98, 22)
+        Me.tsmPrintXP.Text = "打印"
+        '
+        'btnCancel
+        '
+        Me.btnCancel.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnCancel.Location = New System.Drawing.Point(426, 357)
+        Me.btnCancel.Name = "btnCancel"
+        Me.btnCancel.Size = New System.Drawing.Size(80, 32)
+        Me.btnCancel.TabIndex = 42
+        Me.btnCancel.Text = "撤消运单"
+        Me.btnCancel.UseVisualStyleBackColor = True
+        '
+        'btnSave
+        '
+        Me.btnSave.FlatStyle = System.Windows.Forms.FlatStyle.Popup
+        Me.btnSave.Location = New System.Drawing.Point(326, 357)
+        Me.btnSave.Name = "btnSave"
+        Me.btnSave.Size = New System.Drawing.Size(84, 32)
+        Me.btnSave.TabIndex = 41
+        Me.btnSave.Text = "确定保存"
+        Me.btnSave.UseVisualStyleBackColor = True
+        '
+        'GroupBox5
+        '
+        Me.GroupBox5.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.GroupBox5.Controls.Add(Me.txtCardNo)
+        Me.GroupBox5.Controls.Add(Me.txtNote)
+        Me.GroupBox5.Controls.Add(Me.Label23)
+        Me.GroupBox5.Controls.Add(Me.chkZZ)
+        Me.GroupBox5.Controls.Add(Me.txtHDContent)
+        Me.GroupBox5.Controls.Add(Me.chkHD)
+        Me.GroupBox5.Controls.Add(Me.txtBJF)
+        Me.GroupBox5.Controls.Add(Me.Label22)
+        Me.GroupBox5.Controls.Add(Me.txtBJE)
+        Me.GroupBox5.Controls.Add(Me.chkBJ)
+        Me.GroupBox5.Controls.Add(Me.cboZSFWay)
+        Me.GroupBox5.Controls.Add(Me.Label21)
+        Me.GroupBox5.Controls.Add(Me.txtZSF)
+        Me.GroupBox5.Controls.Add(Me.chkZS)
+        Me.GroupBox5.Location = New System.Drawing.Point(409, 167)
+        Me.GroupBox5.Name = "GroupBox5"
+        Me.GroupBox5.Size = New System.Drawing.Size(386, 182)
+        Me.GroupBox5.TabIndex = 3
+        Me.GroupBox5.TabStop = False
+        '
+        'txtCardNo
+        '
+        Me.txtCardNo.Location = New System.Drawing.Point(186, 104)
+        Me.txtCardNo.MaxLength = 50
+        Me.txtCardNo.Name = "txtCardNo"
+        Me.txtCardNo.Size = New System.Drawing.Size(128, 23)
+        Me.txtCardNo.TabIndex = 32
+        '
+        'txtNote
+        '
+        Me.txtNote.Location = New System.Drawing.Point(91, 133)
+        Me.txtNote.MaxLength = 255
+        Me.txtNote.Multiline = True
+        Me.txtNote.Name = "txtNote"
+        Me.txtNote.ScrollBars = System.Windows.Forms.ScrollBars.Vertical
+        Me.txtNote.Size = New System.Drawing.Size(223, 37)
+        Me.txtNote.TabIndex = 33
+        '
+        'Label23
+        '
+        Me.Label23.AutoSize = True
+        Me.Label23.Location = New System.Drawing.Point(21, 133)
+        Me.Label23.Name = "Label23"
+        Me.Label23.Size = New System.Drawing.Size(77, 14)
+        Me.Label23.TabIndex = 18
+        Me.Label23.Text = "其他说明："
+        '
+        'chkZZ
+        '
+        Me.chkZZ.AutoSize = True
+        Me.chkZZ.Location = New System.Drawing.Point(17, 106)
+        Me.chkZZ.Name = "chkZZ"
+        Me.chkZZ.Size = New System.Drawing.Size(173, 18)
+        Me.chkZZ.TabIndex = 31
+        Me.chkZZ.Text = "代收款银行转帐 卡号："
+        Me.chkZZ.UseVisualStyleBackColor = True
+        '
+        'txtHDContent
+        '
+        Me.txtHDContent.Location = New System.Drawing.Point(99, 75)
+        Me.txtHDContent.MaxLength = 255
+        Me.txtHDContent.Name = "txtHDContent"
+        Me.txtHDContent.Size = New System.Drawing.Size(215, 23)
+        Me.txtHDContent.TabIndex = 30
+        '
+        'chkHD
+        '
+        Me.chkHD.AutoSize = True
+        Me.chkHD.Location = New System.Drawing.Point(17, 78)
+        Me.chkHD.Name = "chkHD"
+        Me.chkHD.Size = New System.Drawing.Size(82, 18)
+        Me.chkHD.TabIndex = 29
+        Me.chkHD.Text = "回  单："
+        Me.chkHD.UseVisualStyleBackColor = True
+        '
+        'txtBJF
+        '
+        Me.txtBJF.Location = New System.Drawing.Point(240, 44)
+        Me.txtBJF.MaxLength = 10
+        Me.txtBJF.Name = "txtBJF"
+        Me.txtBJF.Size = New System.Drawing.Size(74, 23)
+        Me.txtBJF.TabIndex = 28
+        '
+        'Label22
+        '
+        Me.Label22.AutoSize = True
+        Me.Label22.Location = New System.Drawing.Point(165, 49)
+        Me.Label22.Name = "Label22"
+        Me.Label22.Size = New System.Drawing.Size(77, 14)
+        Me.Label22.TabIndex = 13
+        Me.Label22.Text = "保 价 费："
+        '
+        'txtBJE
+        '
+        Me.txtBJE.Location = New System.Drawing.Point(99, 46)
+        Me.txtBJE.MaxLength = 20
+        Me.txtBJE.Name = "txtBJE"
+        Me.txtBJE.Size = New System.Drawing.Size(60, 23)
+        Me.txtBJE.TabIndex = 27
+        '
+        'chkBJ
+        '
+        Me.chkBJ.AutoSize = True
+        Me.chkBJ.Location = New System.Drawing.Point(17, 49)
+        Me.chkBJ.Name = "chkBJ"
+        Me.chkBJ.Size = New System.Drawing.Size(82, 18)
+        Me.chkBJ.TabIndex = 26
+        Me.chkBJ.Text = "保价额："
+        Me.chkBJ.UseVisualStyleBackColor = True
+        '
+        'cboZSFWay
+        '
+        Me.cboZSFWay.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboZSFWay.FormattingEnabled = True
+        Me.cboZSFWay.Location = New System.Drawing.Point(240, 17)
+        Me.cboZSFWay.Name = "cboZSFWay"
+        Me.cboZSFWay.Size = New System.Drawing.Size(74, 22)
+        Me.cboZSFWay.TabIndex = 25
+        '
+        'Label21
+        '
+        Me.Label21.AutoSize = True
+        Me.Label21.Location = New System.Drawing.Point(165, 22)
+        Me.Label21.Name = "Label21"
+        Me.Label21.Size = New System.Drawing.Size(77, 14)
+        Me.Label21.TabIndex = 9
+        Me.Label21.Text = "付款方式："
+        '
+        'txtZSF
+        '
+        Me.txtZSF.Location = New System.Drawing.Point(99, 18)
+        Me.txtZSF.MaxLength = 10
+        Me.txtZSF.Name = "txtZSF"
+        Me.txtZSF.Size = New System.Drawing.Size(60, 23)
+        Me.txtZSF.TabIndex = 24
+        '
+        'chkZS
+        '
+        Me.chkZS.AutoSize = True
+        Me.chkZS.Location = New System.Drawing.Point(17, 20)
+        Me.chkZS.Name = "chkZS"
+        Me.chkZS.Size = New System.Drawing.Size(82, 18)
+        Me.chkZS.TabIndex = 23
+        Me.chkZS.Text = "直送费："
+        Me.chkZS.UseVisualStyleBackColor = True
+        '
+        'GroupBox4
+        '
+        Me.GroupBox4.Controls.Add(Me.cboGoodsName)
+        Me.GroupBox4.Controls.Add(Me.cboDSFWay)
+        Me.GroupBox4.Controls.Add(Me.Label13)
+        Me.GroupBox4.Controls.Add(Me.txtDSK)
+        Me.GroupBox4.Controls.Add(Me.Label20)
+        Me.GroupBox4.Controls.Add(Me.txtDSF)
+        Me.GroupBox4.Controls.Add(Me.Label17)
+        Me.GroupBox4.Controls.Add(Me.txtTFYF)
+        Me.GroupBox4.Controls.Add(Me.Label16)
+        Me.GroupBox4.Controls.Add(Me.cboYFWay)
+        Me.GroupBox4.Controls.Add(Me.Label15)
+        Me.GroupBox4.Controls.Add(Me.txtYFYF)
+        Me.GroupBox4.Controls.Add(Me.Label14)
+        Me.GroupBox4.Controls.Add(Me.cboPackage)
+        Me.GroupBox4.Controls.Add(Me.Label11)
+        Me.GroupBox4.Controls.Add(Me.txtJianshu)
+        Me.GroupBox4.Controls.Add(Me.Label10)
+        Me.GroupBox4.Controls.Add(Me.Label9)
+        Me.GroupBox4.Location = New System.Drawing.Point(1, 167)
+        Me.GroupBox4.Name = "GroupBox4"
+        Me.GroupBox4.Size = New System.Drawing.Size(402, 182)
+        Me.GroupBox4.TabIndex = 2
+        Me.GroupBox4.TabStop = False
+        '
+        'cboGoodsName
+        '
+        Me.cboGoodsName.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cboGoodsName.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cboGoodsName.FormattingEnabled = True
+        Me.cboGoodsName.Location = New System.Drawing.Point(83, 17)
+        Me.cboGoodsName.Name = "cboGoodsName"
+        Me.cboGoodsName.Size = New System.Drawing.Size(82, 22)
+        Me.cboGoodsName.TabIndex = 11
+        '
+        'cboDSFWay
+        '
+        Me.cboDSFWay.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboDSFWay.FormattingEnabled = True
+        Me.cboDSFWay.Location = New System.Drawing.Point(83, 82)
+        Me.cboDSFWay.Name = "cboDSFWay"
+        Me.cboDSFWay.Size = New System.Drawing.Size(102, 22)
+        Me.cboDSFWay.TabIndex = 16
+        '
+        'Label13
+        '
+        Me.Label13.AutoSize = True
+        Me.Label13.Location = New System.Drawing.Point(6, 84)
+        Me.Label13.Name = "Label13"
+        Me.Label13.Size = New System.Drawing.Size(77, 14)
+        Me.Label13.TabIndex = 31
+        Me.Label13.Text = "返款状态："
+        '
+        'txtDSK
+        '
+        Me.txtDSK.Location = New System.Drawing.Point(280, 80)
+        Me.txtDSK.MaxLength = 20
+        Me.txtDSK.Name = "txtDSK"
+        Me.txtDSK.Size = New System.Drawing.Size(100, 23)
+        Me.txtDSK.TabIndex = 17
+        '
+        'Label20
+        '
+        Me.Label20.AutoSize = True
+        Me.Label20.Location = New System.Drawing.Point(203, 85)
+        Me.Label20.Name = "Label20"
+        Me.Label20.Size = New System.Drawing.Size(77, 14)
+        Me.Label20.TabIndex = 30
+        Me.Label20.Text = "代收货款："
+        '
+        'txtDSF
+        '
+        Me.txtDSF.Location = New System.Drawing.Point(281, 47)
+        Me.txtDSF.MaxLength = 20
+        Me.txtDSF.Name = "txtDSF"
+        Me.txtDSF.Size = New System.Drawing.Size(97, 23)
+        Me.txtDSF.TabIndex = 15
+        '
+        'Label17
+        '
+        Me.Label17.AutoSize = True
+        Me.Label17.Location = New System.Drawing.Point(203, 55)
+        Me.Label17.Name = "Label17"
+        Me.Label17.Size = New System.Drawing.Size(77, 14)
+        Me.Label17.TabIndex = 24
+        Me.Label17.Text = "代收运费："
+        '
+        'txtTFYF
+        '
+        Me.txtTFYF.Location = New System.Drawing.Point(281, 113)
+        Me.txtTFYF.MaxLength = 20
+        Me.txtTFYF.Name = "txtTFYF"
+        Me.txtTFYF.Size = New System.Drawing.Size(100, 23)
+        Me.txtTFYF.TabIndex = 22
+        '
+        'Label16
+        '
+        Me.Label16.AutoSize = True
+        Me.Label16.Location = New System.Drawing.Point(203, 117)
+        Me.Label16.Name = "Label16"
+        Me.Label16.Size = New System.Drawing.Size(77, 14)
+        Me.Label16.TabIndex = 22
+        Me.Label16.Text = "提付运费："
+        '
+        'cboYFWay
+        '
+        Me.cboYFWay.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
+        Me.cboYFWay.FormattingEnabled = True
+        Me.cboYFWay.Location = New System.Drawing.Point(82, 114)
+        Me.cboYFWay.Name = "cboYFWay"
+        Me.cboYFWay.Size = New System.Drawing.Size(102, 22)
+        Me.cboYFWay.TabIndex = 21
+        '
+        'Label15
+        '
+        Me.Label15.AutoSize = True
+        Me.Label15.Location = New System.Drawing.Point(6, 116)
+        Me.Label15.Name = "Label15"
+        Me.Label15.Size = New System.Drawing.Size(77, 14)
+        Me.Label15.TabIndex = 20
+        Me.Label15.Text = "付款方式："
+        '
+        'txtYFYF
+        '
+        Me.txtYFYF.Location = New System.Drawing.Point(83, 49)
+        Me.txtYFYF.MaxLength = 20
+        Me.txtYFYF.Name = "txtYFYF"
+        Me.txtYFYF.Size = New System.Drawing.Size(100, 23)
+        Me.txtYFYF.TabIndex = 14
+        '
+        'Label14
+        '
+        Me.Label14.AutoSize = True
+        Me.Label14.Location = New System.Drawing.Point(18, 53)
+        Me.Label14.Name = "Label14"
+        Me.Label14.Size = New System.Drawing.Size(63, 14)
+        Me.Label14.TabIndex = 18
+        Me.Label14.Text = "运  费："
+        '
+        'cboPackage
+        '
+        Me.cboPackage.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cboPackage.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cboPackage.FormattingEnabled = True
+        Me.cboPackage.Location = New System.Drawing.Point(220, 18)
+        Me.cboPackage.Name = "cboPackage"
+        Me.cboPackage.Size = New System.Drawing.Size(58, 22)
+        Me.cboPackage.TabIndex = 12
+        '
+        'Label11
+        '
+        Me.Label11.AutoSize = True
+        Me.Label11.Location = New System.Drawing.Point(171, 22)
+        Me.Label11.Name = "Label11"
+        Me.Label11.Size = New System.Drawing.Size(49, 14)
+        Me.Label11.TabIndex = 12
+        Me.Label11.Text = "包装："
+        '
+        'txtJianshu
+        '
+        Me.txtJianshu.Location = New System.Drawing.Point(328, 17)
+        Me.txtJianshu.MaxLength = 10
+        Me.txtJianshu.Name = "txtJianshu"
+        Me.txtJianshu.Size = New System.Drawing.Size(52, 23)
+        Me.txtJianshu.TabIndex = 13
+        '
+        'Label10
+        '
+        Me.Label10.AutoSize = True
+        Me.Label10.Location = New System.Drawing.Point(282, 22)
+        Me.Label10.Name = "Label10"
+        Me.Label10.Size = New System.Drawing.Size(49, 14)
+        Me.Label10.TabIndex = 10
+        Me.Label10.Text = "件数："
+        '
+        'Label9
+        '
+        Me.Label9.AutoSize = True
+        Me.Label9.Location = New System.Drawing.Point(17, 21)
+        Me.Label9.Name = "Label9"
+        Me.Label9.Size = New System.Drawing.Size(63, 14)
+        Me.Label9.TabIndex = 8
+        Me.Label9.Text = "货  名："
+        '
+        'GroupBox2
+        '
+        Me.GroupBox2.Controls.Add(Me.Label27)
+        Me.GroupBox2.Controls.Add(Me.Label26)
+        Me.GroupBox2.Controls.Add(Me.Label25)
+        Me.GroupBox2.Controls.Add(Me.txtDay)
+        Me.GroupBox2.Controls.Add(Me.txtMonth)
+        Me.GroupBox2.Controls.Add(Me.txtYear)
+        Me.GroupBox2.Controls.Add(Me.Label24)
+        Me.GroupBox2.Controls.Add(Me.cboEndLtd)
+        Me.GroupBox2.Controls.Add(Me.lblYDNo)
+        Me.GroupBox2.Controls.Add(Me.Label1)
+        Me.GroupBox2.Controls.Add(Me.Label2)
+        Me.GroupBox2.Controls.Add(Me.Label4)
+        Me.GroupBox2.Controls.Add(Me.txtAttachID)
+        Me.GroupBox2.Controls.Add(Me.cboDaozhan)
+        Me.GroupBox2.Controls.Add(Me.Label3)
+        Me.GroupBox2.Dock = System.Windows.Forms.DockStyle.Top
+        Me.GroupBox2.Location = New System.Drawing.Point(0, 0)
+        Me.GroupBox2.Name = "GroupBox2"
+        Me.GroupBox2.Size = New System.Drawing.Size(795, 83)
+        Me.GroupBox2.TabIndex = 0
+        Me.GroupBox2.TabStop = False
+        '
+        'Label27
+        '
+        Me.Label27.AutoSize = True
+        Me.Label27.Location = New System.Drawing.Point(716, 20)
+        Me.Label27.Name = "Label27"
+        Me.Label27.Size = New System.Drawing.Size(21, 14)
+        Me.Label27.TabIndex = 15
+        Me.Label27.Text = "日"
+        '
+        'Label26
+        '
+        Me.Label26.AutoSize = True
+        Me.Label26.Location = New System.Drawing.Point(644, 22)
+        Me.Label26.Name = "Label26"
+        Me.Label26.Size = New System.Drawing.Size(21, 14)
+        Me.Label26.TabIndex = 14
+        Me.Label26.Text = "月"
+        '
+        'Label25
+        '
+        Me.Label25.AutoSize = True
+        Me.Label25.Location = New System.Drawing.Point(572, 22)
+        Me.Label25.Name = "Label25"
+        Me.Label25.Size = New System.Drawing.Size(21, 14)
+        Me.Label25.TabIndex = 13
+        Me.Label25.Text = "年"
+        '
+        'txtDay
+        '
+        Me.txtDay.Location = New System.Drawing.Point(671, 16)
+        Me.txtDay.Name = "txtDay"
+        Me.txtDay.Size = New System.Drawing.Size(39, 23)
+        Me.txtDay.TabIndex = 4
+        Me.txtDay.TabStop = False
+        '
+        'txtMonth
+        '
+        Me.txtMonth.Location = New System.Drawing.Point(602, 16)
+        Me.txtMonth.Name = "txtMonth"
+        Me.txtMonth.Size = New System.Drawing.Size(35, 23)
+        Me.txtMonth.TabIndex = 3
+        Me.txtMonth.TabStop = False
+        '
+        'txtYear
+        '
+        Me.txtYear.Location = New System.Drawing.Point(501, 16)
+        Me.txtYear.Name = "txtYear"
+        Me.txtYear.Size = New System.Drawing.Size(59, 23)
+        Me.txtYear.TabIndex = 2
+        Me.txtYear.TabStop = False
+        '
+        'Label24
+        '
+        Me.Label24.AutoSize = True
+        Me.Label24.Location = New System.Drawing.Point(420, 20)
+        Me.Label24.Name = "Label24"
+        Me.Label24.Size = New System.Drawing.Size(77, 14)
+        Me.Label24.TabIndex = 9
+        Me.Label24.Text = "受理日期："
+        '
+        'cboEndLtd
+        '
+        Me.cboEndLtd.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cboEndLtd.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cboEndLtd.FormattingEnabled = True
+        Me.cboEndLtd.Location = New System.Drawing.Point(561, 50)
+        Me.cboEndLtd.Name = "cboEndLtd"
+        Me.cboEndLtd.Size = New System.Drawing.Size(150, 22)
+        Me.cboEndLtd.TabIndex = 6
+        '
+        'lblYDNo
+        '
+        Me.lblYDNo.AutoSize = True
+        Me.lblYDNo.Location = New System.Drawing.Point(97, 20)
+        Me.lblYDNo.Name = "lblYDNo"
+        Me.lblYDNo.Size = New System.Drawing.Size(84, 14)
+        Me.lblYDNo.TabIndex = 8
+        Me.lblYDNo.Text = "10010000007"
+        '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(31, 21)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Size = New System.Drawing.Size(63, 14)
+        Me.Label1.TabIndex = 0
+        Me.Label1.Text = "运单号："
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(31, 50)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Size = New System.Drawing.Size(63, 14)
+        Me.Label2.TabIndex = 2
+        Me.Label2.Text = "附件号："
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(478, 53)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Size = New System.Drawing.Size(77, 14)
+        Me.Label4.TabIndex = 6
+        Me.Label4.Text = "接收单位："
+        '
+        'txtAttachID
+        '
+        Me.txtAttachID.Location = New System.Drawing.Point(99, 46)
+        Me.txtAttachID.MaxLength = 46
+        Me.txtAttachID.Name = "txtAttachID"
+        Me.txtAttachID.Size = New System.Drawing.Size(152, 23)
+        Me.txtAttachID.TabIndex = 1
+        '
+        'cboDaozhan
+        '
+        Me.cboDaozhan.AutoCompleteMode = System.Windows.Forms.AutoCompleteMode.SuggestAppend
+        Me.cboDaozhan.AutoCompleteSource = System.Windows.Forms.AutoCompleteSource.ListItems
+        Me.cboDaozhan.FormattingEnabled = True
+        Me.cboDaozhan.Location = New System.Drawing.Point(326, 47)
+        Me.cboDaozhan.Name = "cboDaozhan"
+        Me.cboDaozhan.Size = New System.Drawing.Size(133, 22)
+        Me.cboDaozhan.TabIndex = 5
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(257, 51)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(63, 14)
+        Me.Label3.TabIndex = 4
+        Me.Label3.Text = "到  站："
+        '
+        'frmTuoyun0
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(7.0!, 14.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.BackColor = System.Drawing.SystemColors.Control
+        Me.ClientSize = New System.Drawing.Size(809, 724)
+        Me.Controls.Add(Me.pnlBox)
+        Me.Controls.Add(Me.ToolStrip1)
+        Me.Font = New System.Drawing.Font("宋体", 10.5!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
+        Me.Name = "frmTuoyun0"
+        Me.Text = "托运业务恒基模式"
+        Me.ToolStrip1.ResumeLayout(False)
+        Me.ToolStrip1.PerformLayout()
+        Me.pnlBox.ResumeLayout(False)
+        Me.pnlBox.PerformLayout()
+        Me.GroupBox1.ResumeLayout(False)
+        Me.GroupBox1.PerformLayout()
+        CType(Me.dgView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ContextMenuStrip1.ResumeLayout(False)
+        Me.GroupBox5.ResumeLayout(False)
+        Me.GroupBox5.PerformLayout()
+        Me.GroupBox4.ResumeLayout(False)
+        Me.GroupBox4.PerformLayout()
+        Me.GroupBox2.ResumeLayout(False)
+        Me.GroupBox2.PerformLayout()
+        Me.ResumeLayout(False)
+        Me.PerformLayout()
+
+    End Sub
+
+End Class
