@@ -4,7 +4,7 @@ Public Class Form1
         Button1.Enabled = False
         Button2.Text = "关闭窗口" '修改关闭按钮的显示文字
         Dim wclient As New System.Net.WebClient
-        Dim url As String = "http://203.0.113.10/update/"
+        Dim url As String = System.Configuration.ConfigurationManager.AppSettings("UpdateUrl")
         Dim exeBackup As String = ""
         Dim configBackup As String = ""
 
