@@ -17,12 +17,15 @@ Partial Class frmMain
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip
         Me.tsmSystem = New System.Windows.Forms.ToolStripMenuItem
         Me.tsmExit = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmPanels = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmBasic = New System.Windows.Forms.ToolStripMenuItem
+        Me.tsmBusiness = New System.Windows.Forms.ToolStripMenuItem
         Me.MenuStrip1.SuspendLayout()
         Me.SuspendLayout()
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSystem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.tsmSystem, Me.tsmPanels, Me.tsmBasic, Me.tsmBusiness})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Size = New System.Drawing.Size(1000, 24)
@@ -38,6 +41,21 @@ Partial Class frmMain
         '
         Me.tsmExit.Name = "tsmExit"
         Me.tsmExit.Text = "退出"
+        '
+        'tsmPanels
+        '
+        Me.tsmPanels.Name = "tsmPanels"
+        Me.tsmPanels.Text = "导航"
+        '
+        'tsmBasic
+        '
+        Me.tsmBasic.Name = "tsmBasic"
+        Me.tsmBasic.Text = "基础资料"
+        '
+        'tsmBusiness
+        '
+        Me.tsmBusiness.Name = "tsmBusiness"
+        Me.tsmBusiness.Text = "业务"
         '
         'frmMain
         '
@@ -58,4 +76,7 @@ Partial Class frmMain
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents tsmSystem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents tsmExit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPanels As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBasic As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmBusiness As System.Windows.Forms.ToolStripMenuItem
 End Class

@@ -1,4 +1,4 @@
-Public Class frmRMsg
+Public Class frmMsg
 
     Public MSGT As String = "正在执行操作,请稍候..."
 
@@ -25,7 +25,7 @@ Public Class frmRMsg
         e.Graphics.DrawString(MSGT, f, Brushes.White, Me.Width / 2 - (MSGT.Length * f.Height / 2), Me.Height / 2 - (f.Height / 2))
     End Sub
 
-    Private Sub frmRMsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmMsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Me.Text = MSGT
     End Sub
 End Class
