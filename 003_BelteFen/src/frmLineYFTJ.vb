@@ -26,7 +26,7 @@ Public Class frmLineYFTJ
             With cboDaozhan
                 .DataSource = dvLines
                 .DisplayMember = "LineName"
-                .ValueMember = "LineCode"
+                .ValueMember = "LineName"
                 .SelectedIndex = 0
             End With
         End If
@@ -51,7 +51,7 @@ Public Class frmLineYFTJ
         Next
         k = 0
         ' The totals row fills only the first four cells and leaves the date cell empty.
-        k = dgView.Rows.Add(j.ToString + "条记录", yf.ToString, YDTCommon.hjNumber(yffy, 2), YDTCommon.hjNumber(tffy, 2))
+        k = dgView.Rows.Add(j.ToString + "条记录", yf.ToString, YDTCommon.hjNumber(yffy, 2), YDTCommon.hjNumber(tffy, 2), "")
         dgView.Rows(k).DefaultCellStyle.BackColor = Color.LightBlue
     End Sub
 

@@ -23,6 +23,7 @@ Public Class frmMain
         AddForm(Of frmDHBl)(tsmBasic, "到货分成比设置")
         AddForm(Of frmGoodsNameLocal)(tsmBasic, "常用货物名称")
         AddForm(Of frmYDUpload)(tsmBusiness, "运单上传")
+        AddForm(Of frmLineYFTJ)(tsmBusiness, "按线路统计运费")
         ShowPanel(New ucDefault)
     End Sub
 

@@ -64,10 +64,10 @@ Public Class EmportData
         saveFileDlgDialog.FileName = "BelteFen" & DateTime.Now.Year.ToString & DateTime.Now.Month.ToString & DateTime.Now.Day.ToString & DateTime.Now.Hour.ToString & DateTime.Now.Minute.ToString & DateTime.Now.Second.ToString
         saveFileDlgDialog.ShowDialog()
         m_SaveFileName = saveFileDlgDialog.FileName
-        ' A cancelled dialog leaves the preset name, which has no drive colon, so only a path
-        ' containing ":" goes on to export.
-        If m_SaveFileName.IndexOf(":") < 0 Then Exit Sub
-        Dim msgFrm As New frmRMsg
+        ' A cancelled dialog leaves the preset name, which is not a full path, so only a chosen
+        ' path goes on to export.
+        If Not Path.IsPathRooted(m_SaveFileName) Then Exit Sub
+        Dim msgFrm As New frmMsg
         msgFrm.MSGT = "正在导出数据,请稍候..."
         msgFrm.Show()
         msgFrm.Refresh()
@@ -182,8 +182,8 @@ Public Class EmportData
         saveFileDlgDialog.FileName = "BelteFen" & DateTime.Now.Year.ToString & DateTime.Now.Month.ToString & DateTime.Now.Day.ToString & DateTime.Now.Hour.ToString & DateTime.Now.Minute.ToString & DateTime.Now.Second.ToString
         saveFileDlgDialog.ShowDialog()
         m_SaveFileName = saveFileDlgDialog.FileName
-        If m_SaveFileName.IndexOf(":") < 0 Then Exit Sub
-        Dim msgFrm As New frmRMsg
+        If Not Path.IsPathRooted(m_SaveFileName) Then Exit Sub
+        Dim msgFrm As New frmMsg
         msgFrm.MSGT = "正在导出数据..."
         msgFrm.Show()
         msgFrm.Refresh()
@@ -300,7 +300,7 @@ Public Class EmportData
         Dim xm As Workbook '工作簿
         Dim xs As Worksheet '工作表
         Dim ShowRa As Range
-        Dim msgFrm As New frmRMsg
+        Dim msgFrm As New frmMsg
         msgFrm.MSGT = "正在执行打印操作,请稍候..."
         msgFrm.Show()
         msgFrm.Refresh()
