@@ -61,4 +61,23 @@ Public Class UpdateTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub StartOffersTheUpdateOnlyWhenTheServerHasANewerVersion()
+        Dim folder As String = Path.Combine(Path.GetTempPath(), "upd" & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Path.Combine(folder, "prinerix56update"))
+        Dim local As String = Path.Combine(Application.StartupPath, "update.txt")
+        File.WriteAllText(local, "5")
+        Dim server As Process = Serve(folder)
+        Try
+            File.WriteAllText(Path.Combine(folder, "prinerix56update", "update.txt"), "9")
+            Assert.Equal({"程序发现新版本,是否升级?", "用户登录"}, Dialogs.Run(Sub() NetModule.chkUpdate(), DialogResult.No))
+            File.WriteAllText(Path.Combine(folder, "prinerix56update", "update.txt"), "3")
+            Assert.Equal({"用户登录"}, Dialogs.Run(Sub() NetModule.chkUpdate(), DialogResult.No))
+        Finally
+            server.Kill()
+            server.WaitForExit()
+            File.Delete(local)
+        End Try
+    End Sub
+
 End Class
