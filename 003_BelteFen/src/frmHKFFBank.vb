@@ -71,7 +71,7 @@ Public Class frmHKFFBank
     ''' Connection, command and adapter are disposed even when Fill throws; an empty result gives an
     ''' empty table, not Nothing.
     ''' </summary>
-    Private Function QueryTable(ByVal cmdText As String, ByVal ParamArray args() As SqlClient.SqlParameter) As DataTable
+    Friend Shared Function QueryTable(ByVal cmdText As String, ByVal ParamArray args() As SqlClient.SqlParameter) As DataTable
         Dim dt As New DataTable
         Using sqlconn As New SqlClient.SqlConnection(GetConnString())
             Using sqlcmd As New SqlClient.SqlCommand(cmdText, sqlconn)
@@ -163,7 +163,7 @@ Public Class frmHKFFBank
         txtYFJE.Text = hjNumber(sumYJE, 1)
         lblYFJE.Text = hjNumber(sumYJE, 1)
     End Sub
-    Private Function getLineFee(ByVal uLineCode As String, ByVal uJE As Single) As Single
+    Friend Shared Function getLineFee(ByVal uLineCode As String, ByVal uJE As Single) As Single
         Dim dr As SqlClient.SqlDataReader
         Dim tFee As Single = 0.0
 
@@ -188,6 +188,7 @@ Public Class frmHKFFBank
                         End If
                     End If
                 End While
+                dr.Close()
             End If
             Return tFee
         Catch ex As Exception
