@@ -133,7 +133,7 @@ Partial Class frmHKFFMen
         '
         Me.dtpDate.Location = New System.Drawing.Point(483, 20)
         Me.dtpDate.Name = "dtpDate"
-        Me.dtpDate.Size = New System.Drawing.Size(150, 23)
+        Me.dtpDate.Size = New System.Drawing.Size(232, 23)
         Me.dtpDate.TabIndex = 4
         '
         'Label3

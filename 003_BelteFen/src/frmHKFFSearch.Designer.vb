@@ -87,28 +87,28 @@ Partial Class frmHKFFSearch
         '
         Me.dtptime1.Location = New System.Drawing.Point(106, 21)
         Me.dtptime1.Name = "dtptime1"
-        Me.dtptime1.Size = New System.Drawing.Size(150, 23)
+        Me.dtptime1.Size = New System.Drawing.Size(232, 23)
         Me.dtptime1.TabIndex = 2
         '
         'Label1
         '
         Me.Label1.AutoSize = True
-        Me.Label1.Location = New System.Drawing.Point(266, 26)
+        Me.Label1.Location = New System.Drawing.Point(348, 26)
         Me.Label1.Name = "Label1"
         Me.Label1.Size = New System.Drawing.Size(35, 14)
         Me.Label1.Text = "至："
         '
         'dtptime2
         '
-        Me.dtptime2.Location = New System.Drawing.Point(306, 21)
+        Me.dtptime2.Location = New System.Drawing.Point(388, 21)
         Me.dtptime2.Name = "dtptime2"
-        Me.dtptime2.Size = New System.Drawing.Size(150, 23)
+        Me.dtptime2.Size = New System.Drawing.Size(232, 23)
         Me.dtptime2.TabIndex = 3
         '
         'btnSearch
         '
         Me.btnSearch.FlatStyle = System.Windows.Forms.FlatStyle.Popup
-        Me.btnSearch.Location = New System.Drawing.Point(480, 15)
+        Me.btnSearch.Location = New System.Drawing.Point(640, 15)
         Me.btnSearch.Name = "btnSearch"
         Me.btnSearch.Size = New System.Drawing.Size(91, 33)
         Me.btnSearch.TabIndex = 4
