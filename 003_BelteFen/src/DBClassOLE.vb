@@ -14,10 +14,14 @@ Public Class DBClassOLE
     End Sub
 
     ''' <summary>
-    ''' Runs an Insert, Update or Delete and returns the number of rows it changed.
+    ''' Runs an Insert, Update or Delete and returns the number of rows it changed; values fill the
+    ''' ? placeholders in order.
     ''' </summary>
-    Public Function ExecuteSql(ByVal mySql As String) As Integer
+    Public Function ExecuteSql(ByVal mySql As String, ByVal ParamArray values() As Object) As Integer
         Dim myCommand As New OleDb.OleDbCommand(mySql, myConnection)
+        For Each v As Object In values
+            myCommand.Parameters.AddWithValue("?", v)
+        Next
         Try
             myConnection.Open()
             Return myCommand.ExecuteNonQuery()
@@ -35,8 +39,11 @@ Public Class DBClassOLE
     ''' <summary>
     ''' The rows of a query, or Nothing when it returns none (as DbObject.ExecuteSqlDt).
     ''' </summary>
-    Public Function ExecuteSqlDt(ByVal msql As String) As DataTable
+    Public Function ExecuteSqlDt(ByVal msql As String, ByVal ParamArray values() As Object) As DataTable
         Dim myAdapter As New OleDb.OleDbDataAdapter(msql, myConnection)
+        For Each v As Object In values
+            myAdapter.SelectCommand.Parameters.AddWithValue("?", v)
+        Next
         Dim myds As New DataSet
         Try
             myConnection.Open()
@@ -138,6 +145,11 @@ Public Module OleDbCommon
         "IsUpload integer not null default 0)", _
         "Create Table YDT_FCTable (" & _
         "ZcdNo varchar(30) not null primary key," & _
+        "ZDTime datetime," & _
+        "EndLtdNo varchar(20) not null default ''," & _
+        "TruckNo varchar(50) not null default ''," & _
+        "CYRen varchar(50) not null default ''," & _
+        "TruckFee real not null default 0," & _
         "Piaoshu integer not null default 0," & _
         "Jianshu integer not null default 0," & _
         "YFYF real not null default 0," & _

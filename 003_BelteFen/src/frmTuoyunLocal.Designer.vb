@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmTuoyunLocal
     Inherits System.Windows.Forms.Form
+
+    'Form overrides dispose to clean up the component list.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Required by the Windows Form Designer
+    Private components As System.ComponentModel.IContainer
 
 
     'NOTE: The following procedure is required by the Windows Form Designer
@@ -1019,4 +1032,88 @@ Partial Class frmTuoyunLocal
         Me.PerformLayout()
 
     End Sub
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsbNewYD As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbGuests As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsmGoodsName As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbRefreshData As System.Windows.Forms.ToolStripButton
+    Friend WithEvents tsbClose As System.Windows.Forms.ToolStripButton
+    Friend WithEvents pnlBox As System.Windows.Forms.Panel
+    Friend WithEvents GNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GNameAll As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Telephone As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Fax As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Address As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DCardNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DYFYF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DTFYF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKQCJE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DJianshu As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKYFJE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKSFJE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKYE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSYF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSHK As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DZSF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DBJF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DYDNote As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tlmModify As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlmDelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tlmPrint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cbotyUnit As System.Windows.Forms.ComboBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents txttyUnitTel As System.Windows.Forms.TextBox
+    Friend WithEvents btnCancel As System.Windows.Forms.Button
+    Friend WithEvents btnSave As System.Windows.Forms.Button
+    Friend WithEvents GroupBox5 As System.Windows.Forms.GroupBox
+    Friend WithEvents txtCardNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents chkZZ As System.Windows.Forms.CheckBox
+    Friend WithEvents txtHDContent As System.Windows.Forms.TextBox
+    Friend WithEvents chkHD As System.Windows.Forms.CheckBox
+    Friend WithEvents txtBJF As System.Windows.Forms.TextBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents txtBJE As System.Windows.Forms.TextBox
+    Friend WithEvents chkBJ As System.Windows.Forms.CheckBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox4 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboGoodsName As System.Windows.Forms.ComboBox
+    Friend WithEvents cboDSFWay As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents txtDSK As System.Windows.Forms.TextBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents txtDSF As System.Windows.Forms.TextBox
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents txtYFYF As System.Windows.Forms.TextBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cboPackage As System.Windows.Forms.ComboBox
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtJianshu As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox2 As System.Windows.Forms.GroupBox
+    Friend WithEvents cboSourceLtd As System.Windows.Forms.ComboBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtDay As System.Windows.Forms.TextBox
+    Friend WithEvents txtMonth As System.Windows.Forms.TextBox
+    Friend WithEvents txtYear As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents cboEndLtd As System.Windows.Forms.ComboBox
+    Friend WithEvents lblYDNo As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents txtAttachID As System.Windows.Forms.TextBox
+    Friend WithEvents cboDaozhan As System.Windows.Forms.ComboBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
 End Class
