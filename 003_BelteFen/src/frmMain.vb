@@ -14,6 +14,7 @@ Public Class frmMain
         End If
         Me.Text = Me.Text & " - " & CurrentLtdName & " " & CurrentUserName
         AddPanel(Of ucDefault)("首页")
+        AddPanel(Of ucBDSH)("收货")
         AddPanel(Of ucQT)("其他")
         AddForm(Of frmLines)(tsmBasic, "线路管理")
         AddForm(Of frmLineType)(tsmBasic, "线路分类管理")
@@ -22,7 +23,6 @@ Public Class frmMain
         AddForm(Of frmGoodsName)(tsmBasic, "常用货物名称设置")
         AddForm(Of frmDHBl)(tsmBasic, "到货分成比设置")
         AddForm(Of frmGoodsNameLocal)(tsmBasic, "常用货物名称")
-        AddForm(Of frmYDUpload)(tsmBusiness, "运单上传")
         AddForm(Of frmLineYFTJ)(tsmBusiness, "按线路统计运费")
         ShowPanel(New ucDefault)
     End Sub
