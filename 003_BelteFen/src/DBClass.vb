@@ -47,7 +47,7 @@ Public Class DBClass
         MyBase.New(GetConnString())
     End Sub
 
-    Private Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
+    Public Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
         Dim dt As New DataTable
         Using myCommand As New SqlCommand(mySql, myConnection)
             myCommand.Parameters.AddRange(paras)
@@ -56,6 +56,21 @@ Public Class DBClass
             End Using
         End Using
         Return dt
+    End Function
+
+    ''' <summary>
+    ''' Runs a statement (or a batch) with its parameters; the rows it touched.
+    ''' </summary>
+    Public Overloads Function ExecuteSql(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As Integer
+        Using myCommand As New SqlCommand(mySql, myConnection)
+            myCommand.Parameters.AddRange(paras)
+            myConnection.Open()
+            Try
+                Return myCommand.ExecuteNonQuery()
+            Finally
+                myConnection.Close()
+            End Try
+        End Using
     End Function
 
     ''' <summary>

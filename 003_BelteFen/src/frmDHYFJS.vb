@@ -105,7 +105,7 @@ Public Class frmDHYFJS
     End Sub
 
     '选择提成点时的事件
-    Private Sub cboEndLtd_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboEndLtd.SelectedIndexChanged
+    Private Sub cboEndLtd_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboEndLtd.SelectedIndexChanged, btngetData.Click
         If cboEndLtd.SelectedIndex = -1 Then
             Exit Sub
         End If
@@ -375,7 +375,7 @@ Public Class frmDHYFJS
     End Sub
 
     Private Sub btnReJS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJS.Click
-
+        ShowYFJS()
     End Sub
 
 

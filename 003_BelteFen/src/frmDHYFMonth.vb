@@ -128,6 +128,23 @@ Public Class frmDHYFMonth
 
     End Sub
 
+    ''' <summary>
+    ''' 运费结清: the selected settlement is marked as closed (IsJZ=1, 已结帐).
+    ''' </summary>
+    Private Sub tsbMonthYF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMonthYF.Click
+        If dgView.CurrentCell Is Nothing Then Exit Sub
+        Dim uZcdNo As String = dgView.Rows(dgView.CurrentCell.RowIndex).Cells(0).Value.ToString.Trim
+        If uZcdNo.Length = 0 Then Exit Sub
+        If MsgBox("确实要结清该单据的运费吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            Call New DBClass().ExecuteSql("Update dbo.YDT_YFJSTable Set IsJZ=1 Where ZcdNo=@ZcdNo And sLtdNo=@sLtdNo And YDType=1", _
+                New SqlClient.SqlParameter("@ZcdNo", uZcdNo), New SqlClient.SqlParameter("@sLtdNo", CObj(CurrentLtdNo)))
+            getSearch()
+        Catch ex As Exception
+            MsgBox("结清失败:" & ex.Message, MsgBoxStyle.Information, "提示")
+        End Try
+    End Sub
+
     Private Sub tsbClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbClose.Click
         Me.Close()
     End Sub

@@ -243,6 +243,24 @@ Public Class frmLineSet
         Me.Close()
     End Sub
 
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
+        If dgView.CurrentCell Is Nothing Then Exit Sub
+        Dim RowIndex As Integer = dgView.CurrentCell.RowIndex
+        Dim uLtdNo As String = dgView.Rows(RowIndex).Cells(0).Value.ToString.Trim
+        If uLtdNo.Length = 0 Then Exit Sub
+        If MsgBox("确实要删除该线路设置吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            Call New DBClass().ExecuteSql("Delete From dbo.YDT_Group_Lines Where LtdNo=@LtdNo And sLtdNo=@sLtdNo And LineCode=@LineCode", New SqlClient.SqlParameter("@LtdNo", CObj(uLtdNo)), _
+                New SqlClient.SqlParameter("@sLtdNo", CObj(CurrentLtdNo)), New SqlClient.SqlParameter("@LineCode", CObj(dgView.Rows(RowIndex).Cells(2).Value.ToString.Trim)))
+            m_Action = 0
+            btnOK.Enabled = False
+            getSearch(uLtdNo)
+            MsgBox("删除成功!", MsgBoxStyle.Information, "提示")
+        Catch ee As Exception
+            MsgBox("删除失败:" & ee.Message, MsgBoxStyle.Information, "提示")
+        End Try
+    End Sub
+
     Private Sub dgView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgView.DoubleClick
         If dgView.Rows.Count = 0 Then Exit Sub
         Dim RowIndex As Integer = -1

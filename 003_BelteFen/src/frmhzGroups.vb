@@ -188,7 +188,7 @@ Public Class frmhzGroups
             .DataSource = dt
             .DisplayMember = "Name"
             .ValueMember = "No"
-            .SelectedValue = mLtdType
+            .SelectedValue = mLtdType.ToString
         End With
         ' The unit type is fixed by mLtdType and cannot be changed on this form.
         cboLtdType.Enabled = False
@@ -284,6 +284,29 @@ Public Class frmhzGroups
 
     Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
         Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Removes the selected unit with the rows its adding wrote (its lines, its month row and, for
+    ''' a subsidiary, its company row).
+    ''' </summary>
+    Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
+        If dgView.CurrentCell Is Nothing Then Exit Sub
+        Dim uRow As Integer = dgView.CurrentCell.RowIndex
+        If MsgBox("确实要删除该单位吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
+        Try
+            Call New DBClass().ExecuteSql("Delete From dbo.YDT_Group_Lines Where LtdNo=@LtdNo And sLtdNo=@sLtdNo;" & _
+                "Delete From dbo.YDT_hzGroups_Month Where LtdNo=@LtdNo And sLtdNo=@sLtdNo;" & _
+                "Delete From dbo.YDT_LtdGroups Where LtdNo=@LtdNo And ParentLtdNo=@sLtdNo And LtdType=1;" & _
+                "Delete From dbo.YDT_hzGroups Where LtdNo=@LtdNo And sLtdNo=@sLtdNo", _
+                New SqlParameter("@LtdNo", CObj(dgView.Rows(uRow).Cells(0).Value)), New SqlParameter("@sLtdNo", CObj(CurrentLtdNo)))
+            m_Action = 0
+            ResetControl()
+            getDataBind()
+            MsgBox("删除成功!", MsgBoxStyle.Information, "提示")
+        Catch ex As Exception
+            MsgBox("删除失败:" & ex.Message, MsgBoxStyle.Information, "提示")
+        End Try
     End Sub
 
     Private Sub btnOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnOK.Click
@@ -549,6 +572,27 @@ Public Class frmhzGroups
 
         End Try
 
+    End Sub
+
+    ''' <summary>
+    ''' 联网检索: fills in the network company whose number is typed, as an in-network partner.
+    ''' </summary>
+    Private Sub btnNet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNet.Click
+        Try
+            Dim dt As DataTable = New DBClass().getTable("Select LtdName,LtdShortName,State,Code From dbo.YDT_LtdGroups Where LtdNo=@LtdNo", _
+                                                         New SqlParameter("@LtdNo", txtLtdNo.Text.Trim))
+            If dt.Rows.Count = 0 Then
+                MsgBox("没有找到该单位!", MsgBoxStyle.Information, "提示")
+                Exit Sub
+            End If
+            txtLtdName.Text = CStr(dt.Rows(0)("LtdName"))
+            txtLtdShortName.Text = CStr(dt.Rows(0)("LtdShortName"))
+            cboState.SelectedValue = dt.Rows(0)("State")
+            cboCity.SelectedValue = dt.Rows(0)("Code")
+            cbohzType.SelectedValue = "0"
+        Catch ex As Exception
+            MsgBox("错误:" & ex.Message, MsgBoxStyle.Information, "提示")
+        End Try
     End Sub
 
     Private Sub btnNew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnNew.Click
