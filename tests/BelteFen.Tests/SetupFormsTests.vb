@@ -445,6 +445,13 @@ Public Class SetupFormsTests
             f.cboState.SelectedValue = "1"
             f.btnSearch.PerformClick()
             Assert.Equal(z, f.dgView.Rows(0).Cells(0).Value)
+            Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
+            Directory.CreateDirectory(folder)
+            Dim before As String() = Directory.GetFiles(folder)
+            f.btnPrint1.PerformClick()
+            Dim printed As String = Directory.GetFiles(folder).Except(before).Single()
+            Assert.Contains(z, IO.File.ReadAllText(printed))
+            IO.File.Delete(printed)
         End Using
         Assert.Equal(1S, Cell("select IsJZ from dbo.YDT_YFJSTable where sLtdNo=@Ltd"))
     End Sub
