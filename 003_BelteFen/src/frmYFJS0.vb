@@ -327,6 +327,24 @@ Public Class frmYFJS0
 
     End Sub
 
+    Private Sub btngetData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btngetData.Click
+        cboEndLtd_SelectedIndexChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' Works the commission and the balance out again from the totals shown, after the transfer
+    ''' fee box has been edited by hand.
+    ''' </summary>
+    Private Sub btnReJS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJS.Click
+        Try
+            Dim sumTC As Single = (Single.Parse(txtYFYF.Text) + Single.Parse(txtTFYF.Text) - Single.Parse(txtZYF.Text) - Single.Parse(txtTruckFee.Text)) * m_Bl / 100
+            txtTC.Text = strNumber(sumTC, 1)
+            txtYSJE.Text = strNumber(sumTC - Single.Parse(txtYFYF.Text), 1)
+        Catch ex As Exception
+            MsgBox("中转费错误!", MsgBoxStyle.Information, "提示")
+        End Try
+    End Sub
+
     Private Sub tsbMonthYF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMonthYF.Click
         Dim i As Integer = 0
         Dim frmChild As System.Windows.Forms.Form

@@ -1,0 +1,85 @@
+Imports System.Reflection
+
+''' <summary>
+''' Freight settlement (ucCWManage, part 1) on rows of its own: partner T14A of branch 0001, its
+''' manifests and waybills numbered T14…, removed before and after each test.
+''' </summary>
+Public Class SettlementTests
+    Implements IDisposable
+
+    Private Const ZcdNo As String = "0001-T14A-000001"
+
+    Public Sub New()
+        Dim f As New frmLogin
+        f.Show()
+        f.txtUserNo.Text = "admin"
+        f.txtPassword.Text = "admin"
+        Dialogs.Run(Sub() f.btnOK.PerformClick())
+        f.Close()
+        Cleanup()
+        Exec("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdName,LtdShortName,YFBlout) values('0001','T14A','T14A','T14甲',10)")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Cleanup()
+    End Sub
+
+    Private Shared Sub Cleanup()
+        Exec("delete from dbo.YDT_hzGroups where LtdNo like 'T14%'")
+        Exec("delete from dbo.YDT_FCTable where ZcdNo like '%T14%'")
+        Exec("delete from dbo.YDT_YFJSTable where ZcdNo like '%T14%'")
+        Exec("delete from dbo.YDT_YDFTable where YDNo like 'T14%'")
+        Exec("delete from dbo.YDT_DHTable where YDNo like 'T14%'")
+        Exec("delete from dbo.YDT_YFModifyRecord where YDNo like 'T14%'")
+        Exec("delete from dbo.YDT_Group_Lines where LtdNo like 'T14%'")
+        Exec("delete from dbo.YDT_LineType where TypeName like 'T14%'")
+        Exec("delete from dbo.YDT_Guests where GuestNo like 'T14%'")
+    End Sub
+
+    Private Shared Function Exec(ByVal sql As String) As Integer
+        Return New DBClass().ExecuteSql(sql)
+    End Function
+
+    Private Shared Function Value(ByVal sql As String) As Object
+        Return New DBClass().ExecuteSqlDt(sql).Rows(0)(0)
+    End Function
+
+    ''' <summary>A waybill of branch 0001 on manifest outNo.</summary>
+    Private Shared Sub AddYD(ByVal ydNo As String, ByVal outNo As String, ByVal yfWay As String, ByVal yfyf As Single, ByVal tfyf As Single, ByVal zyf As Single, Optional ByVal fwState As Short = 0)
+        Exec(String.Format("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,outNo,IsZD,DZCode,DZText,YFWay,YFWay0,YFYF,TFYF,ZYF,FWState) values('0001','{0}',1,'{1}',1,'440100','广州','{2}',{3},{4},{5},{6},{7})", _
+                           ydNo, outNo, yfWay, YDTCommon.strYFWayToYFWay0(yfWay), yfyf, tfyf, zyf, fwState))
+    End Sub
+
+    Private Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(2)
+        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {EventArgs.Empty})
+    End Sub
+
+    <Fact>
+    Public Sub ActualSettlementTotalsTheManifestAndMarksItSettled()
+        Exec("insert into dbo.YDT_FCTable(sLtdNo,ZcdNo,EndLtdNo,TruckFee) values('0001','" & ZcdNo & "','T14A',100)")
+        AddYD("T14000001", ZcdNo, "01", 300, 0, 20)
+        AddYD("T14000002", ZcdNo, "03", 0, 500, 30)
+        AddYD("T14000003", ZcdNo, "05", 200, 0, 0)
+        AddYD("T14000004", ZcdNo, "011", 100, 0, 0, 1)
+        Dim f As New frmYFJS0
+        f.Show()
+        Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        f.cboEndLtd.SelectedValue = "T14A"
+        Assert.Equal(1, f.dgZYData.Rows.Count)
+        DoubleClick(f.dgZYData, 0)
+        ' The free waybill is left out and the half-paid one counts half: 300 + 50 paid, 500 collect,
+        ' commission (350 + 500 - 50 - 100) * 10% = 70, balance 70 - 350.
+        Assert.Equal({"350.0", "500.0", "50.0", "70.0", "-280.0"}, {f.txtYFYF.Text, f.txtTFYF.Text, f.txtZYF.Text, f.txtTC.Text, f.txtYSJE.Text})
+        f.txtZYF.Text = "150.0"
+        f.btnReJS.PerformClick()
+        Assert.Equal({"60.0", "-290.0"}, {f.txtTC.Text, f.txtYSJE.Text})
+        Assert.Equal({"保存成功"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        Assert.Equal(0, f.dgZYData.Rows.Count)
+        f.Close()
+        Assert.Equal(1, CInt(Value("select IsYFJS from dbo.YDT_FCTable where ZcdNo='" & ZcdNo & "'")))
+        Dim js As DataRow = New DBClass().ExecuteSqlDt("select * from dbo.YDT_YFJSTable where ZcdNo='" & ZcdNo & "'").Rows(0)
+        Assert.Equal({"T14A", "150", "60", "0", "290"}, {CStr(js("hzLtdNo")), CStr(js("sumZYF")), CStr(js("sumTC")), CStr(js("YSJE")), CStr(js("YFJE"))})
+    End Sub
+
+End Class
