@@ -32,7 +32,7 @@ Public Class SettlementTests
         Exec("delete from dbo.YDT_DHTable where YDNo like 'T14%'")
         Exec("delete from dbo.YDT_YFModifyRecord where YDNo like 'T14%'")
         Exec("delete from dbo.YDT_Group_Lines where LtdNo like 'T14%'")
-        Exec("delete from dbo.YDT_LineType where TypeName like 'T14%'")
+        Exec("delete from dbo.YDT_LineType where sLtdNo='0001' And TypeID=1414")
         Exec("delete from dbo.YDT_Guests where GuestNo like 'T14%'")
     End Sub
 
@@ -45,9 +45,9 @@ Public Class SettlementTests
     End Function
 
     ''' <summary>A waybill of branch 0001 on manifest outNo.</summary>
-    Private Shared Sub AddYD(ByVal ydNo As String, ByVal outNo As String, ByVal yfWay As String, ByVal yfyf As Single, ByVal tfyf As Single, ByVal zyf As Single, Optional ByVal fwState As Short = 0)
-        Exec(String.Format("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,outNo,IsZD,DZCode,DZText,YFWay,YFWay0,YFYF,TFYF,ZYF,FWState) values('0001','{0}',1,'{1}',1,'440100','广州','{2}',{3},{4},{5},{6},{7})", _
-                           ydNo, outNo, yfWay, YDTCommon.strYFWayToYFWay0(yfWay), yfyf, tfyf, zyf, fwState))
+    Private Shared Sub AddYD(ByVal ydNo As String, ByVal outNo As String, ByVal yfWay As String, ByVal yfyf As Single, ByVal tfyf As Single, ByVal zyf As Single, Optional ByVal fwState As Short = 0, Optional ByVal dzCode As String = "440100")
+        Exec(String.Format("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,outNo,IsZD,DZCode,DZText,YFWay,YFWay0,YFYF,TFYF,ZYF,FWState) values('0001','{0}',1,'{1}',1,'{8}','广州','{2}',{3},{4},{5},{6},{7})", _
+                           ydNo, outNo, yfWay, YDTCommon.strYFWayToYFWay0(yfWay), yfyf, tfyf, zyf, fwState, dzCode))
     End Sub
 
     Private Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
@@ -80,6 +80,31 @@ Public Class SettlementTests
         Assert.Equal(1, CInt(Value("select IsYFJS from dbo.YDT_FCTable where ZcdNo='" & ZcdNo & "'")))
         Dim js As DataRow = New DBClass().ExecuteSqlDt("select * from dbo.YDT_YFJSTable where ZcdNo='" & ZcdNo & "'").Rows(0)
         Assert.Equal({"T14A", "150", "60", "0", "290"}, {CStr(js("hzLtdNo")), CStr(js("sumZYF")), CStr(js("sumTC")), CStr(js("YSJE")), CStr(js("YFJE"))})
+    End Sub
+
+    <Fact>
+    Public Sub AgreedSettlementChargesTheTransferFeeAtThePartnersLineRate()
+        Exec("insert into dbo.YDT_FCTable(sLtdNo,ZcdNo,EndLtdNo,TruckFee) values('0001','" & ZcdNo & "','T14A',100)")
+        Exec("insert into dbo.YDT_LineType(sLtdNo,TypeID,TypeName,ZYL) values('0001',1414,'T14协议',10)")
+        Exec("insert into dbo.YDT_Group_Lines(sLtdNo,LtdNo,LineCode,LineType) values('0001','T14A','440100',1414)")
+        AddYD("T14000001", ZcdNo, "01", 300, 0, 99)
+        AddYD("T14000002", ZcdNo, "03", 0, 500, 99)
+        AddYD("T14000003", ZcdNo, "05", 200, 0, 0)
+        AddYD("T14000004", ZcdNo, "01", 100, 0, 99, 0, "110000")
+        Dim f As New frmYFJS1
+        f.Show()
+        f.cboEndLtd.SelectedValue = "T14A"
+        DoubleClick(f.dgZYData, 0)
+        ' 10% of 300 and of 500 on the agreed line, nothing off it; the free waybill is shown but left out:
+        ' commission (400 + 500 - 80 - 100) * 10% = 72.
+        Assert.Equal({"30.0", "50.0", "20.0", "0.0"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(10).Value)).ToArray)
+        Assert.Equal({"400.0", "500.0", "80.0", "72.0", "-328.0"}, {f.txtYFYF.Text, f.txtTFYF.Text, f.txtZYF.Text, f.txtTC.Text, f.txtYSJE.Text})
+        Assert.Equal({"保存成功"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        Assert.Equal(0, f.dgZYData.Rows.Count)
+        f.Close()
+        Assert.Equal(1, CInt(Value("select IsYFJS from dbo.YDT_FCTable where ZcdNo='" & ZcdNo & "'")))
+        Dim js As DataRow = New DBClass().ExecuteSqlDt("select * from dbo.YDT_YFJSTable where ZcdNo='" & ZcdNo & "'").Rows(0)
+        Assert.Equal({"T14A", "80", "72", "0", "328"}, {CStr(js("hzLtdNo")), CStr(js("sumZYF")), CStr(js("sumTC")), CStr(js("YSJE")), CStr(js("YFJE"))})
     End Sub
 
 End Class
