@@ -107,4 +107,44 @@ Public Class SettlementTests
         Assert.Equal({"T14A", "80", "72", "0", "328"}, {CStr(js("hzLtdNo")), CStr(js("sumZYF")), CStr(js("sumTC")), CStr(js("YSJE")), CStr(js("YFJE"))})
     End Sub
 
+    <Fact>
+    Public Sub MonthlyListShowsThePartnersSettlementsAndSettlesTheSelectedOne()
+        Const ZcdNo2 As String = "0001-T14A-000002"
+        Exec("insert into dbo.YDT_FCTable(sLtdNo,ZcdNo,EndLtdNo,TruckFee,ZDTime) values('0001','" & ZcdNo & "','T14A',100,'2025-03-01'),('0001','" & ZcdNo2 & "','T14A',50,'2025-03-02')")
+        Exec("insert into dbo.YDT_YFJSTable(sLtdNo,ZcdNo,hzLtdNo,sumYFYF,sumTFYF,sumZYF,sumTC,YSJE,YFJE,YDType) values" & _
+             "('0001','" & ZcdNo & "','T14A',350,500,50,70,0,280,0),('0001','" & ZcdNo2 & "','T14A',100,300,0,25,0,75,0)")
+        Dim f As New frmYFMonth
+        f.Show()
+        f.cboEndLtd.SelectedValue = "T14A"
+        f.btnSearch.PerformClick()
+        Assert.Equal({ZcdNo2, ZcdNo, ""}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
+        Assert.Equal({"合计共2票", "450.0", "800.0", "150.0", "355.0"}, {f.dgView.Rows(2).Cells(1).Value, f.dgView.Rows(2).Cells(2).Value, f.dgView.Rows(2).Cells(3).Value, f.dgView.Rows(2).Cells(4).Value, f.dgView.Rows(2).Cells(8).Value})
+        f.dgView.ClearSelection()
+        f.dgView.Rows(1).Selected = True
+        Assert.Equal({"确定要结清选中的运费吗?"}, Dialogs.Run(Sub() f.tsbMonthYF.PerformClick(), DialogResult.Yes))
+        Assert.Equal({"未结帐", "已结帐"}, {f.dgView.Rows(0).Cells(10).Value, f.dgView.Rows(1).Cells(10).Value})
+        f.cboState.SelectedValue = "0"
+        f.btnSearch.PerformClick()
+        Assert.Equal({ZcdNo2, ""}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
+        f.Close()
+        Assert.Equal(1, CInt(Value("select IsJZ from dbo.YDT_YFJSTable where ZcdNo='" & ZcdNo & "'")))
+    End Sub
+
+    <Fact>
+    Public Sub CustomersMonthTotalsOnlyHisWaybillsOfThatMonth()
+        Exec("insert into dbo.YDT_Guests(sLtdNo,GuestNo,GuestName) values('0001','T14G','T14客户')")
+        Exec("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,tyUnitNo,shoulitime,Jianshu,YFWay,YFYF,TFYF) values" & _
+             "('0001','T14000011',1,'T14G','2025-03-05',2,'01',100,0),('0001','T14000012',1,'T14G','2025-03-31 18:00',3,'03',0,200)," & _
+             "('0001','T14000013',1,'T14G','2025-04-01',1,'01',50,0),('0001','T14000014',1,'0','2025-03-10',1,'01',70,0)")
+        Dim f As New frmGuestYJYF
+        f.Show()
+        Assert.Equal({"请选择客户!"}, Dialogs.Run(Sub() f.btnSearch.PerformClick()))
+        f.cboGuests.SelectedValue = "T14G"
+        f.dtpMonth.Value = New Date(2025, 3, 15)
+        f.btnSearch.PerformClick()
+        Assert.Equal({"T14000011", "T14000012", "合计共2票"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
+        Assert.Equal({"5", "100.0", "200.0", "300.0"}, {CStr(f.dgView.Rows(2).Cells(6).Value), f.dgView.Rows(2).Cells(8).Value, f.dgView.Rows(2).Cells(9).Value, f.txtSumYF.Text})
+        f.Close()
+    End Sub
+
 End Class
