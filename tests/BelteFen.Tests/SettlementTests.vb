@@ -34,6 +34,7 @@ Public Class SettlementTests
         Exec("delete from dbo.YDT_Group_Lines where LtdNo like 'T14%'")
         Exec("delete from dbo.YDT_LineType where sLtdNo='0001' And TypeID=1414")
         Exec("delete from dbo.YDT_Guests where GuestNo like 'T14%'")
+        Exec("delete from dbo.YDT_LineYFDay where LineName like 'T14%'")
     End Sub
 
     Private Shared Function Exec(ByVal sql As String) As Integer
@@ -145,6 +146,53 @@ Public Class SettlementTests
         Assert.Equal({"T14000011", "T14000012", "合计共2票"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
         Assert.Equal({"5", "100.0", "200.0", "300.0"}, {CStr(f.dgView.Rows(2).Cells(6).Value), f.dgView.Rows(2).Cells(8).Value, f.dgView.Rows(2).Cells(9).Value, f.txtSumYF.Text})
         f.Close()
+    End Sub
+
+    Private Shared Sub AddDayYD()
+        Exec("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,UserNo,shoulitime,DZText,Jianshu,YFWay,YFYF,TFYF,DSYF,DaishouHK) values" & _
+             "('0001','T14000021',1,'T14u1','2001-02-03 09:00','T14线',2,'01',100,0,0,500),('0001','T14000022',1,'T14u1','2001-02-03 17:00','T14线',1,'03',0,200,10,0)," & _
+             "('0001','T14000023',1,'T14u2','2001-02-03 10:00','T14线',4,'01',50,0,0,0),('0001','T14000024',1,'T14u1','2001-02-04 08:00','T14线',1,'01',70,0,0,0)")
+    End Sub
+
+    <Fact>
+    Public Sub DayEndListsEveryTellerWithSubtotalsAndOpensTheCorrection()
+        AddDayYD()
+        Dim f As New frmRQAllSearch
+        f.Show()
+        f.dtpDate.Value = New Date(2001, 2, 3)
+        f.btnSearch.PerformClick()
+        Assert.Equal({"T14u1", "T14u1", "T14u1 小计", "T14u2", "T14u2 小计", "合计"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(0).Value)).ToArray)
+        Assert.Equal({"2票", "3", "100.0", "200.0", "10.0", "500.0"}, {3, 7, 9, 10, 11, 12}.Select(Function(c) CStr(f.dgView.Rows(2).Cells(c).Value)).ToArray)
+        Assert.Equal({"3票", "150.0", "200.0"}, {f.dgView.Rows(5).Cells(3).Value, f.dgView.Rows(5).Cells(9).Value, f.dgView.Rows(5).Cells(10).Value})
+        f.dgView.CurrentCell = f.dgView.Rows(2).Cells(1)
+        Assert.Empty(Dialogs.Run(Sub() f.tsbModify.PerformClick()))
+        f.dgView.CurrentCell = f.dgView.Rows(3).Cells(1)
+        Assert.Equal({"修改运单运费"}, Dialogs.Run(Sub() f.tsbModify.PerformClick(), DialogResult.Cancel))
+        f.Close()
+    End Sub
+
+    <Fact>
+    Public Sub FreightCorrectionIsCheckedAgainstThePaymentWayAndRecorded()
+        AddDayYD()
+        Dim f As New frmYFModify
+        f.m_YDNo = "T14000021"
+        f.m_LNo = 1
+        f.m_DZText = "T14线"
+        f.Show()
+        Assert.Equal({"100", "01"}, {f.txtYFYF.Text, f.cboYFWay.SelectedValue})
+        f.txtYFYF.Text = "120"
+        f.txtNote.Text = "改价"
+        f.cboYFWay.SelectedValue = "031"
+        Assert.Equal({"请输入提付运费!"}, Dialogs.Run(Sub() f.Button1.PerformClick()))
+        f.cboYFWay.SelectedValue = "01"
+        Assert.Equal({"操作成功!"}, Dialogs.Run(Sub() f.Button1.PerformClick()))
+        Assert.Equal(DialogResult.OK, f.DialogResult)
+        f.Close()
+        Assert.Equal(120, CSng(Value("select YFYF from dbo.YDT_YDFTable where YDNo='T14000021'")))
+        Dim rec As DataRow = New DBClass().ExecuteSqlDt("select * from dbo.YDT_YFModifyRecord where YDNo='T14000021'").Rows(0)
+        Assert.Equal({"100", "120", "01", "admin", "改价"}, {CStr(rec("oldYFYF")), CStr(rec("newYFYF")), CStr(rec("newYFWay")), CStr(rec("OPUserNo")), CStr(rec("YFNote"))})
+        ' The day's route total loses the old freight and gains the new one.
+        Assert.Equal(20, CSng(Value("select sumYFYFout from dbo.YDT_LineYFDay where LineName='T14线'")))
     End Sub
 
 End Class
