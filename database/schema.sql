@@ -317,6 +317,7 @@ CREATE TABLE dbo.YDT_DHTable (
     YDNote varchar(500) not null default '',
     FWState smallint not null default 0,
     IsZY smallint not null default 0,
+    IsZYJS smallint not null default 0,
     HKState smallint not null default 0,
     HKIsZD smallint not null default 0,
     HKUPNo varchar(30) not null default '',

@@ -195,4 +195,55 @@ Public Class SettlementTests
         Assert.Equal(20, CSng(Value("select sumYFYFout from dbo.YDT_LineYFDay where LineName='T14线'")))
     End Sub
 
+    Private Shared Function Column(ByVal grid As DataGridView, ByVal col As Integer) As String()
+        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToArray
+    End Function
+
+    <Fact>
+    Public Sub TransshipmentSettlesTheBranchsCodFreightLessItsTransferFeeAllOrNothing()
+        Exec("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdName,LtdShortName) values('0001','T14B','T14B','T14乙')")
+        Exec("insert into dbo.YDT_DHTable(sLtdNo,YDNo,LNo,EndLtdNo,IsZY,DSYF,ZYF) values" & _
+             "('0001','T14000031',1,'T14B',1,300,50),('0001','T14000032',1,'T14B',1,100,120),('0001','T14000033',1,'T14B',0,80,0),('0001','T14000034',1,'T14A',1,60,10)")
+        Dim f As New frmDHZYYF
+        f.Show()
+        Assert.Equal({"请选择转运单位!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        f.cboEndLtd.SelectedValue = "T14B"
+        Assert.Equal({"T14000031", "T14000032"}, Column(f.dgView, 0))
+        Assert.Equal({"250.0", "-20.0"}, Column(f.dgView, 10))
+        Assert.Equal({"2", "400.0", "170.0", "230.0"}, {f.txtPiaoshu.Text, f.txtDSYF.Text, f.txtZYF.Text, f.txtCE.Text})
+        ' Settled meanwhile elsewhere: nothing of this settlement is kept.
+        Exec("update dbo.YDT_DHTable set IsZYJS=1 where YDNo='T14000032'")
+        Assert.Equal({"保存失败!运单T14000032已结算"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        Assert.Equal(0, CInt(Value("select IsZYJS from dbo.YDT_DHTable where YDNo='T14000031'")))
+        f.btnSearch.PerformClick()
+        Assert.Equal({"保存成功!结算差额250.0"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        Assert.Empty(Column(f.dgView, 0))
+        f.Close()
+        Assert.Equal({"1", "0"}, {CStr(Value("select IsZYJS from dbo.YDT_DHTable where YDNo='T14000031'")), CStr(Value("select IsZYJS from dbo.YDT_DHTable where YDNo='T14000034'"))})
+    End Sub
+
+    <Fact>
+    Public Sub ReturnedGoodsCodFreightSettlesTheTickedWaybills()
+        Exec("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,HWState,DSYF,DSFType) values" & _
+             "('0001','T14000041',1,2,30,1),('0001','T14000042',1,2,20,0),('0001','T14000043',1,1,40,0),('0001','T14000044',1,2,0,0)")
+        Dim f As New frmYDFFHYF
+        f.Show()
+        ' Only this test's waybills stay ticked (the database is shared); 42 is unticked by hand.
+        For Each r As DataGridViewRow In f.dgView.Rows
+            If CStr(r.Cells(1).Value) <> "T14000041" Then
+                r.Cells(0).Value = False
+                f.dgView.CurrentCell = r.Cells(0)
+                f.dgView.BeginEdit(False)
+                f.dgView.EndEdit()
+            End If
+        Next
+        Assert.Equal({"T14000041", "T14000042"}, Column(f.dgView, 1).Where(Function(s) s.StartsWith("T14")).ToArray)
+        Assert.Equal({"1", "30.0"}, {f.txtPiaoshu.Text, f.txtDSYF.Text})
+        Assert.Equal({"结算成功!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        Assert.Equal({"T14000042"}, Column(f.dgView, 1).Where(Function(s) s.StartsWith("T14")).ToArray)
+        f.Close()
+        Assert.Equal({"1", "0"}, {CStr(Value("select HKFState from dbo.YDT_YDFTable where YDNo='T14000041'")), CStr(Value("select HKFState from dbo.YDT_YDFTable where YDNo='T14000042'"))})
+        Assert.Equal(Today, CDate(Value("select HKFFDate from dbo.YDT_YDFTable where YDNo='T14000041'")).Date)
+    End Sub
+
 End Class
