@@ -374,8 +374,19 @@ Public Class frmDHYFJS
         frm.Show()
     End Sub
 
-    Private Sub btnReJS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJS.Click
+    Private Sub btngetData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btngetData.Click
+        cboEndLtd_SelectedIndexChanged(sender, e)
+    End Sub
 
+    Private Sub btnReJS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJS.Click
+        ' Commission and amount due again from the boxes, after the user has edited them.
+        Try
+            Dim ZTC As Single = (Single.Parse(txtYFYF.Text) + Single.Parse(txtTFYF.Text) - Single.Parse(txtZYF.Text) - Single.Parse(txtTruckFee.Text)) * m_Bl / 100
+            txtTC.Text = strNumber(ZTC, 1)
+            txtYSJE.Text = strNumber(ZTC - (Single.Parse(txtXSJE.Text) - Single.Parse(txtDFJE.Text)), 1)
+        Catch ex As Exception
+            MsgBox("金额错误!", MsgBoxStyle.Information, "提示")
+        End Try
     End Sub
 
 

@@ -128,6 +128,31 @@ Public Class frmDHYFMonth
 
     End Sub
 
+    Private Sub tsbMonthYF_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbMonthYF.Click
+        If dgView.SelectedRows.Count = 0 Then Exit Sub
+        If MsgBox("确定要结清选中的运费吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") = MsgBoxResult.No Then Exit Sub
+        Try
+            Using conn As New SqlClient.SqlConnection(GetConnString())
+                conn.Open()
+                Using cmd As New SqlClient.SqlCommand("Update dbo.YDT_YFJSTable Set IsJZ=1 Where sLtdNo=@sLtdNo And ZcdNo=@ZcdNo And YDType=1", conn)
+                    cmd.Parameters.AddWithValue("@sLtdNo", If(CurrentLtdNo, ""))
+                    cmd.Parameters.Add("@ZcdNo", SqlDbType.VarChar, 30)
+                    For Each r As DataGridViewRow In dgView.SelectedRows
+                        ' The totals row has no manifest number.
+                        If Convert.ToString(r.Cells(0).Value) <> "" Then
+                            cmd.Parameters("@ZcdNo").Value = r.Cells(0).Value.ToString
+                            cmd.ExecuteNonQuery()
+                        End If
+                    Next
+                End Using
+            End Using
+        Catch ex As Exception
+            MsgBox("结清失败:" & ex.Message, MsgBoxStyle.Information, "提示")
+            Exit Sub
+        End Try
+        getSearch()
+    End Sub
+
     Private Sub tsbClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbClose.Click
         Me.Close()
     End Sub

@@ -341,7 +341,7 @@ Public Class frmYFJS0
             txtTC.Text = strNumber(sumTC, 1)
             txtYSJE.Text = strNumber(sumTC - Single.Parse(txtYFYF.Text), 1)
         Catch ex As Exception
-            MsgBox("中转费错误!", MsgBoxStyle.Information, "提示")
+            MsgBox("金额错误!", MsgBoxStyle.Information, "提示")
         End Try
     End Sub
 
