@@ -163,6 +163,7 @@ Partial Class frmRQAllSearch
         '
         'dtpDate
         '
+        Me.dtpDate.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.dtpDate.Location = New System.Drawing.Point(100, 26)
         Me.dtpDate.Name = "dtpDate"
         Me.dtpDate.Size = New System.Drawing.Size(150, 23)

@@ -132,6 +132,7 @@ Partial Class frmYFMonth
         '
         'dtptime11
         '
+        Me.dtptime11.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.dtptime11.Location = New System.Drawing.Point(118, 50)
         Me.dtptime11.Name = "dtptime11"
         Me.dtptime11.Size = New System.Drawing.Size(170, 23)
@@ -147,6 +148,7 @@ Partial Class frmYFMonth
         '
         'dtptime12
         '
+        Me.dtptime12.Format = System.Windows.Forms.DateTimePickerFormat.Short
         Me.dtptime12.Location = New System.Drawing.Point(387, 50)
         Me.dtptime12.Name = "dtptime12"
         Me.dtptime12.Size = New System.Drawing.Size(232, 23)
