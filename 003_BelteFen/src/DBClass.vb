@@ -47,7 +47,7 @@ Public Class DBClass
         MyBase.New(GetConnString())
     End Sub
 
-    Private Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
+    Public Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
         Dim dt As New DataTable
         Using myCommand As New SqlCommand(mySql, myConnection)
             myCommand.Parameters.AddRange(paras)
@@ -266,6 +266,30 @@ Public Class DBClass
                       New SqlParameter("@sLtdNo", If(uLtdNo, "")), New SqlParameter("@ZcdNo", sPrefix & "______"))
         Return getNextNo(sPrefix, dt.Rows(0)(0), 6)
     End Function
+
+    ''' <summary>
+    ''' Next departure manifest number to the partner, "branch-partner-six digits", e.g.
+    ''' "0001-0002-000001".
+    ''' </summary>
+    Public Function getTopFCNo(ByVal uLtdNo As String, ByVal uEndLtdNo As String) As String
+        Dim dt As DataTable
+        Dim sPrefix As String = uLtdNo & "-" & uEndLtdNo & "-"
+        dt = getTable("Select Max(ZcdNo) From dbo.YDT_FCTable Where sLtdNo=@sLtdNo And ZcdNo Like @ZcdNo", _
+                      New SqlParameter("@sLtdNo", If(uLtdNo, "")), New SqlParameter("@ZcdNo", sPrefix & "______"))
+        Return getNextNo(sPrefix, dt.Rows(0)(0), 6)
+    End Function
+
+    ''' <summary>
+    ''' Arrival manifests of the branch not yet settled, newest first (ZcdNo, SendLtdNo).
+    ''' </summary>
+    Public Sub chDHZcd(ByVal uLtdNo As String, ByVal uCbo As ComboBox)
+        With uCbo
+            .DisplayMember = "ZcdNo"
+            .ValueMember = "ZcdNo"
+            .DataSource = getTable("Select ZcdNo,SendLtdNo From dbo.YDT_DHZDTable Where sLtdNo=@sLtdNo And IsYFJS=0 Order By Qstime Desc,ZcdNo Desc", _
+                                   New SqlParameter("@sLtdNo", If(uLtdNo, "")))
+        End With
+    End Sub
 
     ''' <summary>
     ''' Next bank payout list number: the user number, the date as yyMMdd and three digits, e.g.
