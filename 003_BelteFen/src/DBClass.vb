@@ -47,7 +47,7 @@ Public Class DBClass
         MyBase.New(GetConnString())
     End Sub
 
-    Private Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
+    Friend Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
         Dim dt As New DataTable
         Using myCommand As New SqlCommand(mySql, myConnection)
             myCommand.Parameters.AddRange(paras)

@@ -25,16 +25,16 @@ Partial Public Class frmTuoyun0
     Friend WithEvents txtBQSL As System.Windows.Forms.TextBox
     Friend WithEvents Telephone As System.Windows.Forms.DataGridViewTextBoxColumn
 
-    Private Sub cboDaozhan_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDaozhan_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDaozhan.Enter
         cboDaozhan.BackColor = Color.LightBlue
     End Sub
 
-    Private Sub cboDaozhan_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDaozhan_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDaozhan.Leave
         cboDaozhan.BackColor = Color.White
     End Sub
 
 #Region "win control"
-    Private Sub cboDaozhan_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboDaozhan_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboDaozhan.SelectedIndexChanged
         ' SelectedIndexChanged also fires with -1 while the list is being rebound or cleared.
         If cboDaozhan.SelectedIndex = -1 Then Return
         Dim mDaozhan, mEndLtdNo As String
@@ -61,7 +61,7 @@ Partial Public Class frmTuoyun0
         End Try
     End Sub
 
-    Private Sub cbotyUnit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cbotyUnit_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cbotyUnit.SelectedIndexChanged
         If cbotyUnit.SelectedIndex = -1 Then
             txttyUnitTel.Text = ""
             chkZZ.Checked = False
@@ -128,11 +128,11 @@ Partial Public Class frmTuoyun0
 
     End Sub
 
-    Private Sub txttyUnitTel_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txttyUnitTel_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttyUnitTel.Enter
         txttyUnitTel.BackColor = Color.LightBlue
     End Sub
 
-    Private Sub txttyUnitTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txttyUnitTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttyUnitTel.Leave
         ' The reverse lookup by phone runs only while no shipper is typed, so a typed name always
         ' wins. When several guests share a phone, the first matching row is used.
         If txttyUnitTel.Text.Trim.Length > 0 AndAlso cbotyUnit.Text.Trim.Length = 0 Then
@@ -154,12 +154,12 @@ Partial Public Class frmTuoyun0
 
 #End Region
 
-    Private Sub txtAttachID_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAttachID_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAttachID.Enter
         txtAttachID.BackColor = Color.LightBlue
 
     End Sub
 
-    Private Sub txtAttachID_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAttachID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAttachID.Leave
         Dim mAttachid As String = ""
         mAttachid = CleanInput(txtAttachID.Text.Trim)
         ' An empty attachment number keeps focus in the box. The blue background stays until a
@@ -416,19 +416,19 @@ Partial Public Class frmTuoyun0
 
     End Sub
 #End Region
-    Private Sub cboEndLtd_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboEndLtd_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.Enter
         cboEndLtd.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboEndLtd_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboEndLtd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.Leave
         cboEndLtd.BackColor = Color.White
     End Sub
 
-    Private Sub cbotyUnit_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbotyUnit_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbotyUnit.Enter
         cbotyUnit.BackColor = Color.LightBlue
 
     End Sub
 
-    Private Sub cbotyUnit_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbotyUnit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbotyUnit.Leave
         cbotyUnit.BackColor = Color.White
     End Sub
 
@@ -606,11 +606,11 @@ Partial Public Class frmTuoyun0
         End Try
     End Sub
 
-    Private Sub tsmdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmdelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmdelete.Click
         DeleteYD()
     End Sub
 
-    Private Sub tsmupdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmupdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmupdate.Click
         If dgView.Rows.Count = 0 Then Return
         Dim mRow As Int32 = -1
         mRow = dgView.CurrentCell.RowIndex
@@ -625,11 +625,12 @@ Partial Public Class frmTuoyun0
         fm.StartPosition = FormStartPosition.CenterParent
         fm.ShowDialog()
         If fm.DialogResult = Windows.Forms.DialogResult.OK Then
+            getDataBind()
         End If
 
     End Sub
 
-    Private Sub tsmGoodsName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmGoodsName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmGoodsName.Click
         Dim fm As New frmGoodsName
         fm.StartPosition = FormStartPosition.CenterParent
         fm.ShowDialog()
@@ -639,16 +640,16 @@ Partial Public Class frmTuoyun0
     End Sub
 
 #Region "cboGoodsName"
-    Private Sub cboGoodsName_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboGoodsName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboGoodsName.Enter
         cboGoodsName.BackColor = Color.LightBlue
     End Sub
 
-    Private Sub cboGoodsName_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboGoodsName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboGoodsName.Leave
         cboGoodsName.BackColor = Color.White
     End Sub
 
 #End Region
-    Private Sub cboGoodsName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub cboGoodsName_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cboGoodsName.SelectedIndexChanged
         If cboGoodsName.SelectedIndex = -1 Then Return
         If cboGoodsName.SelectedIndex = 0 Then Return
         ' m_GNote holds the goods note appended last time. It is removed before the new one is
@@ -668,7 +669,7 @@ Partial Public Class frmTuoyun0
         End Try
     End Sub
 
-    Private Sub tsmPrintXP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsmPrintXP_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsmPrintXP.Click
         If dgView.Rows.Count = 0 Then Return
         Dim mRow As Int32 = -1
         mRow = dgView.CurrentCell.RowIndex
@@ -683,14 +684,14 @@ Partial Public Class frmTuoyun0
     ''' Enter acts as Tab. Moving focus this way raises each field's Leave check, and a failing
     ''' check pulls focus back.
     ''' </summary>
-    Private Sub txtAttachID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtCardNo.KeyDown, txtNote.KeyDown, chkZZ.KeyDown, txtHDContent.KeyDown, chkHD.KeyDown, txtBJF.KeyDown, txtBJE.KeyDown, chkBJ.KeyDown, cboZSFWay.KeyDown, txtZSF.KeyDown, chkZS.KeyDown, txtDSK.KeyDown, txtDSF.KeyDown, txtTFYF.KeyDown, cboYFWay.KeyDown, txtYFYF.KeyDown, txtJianshu.KeyDown, txtshTel.KeyDown
+    Private Sub txtAttachID_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles txtAttachID.KeyDown, txtCardNo.KeyDown, txtNote.KeyDown, chkZZ.KeyDown, txtHDContent.KeyDown, chkHD.KeyDown, txtBJF.KeyDown, txtBJE.KeyDown, chkBJ.KeyDown, cboZSFWay.KeyDown, txtZSF.KeyDown, chkZS.KeyDown, txtDSK.KeyDown, txtDSF.KeyDown, txtTFYF.KeyDown, cboYFWay.KeyDown, txtYFYF.KeyDown, txtJianshu.KeyDown, txtshTel.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{tab}")
         End If
 
     End Sub
 
-    Private Sub cboDaozhan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboPackage.KeyDown, cboshUnit.KeyDown
+    Private Sub cboDaozhan_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles cboDaozhan.KeyDown, cboPackage.KeyDown, cboshUnit.KeyDown
         If e.KeyCode = Keys.Enter Then
             SendKeys.Send("{tab}")
         End If

@@ -1,5 +1,18 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class frmTuoyun0
     Inherits System.Windows.Forms.Form
+
+    'Form 重写 Dispose，以清理组件列表。
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows 窗体设计器所必需的
+    Private components As System.ComponentModel.IContainer
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -1048,4 +1061,47 @@ Partial Class frmTuoyun0
 
     End Sub
 
+    Friend WithEvents tsmGoodsName As System.Windows.Forms.ToolStripButton
+    Friend WithEvents chkPrintBQ As System.Windows.Forms.CheckBox
+    Friend WithEvents chkPrintXP As System.Windows.Forms.CheckBox
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents GNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GName As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents GNameAll As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Fax As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents Address As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DCardNo As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DYFYF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DTFYF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKQCJE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DJianshu As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKYFJE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKSFJE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSKYE As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSYF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DDSHK As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DZSF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DBJF As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents DYDNote As System.Windows.Forms.DataGridViewTextBoxColumn
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents tsmdelete As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmupdate As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsmPrintXP As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboDSFWay As System.Windows.Forms.ComboBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents txtDay As System.Windows.Forms.TextBox
+    Friend WithEvents txtMonth As System.Windows.Forms.TextBox
+    Friend WithEvents txtYear As System.Windows.Forms.TextBox
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label3 As System.Windows.Forms.Label
 End Class
