@@ -34,13 +34,13 @@ Public Class frmYDFModify0
             Return
         End If
         If Not frmTuoyun0.ValBox(txtJianshu, "件数", AddressOf ValTboxInt) Then Return
-        Dim mSql As String = "Update dbo.YDT_YDFTable Set "
+        Dim mSets As New List(Of String)
         For Each mCol As String In m_Cols
-            mSql &= mCol & "=@" & mCol & If(mCol = "YDNote", "", ",")
+            mSets.Add(mCol & "=@" & mCol)
         Next
         Try
             Using mConn As New SqlConnection(GetConnString())
-                Using mComm As New SqlCommand(mSql & " Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo", mConn)
+                Using mComm As New SqlCommand("Update dbo.YDT_YDFTable Set " & String.Join(",", mSets) & " Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo", mConn)
                     mComm.Parameters.AddRange(getKeys())
                     For Each mCol As String In m_Cols
                         If mCol = "Jianshu" Then

@@ -57,6 +57,11 @@ Public Class WaybillTests
             Assert.Equal("W9000002", f.lblYDNo.Text)
             Assert.Equal("", f.cboshUnit.Text)
         End Using
+        Using n As New frmNewYD
+            n.Show()
+            Assert.Equal("W9000002", n.lblYDNo.Text)
+            Assert.StartsWith("W9000001", n.lblLastYD.Text)
+        End Using
     End Sub
 
     <Fact>
