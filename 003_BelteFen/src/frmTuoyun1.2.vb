@@ -42,14 +42,14 @@ Partial Public Class frmTuoyun1
     Friend WithEvents txtZSF As System.Windows.Forms.TextBox
     Friend WithEvents chkZS As System.Windows.Forms.CheckBox
 
-    Private Sub cboDaozhan_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDaozhan_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDaozhan.Enter
         cboDaozhan.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboDaozhan_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDaozhan_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDaozhan.Leave
         cboDaozhan.BackColor = Color.White
     End Sub
 
-    Private Sub cboDaozhan_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDaozhan_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDaozhan.SelectedIndexChanged
         If cboDaozhan.SelectedIndex = -1 Then Exit Sub
         Dim lineNo As String = ""
         Dim endLtdNo As String = "0"
@@ -73,14 +73,14 @@ Partial Public Class frmTuoyun1
         End Try
     End Sub
 
-    Private Sub cbotyUnit_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbotyUnit_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbotyUnit.Enter
         cbotyUnit.BackColor = Color.LightBlue
     End Sub
-    Private Sub cbotyUnit_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbotyUnit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbotyUnit.Leave
         cbotyUnit.BackColor = Color.White
     End Sub
 
-    Private Sub cbotyUnit_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cbotyUnit_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cbotyUnit.SelectedIndexChanged
         ' With nothing selected, clear the phone and card and restore default payment choices.
         If cbotyUnit.SelectedIndex = -1 Then
             txttyUnitTel.Text = ""
@@ -134,10 +134,10 @@ Partial Public Class frmTuoyun1
         End Try
     End Sub
 
-    Private Sub txttyUnitTel_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txttyUnitTel_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttyUnitTel.Enter
         txttyUnitTel.BackColor = Color.LightBlue
     End Sub
-    Private Sub txttyUnitTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txttyUnitTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttyUnitTel.Leave
         If txttyUnitTel.Text.Trim.Length > 0 Then
             Dim dv As DataView = New DataView(m_dtGuests)
             ' The match is exact against the telephone column only, so the mobile number is not
@@ -154,7 +154,7 @@ Partial Public Class frmTuoyun1
         txttyUnitTel.BackColor = Color.White
     End Sub
 
-    Private Sub cboYFWay0_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboYFWay0_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYFWay0.Leave
         ' Index 0 counts as no choice, the same as -1. Focus is forced back, and Exit Sub keeps
         ' the highlight.
         If cboYFWay0.SelectedIndex < 1 Then
@@ -163,7 +163,7 @@ Partial Public Class frmTuoyun1
         End If
     End Sub
 
-    Private Sub cboYFWay0_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboYFWay0_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYFWay0.SelectedIndexChanged
         If cboYFWay0.SelectedIndex = -1 Then Exit Sub
         ' Every change of payer resets all three amounts to "0.0" and the method to index 0, so
         ' amounts typed earlier are lost.
@@ -192,10 +192,10 @@ Partial Public Class frmTuoyun1
         End Select
     End Sub
 
-    Private Sub txtAttachID_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAttachID_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAttachID.Enter
         txtAttachID.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtAttachID_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtAttachID_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtAttachID.Leave
         Dim str As String = ""
         ' The emptiness check runs on the cleaned value, and that cleaned value replaces what was
         ' typed.
@@ -215,7 +215,7 @@ Partial Public Class frmTuoyun1
         txtAttachID.BackColor = Color.White
     End Sub
 
-    Private Sub chkZZ_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkZZ_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkZZ.CheckedChanged
         If chkZZ.Checked Then
             If cbotyUnit.SelectedIndex > 0 Then
                 Dim keyNo As String = cbotyUnit.SelectedValue.ToString.Trim
@@ -232,7 +232,7 @@ Partial Public Class frmTuoyun1
         End If
     End Sub
 
-    Private Sub chkZS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkZS_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkZS.CheckedChanged
         If chkZS.Checked Then
             ' Ticking also resets the amount to "0.0", so re-ticking never restores an earlier
             ' value.
@@ -244,7 +244,7 @@ Partial Public Class frmTuoyun1
         End If
     End Sub
 
-    Private Sub chkBJ_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkBJ_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkBJ.CheckedChanged
         ' Both amounts restart at "0.0" whether the box is ticked or unticked. Only editability
         ' and tab order differ.
         If chkBJ.Checked Then
@@ -258,7 +258,7 @@ Partial Public Class frmTuoyun1
         End If
     End Sub
 
-    Private Sub chkHD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub chkHD_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkHD.CheckedChanged
         If chkHD.Checked Then
             ' The content is cleared on both ticking and unticking.
             txtHDContent.Text = "" : txtHDContent.ReadOnly = False
@@ -269,7 +269,7 @@ Partial Public Class frmTuoyun1
         End If
     End Sub
 
-    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub btnCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnCancel.Click
         ' Confirmation is required before the whole form is reset.
         If MsgBox("确实要插销吗?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "提示") = MsgBoxResult.Yes Then
             ResetControl()
@@ -279,31 +279,31 @@ Partial Public Class frmTuoyun1
     ''' <summary>
     ''' Enter toggles the box, so keyboard entry can set it without Space.
     ''' </summary>
-    Private Sub chkZS_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub chkZS_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkZS.KeyDown
         If e.KeyCode = Keys.Enter Then
             chkZS.Checked = Not chkZS.Checked
         End If
     End Sub
-    Private Sub chkBJ_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub chkBJ_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkBJ.KeyDown
         If e.KeyCode = Keys.Enter Then
             chkBJ.Checked = Not chkBJ.Checked
         End If
     End Sub
-    Private Sub chkHD_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub chkHD_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkHD.KeyDown
         If e.KeyCode = Keys.Enter Then
             chkHD.Checked = Not chkHD.Checked
         End If
     End Sub
-    Private Sub chkZZ_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
+    Private Sub chkZZ_KeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles chkZZ.KeyDown
         If e.KeyCode = Keys.Enter Then
             chkZZ.Checked = Not chkZZ.Checked
         End If
     End Sub
 
-    Private Sub cboYFWay_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboYFWay_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYFWay.Enter
         cboYFWay.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboYFWay_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboYFWay_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYFWay.Leave
         ' Index 0 counts as no choice, and the white background is only restored once a real
         ' method is picked.
         If cboYFWay.SelectedIndex < 1 Then
@@ -314,10 +314,10 @@ Partial Public Class frmTuoyun1
         End If
     End Sub
 
-    Private Sub txtYFYF_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtYFYF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtYFYF.Enter
         txtYFYF.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtYFYF_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtYFYF_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtYFYF.Leave
         ' Validation runs only while the box is editable, so a locked box is never checked. On
         ' failure, focus returns and the blue highlight stays.
         If Not txtYFYF.ReadOnly Then
@@ -331,10 +331,10 @@ Partial Public Class frmTuoyun1
         txtYFYF.BackColor = Color.White
     End Sub
 
-    Private Sub txtTFYF_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTFYF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTFYF.Enter
         txtTFYF.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtTFYF_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtTFYF_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtTFYF.Leave
         If Not txtTFYF.ReadOnly Then
             Try
                 NetModule.ValTboxSng(txtTFYF, False)
@@ -346,10 +346,10 @@ Partial Public Class frmTuoyun1
         txtTFYF.BackColor = Color.White
     End Sub
 
-    Private Sub txtDSK_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDSK_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDSK.Enter
         txtDSK.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtDSK_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDSK_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDSK.Leave
         ' Only runs while editable. A failed check returns focus and keeps the highlight.
         If Not txtDSK.ReadOnly Then
             Try
@@ -362,10 +362,10 @@ Partial Public Class frmTuoyun1
         txtDSK.BackColor = Color.White
     End Sub
 
-    Private Sub txtDSF_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDSF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDSF.Enter
         txtDSF.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtDSF_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtDSF_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDSF.Leave
         If Not txtDSF.ReadOnly Then
             Try
                 NetModule.ValTboxSng(txtDSF)
@@ -377,116 +377,118 @@ Partial Public Class frmTuoyun1
         txtDSF.BackColor = Color.White
     End Sub
 
-    Private Sub tsbGuests_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbGuests_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbGuests.Click
         Dim f As New frmGuestView
         f.mGDT = m_dtGuests
         f.StartPosition = FormStartPosition.CenterParent
         f.ShowDialog()
     End Sub
 
-    Private Sub tsbNewYD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-
+    Private Sub tsbNewYD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbNewYD.Click
+        Dim f As New frmNewYD
+        f.StartPosition = FormStartPosition.CenterParent
+        f.ShowDialog()
     End Sub
 
-    Private Sub cboEndLtd_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboEndLtd_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.Enter
         cboEndLtd.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboEndLtd_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboEndLtd_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.Leave
         cboEndLtd.BackColor = Color.White
     End Sub
 
-    Private Sub cboshUnit_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboshUnit_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboshUnit.Enter
         cboshUnit.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboshUnit_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboshUnit_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboshUnit.Leave
         cboshUnit.BackColor = Color.White
     End Sub
 
-    Private Sub txtshTel_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtshTel_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtshTel.Enter
         txtshTel.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtshTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtshTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtshTel.Leave
         txtshTel.BackColor = Color.White
     End Sub
 
-    Private Sub txtGoodsName_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtGoodsName_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGoodsName.Enter
         txtGoodsName.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtGoodsName_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtGoodsName_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtGoodsName.Leave
         txtGoodsName.BackColor = Color.White
     End Sub
 
-    Private Sub txtJianshu_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtJianshu_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJianshu.Enter
         txtJianshu.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtJianshu_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtJianshu_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtJianshu.Leave
         txtJianshu.BackColor = Color.White
     End Sub
 
-    Private Sub cboPackage_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboPackage_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPackage.Enter
         cboPackage.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboPackage_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboPackage_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPackage.Leave
         cboPackage.BackColor = Color.White
     End Sub
 
-    Private Sub cboPackageState_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboPackageState_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPackageState.Enter
         cboPackageState.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboPackageState_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboPackageState_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboPackageState.Leave
         cboPackageState.BackColor = Color.White
     End Sub
 
-    Private Sub cboYFDaozhan_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboYFDaozhan_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYFDaozhan.Enter
         cboYFDaozhan.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboYFDaozhan_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboYFDaozhan_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboYFDaozhan.Leave
         cboYFDaozhan.BackColor = Color.White
     End Sub
 
-    Private Sub cboDSFType_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDSFType_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDSFType.Enter
         cboDSFType.BackColor = Color.LightBlue
     End Sub
-    Private Sub cboDSFType_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub cboDSFType_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboDSFType.Leave
         cboDSFType.BackColor = Color.White
     End Sub
 
-    Private Sub txtZSF_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtZSF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtZSF.Enter
         txtZSF.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtZSF_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtZSF_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtZSF.Leave
         txtZSF.BackColor = Color.White
     End Sub
 
-    Private Sub txtBJE_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBJE_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBJE.Enter
         txtBJE.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtBJE_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBJE_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBJE.Leave
         txtBJE.BackColor = Color.White
     End Sub
 
-    Private Sub txtBJF_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBJF_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBJF.Enter
         txtBJF.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtBJF_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtBJF_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtBJF.Leave
         txtBJF.BackColor = Color.White
     End Sub
 
-    Private Sub txtHDContent_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtHDContent_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHDContent.Enter
         txtHDContent.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtHDContent_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtHDContent_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtHDContent.Leave
         txtHDContent.BackColor = Color.White
     End Sub
 
-    Private Sub txtNote_Enter(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtNote_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNote.Enter
         txtNote.BackColor = Color.LightBlue
     End Sub
-    Private Sub txtNote_Leave(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub txtNote_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtNote.Leave
         txtNote.BackColor = Color.White
     End Sub
 
-    Private Sub tsbRiqing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbRiqing_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRiqing.Click
         Dim i As Integer
         Dim tmpForm As Form
         For i = 0 To NetModule.fMain.MdiChildren.Length - 1
@@ -505,7 +507,7 @@ Partial Public Class frmTuoyun1
         frm.Show()
     End Sub
 
-    Private Sub tsbRefreshData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub tsbRefreshData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbRefreshData.Click
         Dim dbc As New DBClass
         Try
             lblYDNo.Text = dbc.getTopYDNo(NetModule.CurrentLtdNo, NetModule.CurrentUserNo)

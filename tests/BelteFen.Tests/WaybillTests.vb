@@ -146,4 +146,29 @@ Public Class WaybillTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub SecondScreenRefusesAMissingDestinationAndSavesAndListsTheWaybill()
+        Using f As New frmTuoyun1
+            f.Show()
+            f.cbotyUnit.Text = "张三"
+            f.cboshUnit.Text = "李四"
+            f.txtGoodsName.Text = "电器"
+            f.txtAttachID.Text &= "4"
+            f.txtJianshu.Text = "4"
+            f.cboYFWay0.SelectedIndex = 3
+            f.txtYFYF.Text = "60"
+            f.txtTFYF.Text = "20"
+            Assert.Equal({"请选择到站!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+            Assert.Equal(0, f.dgView.Rows.Count)
+
+            f.cboDaozhan.SelectedValue = "330100"
+            Assert.Empty(Dialogs.Run(Sub() f.btnSave.PerformClick()))
+            Dim cells = f.dgView.Rows(0).Cells.Cast(Of DataGridViewCell).Select(Function(c) c.Value.ToString).ToArray
+            Assert.Equal({"W9000001", "0", "杭州", "张三", "李四", "电器", "4", "60", "现付", "20"}, {cells(0), cells(1), cells(4), cells(5), cells(7), cells(9), cells(10), cells(11), cells(12), cells(13)})
+            Dim r As DataRow = Rows("").Rows(0)
+            Assert.Equal({"2", "01", "完好", "杭州", "w9op"}, {r("YFWay0").ToString, r("YFWay"), r("PackageState"), r("YFDaozhan"), r("UserNo")})
+            Assert.Equal("W9000002", f.lblYDNo.Text)
+        End Using
+    End Sub
+
 End Class
