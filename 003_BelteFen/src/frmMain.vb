@@ -24,6 +24,8 @@ Public Class frmMain
         AddForm(Of frmGoodsName)(tsmBasic, "常用货物名称设置")
         AddForm(Of frmDHBl)(tsmBasic, "到货分成比设置")
         AddForm(Of frmGoodsNameLocal)(tsmBasic, "常用货物名称")
+        AddForm(Of frmTuoyun0)(tsmBusiness, "托运业务受理")
+        AddForm(Of frmTuoyun1)(tsmBusiness, "托运业务受理(二)")
         AddForm(Of frmLineYFTJ)(tsmBusiness, "按线路统计运费")
         ShowPanel(New ucDefault)
     End Sub
@@ -56,8 +58,8 @@ Public Class frmMain
     Public Sub ShowChild(Of T As {Form, New})(ByVal caption As String)
         For Each f As Form In Me.MdiChildren
             If f.Text = caption Then
-                f.Focus()
                 f.Show()
+                f.Activate()
                 Exit Sub
             End If
         Next
