@@ -325,6 +325,13 @@ Partial Public Class frmTuoyunLocal
         End Try
     End Sub
 
+    Private Sub tsbGuests_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbGuests.Click
+        Dim Fm As New frmGuestView
+        Fm.mGDT = m_dtGuests
+        Fm.StartPosition = FormStartPosition.CenterParent
+        Fm.ShowDialog()
+    End Sub
+
     Private Sub tsbRefreshData_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles tsbRefreshData.Click
         RefreshData()
         ResetControl()
