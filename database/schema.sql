@@ -282,6 +282,7 @@ CREATE TABLE dbo.YDT_DHZDTable (
 );
 
 -- Arrived waybills of a branch (InNo = arrival manifest); DHDetail's tyTel/shTel are tyUnitTel/shUnitTel.
+-- HWState 0 in stock, 1 picked up (THDate), 2 returned.
 CREATE TABLE dbo.YDT_DHTable (
     sLtdNo varchar(20) not null,
     YDNo varchar(30) not null,
@@ -328,6 +329,7 @@ CREATE TABLE dbo.YDT_DHTable (
     ZYF real not null default 0,
     HWState smallint not null default 0,
     YdState smallint not null default 0,
+    THDate timestamp,
     AddedDate timestamp not null default now()
 );
 

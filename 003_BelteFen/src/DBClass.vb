@@ -47,7 +47,7 @@ Public Class DBClass
         MyBase.New(GetConnString())
     End Sub
 
-    Private Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
+    Public Function getTable(ByVal mySql As String, ByVal ParamArray paras() As SqlParameter) As DataTable
         Dim dt As New DataTable
         Using myCommand As New SqlCommand(mySql, myConnection)
             myCommand.Parameters.AddRange(paras)
@@ -276,6 +276,18 @@ Public Class DBClass
         Dim sPrefix As String = uUserNo & Format(Today, "yyMMdd")
         dt = getTable("Select Max(ZcdNo) From dbo.YDT_HKFFZDTable Where sLtdNo=@sLtdNo And ZcdNo Like @ZcdNo", _
                       New SqlParameter("@sLtdNo", If(uLtdNo, "")), New SqlParameter("@ZcdNo", sPrefix & "___"))
+        Return getNextNo(sPrefix, dt.Rows(0)(0), 3)
+    End Function
+
+    ''' <summary>
+    ''' Next transfer collection number: the branch number, the date as yyMMdd and three digits, e.g.
+    ''' "0001250301001".
+    ''' </summary>
+    Public Function getTopZYHKNo(ByVal uLtdNo As String) As String
+        Dim dt As DataTable
+        Dim sPrefix As String = If(uLtdNo, "") & Format(Today, "yyMMdd")
+        dt = getTable("Select Max(HKNo) From dbo.YDT_ZYHKHTable Where sLtdNo=@sLtdNo And HKNo Like @HKNo", _
+                      New SqlParameter("@sLtdNo", If(uLtdNo, "")), New SqlParameter("@HKNo", sPrefix & "___"))
         Return getNextNo(sPrefix, dt.Rows(0)(0), 3)
     End Function
 

@@ -31,6 +31,7 @@ Public Class frmDHZYSKManage
         frm.StartPosition = FormStartPosition.CenterParent
         frm.ShowDialog()
         If frm.DialogResult = Windows.Forms.DialogResult.OK Then
+            getSearch()
         End If
     End Sub
 
@@ -38,7 +39,7 @@ Public Class frmDHZYSKManage
         Me.Close()
     End Sub
 
-    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click
+    Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click, tsbRefreshData.Click
         getSearch()
     End Sub
 End Class
