@@ -318,4 +318,16 @@ Public Class DBClass
         Return getNextNo(sPrefix, dt.Rows(0)(0), 3)
     End Function
 
+    ''' <summary>
+    ''' Next transfer collection number: the branch number, the date as yyMMdd and three digits, e.g.
+    ''' "0001250301001".
+    ''' </summary>
+    Public Function getTopZYHKNo(ByVal uLtdNo As String) As String
+        Dim dt As DataTable
+        Dim sPrefix As String = If(uLtdNo, "") & Format(Today, "yyMMdd")
+        dt = getTable("Select Max(HKNo) From dbo.YDT_ZYHKHTable Where sLtdNo=@sLtdNo And HKNo Like @HKNo", _
+                      New SqlParameter("@sLtdNo", If(uLtdNo, "")), New SqlParameter("@HKNo", sPrefix & "___"))
+        Return getNextNo(sPrefix, dt.Rows(0)(0), 3)
+    End Function
+
 End Class

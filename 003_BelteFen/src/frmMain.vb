@@ -15,6 +15,7 @@ Public Class frmMain
         Me.Text = Me.Text & " - " & CurrentLtdName & " " & CurrentUserName
         AddPanel(Of ucDefault)("首页")
         AddPanel(Of ucBDSH)("收货")
+        AddPanel(Of ucDHManage)("到货")
         AddPanel(Of ucCWManage)("财务")
         AddPanel(Of ucQT)("其他")
         AddForm(Of frmLines)(tsmBasic, "线路管理")
