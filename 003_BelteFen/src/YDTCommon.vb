@@ -107,4 +107,22 @@ Public Module YDTCommon
         End Select
     End Function
 
+    ''' <summary>
+    ''' A grid's rows as text, with its headers as column names, for Report.EmportData.RunPrint.
+    ''' </summary>
+    Public Function GridToTable(ByVal dgView As DataGridView) As DataTable
+        Dim dtTemp As New DataTable
+        For Each col As DataGridViewColumn In dgView.Columns
+            dtTemp.Columns.Add(col.HeaderText, GetType(String))
+        Next
+        For Each row As DataGridViewRow In dgView.Rows
+            Dim drNew As DataRow = dtTemp.NewRow
+            For Each cell As DataGridViewCell In row.Cells
+                drNew(cell.ColumnIndex) = "" & cell.Value
+            Next
+            dtTemp.Rows.Add(drNew)
+        Next
+        Return dtTemp
+    End Function
+
 End Module

@@ -150,21 +150,10 @@ Public Class frmDHYFMonth
     End Sub
 
     Private Sub btnPrint1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPrint1.Click
-        Dim dtTemp As New DataTable
-        For Each col As DataGridViewColumn In dgView.Columns
-            dtTemp.Columns.Add(col.HeaderText, GetType(String))
-        Next
-        For Each row As DataGridViewRow In dgView.Rows
-            Dim drNew As DataRow = dtTemp.NewRow
-            For Each cell As DataGridViewCell In row.Cells
-                drNew(cell.ColumnIndex) = "" & cell.Value
-            Next
-            dtTemp.Rows.Add(drNew)
-        Next
         Dim frm As New Report.EmportData
         frm.ETitle = CurrentLtdName + "到达货运费月结"
         frm.EHeader = "日期：" + DateTime.Now.ToString
-        frm.EDataTable = dtTemp
+        frm.EDataTable = GridToTable(dgView)
         frm.RunPrint()
     End Sub
 End Class

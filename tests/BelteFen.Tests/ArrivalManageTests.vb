@@ -238,4 +238,32 @@ Public Class ArrivalManageTests
         Assert.Equal({1, 1, 1}, dt.Rows.Cast(Of DataRow).Select(Function(r) CInt(r("HKState"))))
     End Sub
 
+    <Fact>
+    Public Sub ACollectionIsViewedPrintedAndCancelled()
+        Dim hkNo As String = m_Ltd & "HK"
+        AddDH(m_Ltd & "01", "x", ",IsZY,EndLtdNo,HKState,HKUPNo,DaishouHK", ",1,'" & m_Partner & "',1,'" & hkNo & "',100")
+        m_Db.ExecuteSql("Insert Into dbo.YDT_ZYHKHTable(sLtdNo,HKNo,sumPiaoshu,HKJE) values('" & m_Ltd & "','" & hkNo & "',1,100)")
+        Using f As New frmDHZYSKManage
+            f.Show()
+            f.btnSearch.PerformClick()
+            Assert.Equal({hkNo}, Col(f.dgView, 0))
+            Dim detail As Integer = 0
+            Run(Sub() f.tsbZcdView.PerformClick(), Sub(d)
+                                                      detail = CType(d.Controls(0), DataGridView).Rows.Count
+                                                      d.Close()
+                                                  End Sub)
+            Assert.Equal(1, detail)
+            Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
+            Directory.CreateDirectory(folder)
+            Dim before As String() = Directory.GetFiles(folder)
+            f.tsbPrintZcd.PerformClick()
+            Dim printed As String = Directory.GetFiles(folder).Except(before).Single()
+            Assert.Contains(m_Ltd & "01", File.ReadAllText(printed))
+            File.Delete(printed)
+            Assert.Equal({"确实要注销回款单" & hkNo & "吗?"}, Run(Sub() f.tsbDelZcd.PerformClick()))
+            Assert.Empty(Col(f.dgView, 0))
+        End Using
+        Assert.Equal("0/", m_Db.ExecuteSqlDt("Select HKState,HKUPNo From dbo.YDT_DHTable Where sLtdNo='" & m_Ltd & "'").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "/" & r(1).ToString).Single())
+    End Sub
+
 End Class
