@@ -71,7 +71,7 @@ Public Class frmHKFFBank
     ''' Connection, command and adapter are disposed even when Fill throws; an empty result gives an
     ''' empty table, not Nothing.
     ''' </summary>
-    Friend Shared Function QueryTable(ByVal cmdText As String, ByVal ParamArray args() As SqlClient.SqlParameter) As DataTable
+    Private Function QueryTable(ByVal cmdText As String, ByVal ParamArray args() As SqlClient.SqlParameter) As DataTable
         Dim dt As New DataTable
         Using sqlconn As New SqlClient.SqlConnection(GetConnString())
             Using sqlcmd As New SqlClient.SqlCommand(cmdText, sqlconn)
@@ -163,7 +163,7 @@ Public Class frmHKFFBank
         txtYFJE.Text = hjNumber(sumYJE, 1)
         lblYFJE.Text = hjNumber(sumYJE, 1)
     End Sub
-    Friend Shared Function getLineFee(ByVal uLineCode As String, ByVal uJE As Single) As Single
+    Private Shared Function getLineFee(ByVal uLineCode As String, ByVal uJE As Single) As Single
         Dim dr As SqlClient.SqlDataReader
         Dim tFee As Single = 0.0
 
@@ -195,6 +195,37 @@ Public Class frmHKFFBank
 
         End Try
     End Function
+    ''' <summary>
+    ''' A waybill's payout amounts (frmHKFFBank and frmHKFFMen): goods money, collected freight,
+    ''' deducted freight, fee and the payable.
+    ''' </summary>
+    Friend Shared Sub PayoutAmounts(ByVal r As DataRow, ByRef DSHK As Single, ByRef DSYF As Single, ByRef KFYF As Single, ByRef dsFee As Single, ByRef YFJE As Single)
+        DSHK = Single.Parse(CStr(r.Item("DaishouHK")))
+        ' Only rows with DSFType 0 add collected freight to the payout; any other type
+        ' counts as 0.
+        If Short.Parse(CStr(r.Item("DSFType"))) = 0 Then
+            DSYF = Single.Parse(CStr(r.Item("DSYF")))
+        Else
+            DSYF = 0.0
+        End If
+
+        ' Freight is deducted from the payout only when YFWay is "02".
+        If r.Item("YFWay") = "02" Then
+            KFYF = Single.Parse(CStr(r.Item("YFYF")))
+        Else
+            KFYF = 0.0
+        End If
+
+        ' The fee is worked out on the gross of collected goods money and collected
+        ' freight, before the deducted freight comes off. Example: DSHK 500, DSYF 20,
+        ' KFYF 10, flat fee 5 gives 520 - 10 - 5 = 505.
+        YFJE = DSYF + DSHK
+        dsFee = getLineFee(CStr(r.Item("DZCode")), YFJE)
+        ' The fee goes through hjNumber and is parsed back before it is subtracted, so
+        ' the payable is built from the same fee value the grid shows.
+        dsFee = Single.Parse(hjNumber(dsFee, 0))
+        YFJE = YFJE - KFYF - dsFee
+    End Sub
     Private Sub tsbClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbClose.Click
         Me.Close()
     End Sub
@@ -246,31 +277,7 @@ Public Class frmHKFFBank
                     msgfrm.MSGT = "正在加载数据[" + i.ToString + "],请稍后..."
                     msgfrm.Refresh()
 
-                    DSHK = Single.Parse(CStr(dt.Rows(i).Item("DaishouHK")))
-                    ' Only rows with DSFType 0 add collected freight to the payout; any other type
-                    ' counts as 0.
-                    If Short.Parse(CStr(dt.Rows(i).Item("DSFType"))) = 0 Then
-                        DSYF = Single.Parse(CStr(dt.Rows(i).Item("DSYF")))
-                    Else
-                        DSYF = 0.0
-                    End If
-
-                    ' Freight is deducted from the payout only when YFWay is "02".
-                    If dt.Rows(i).Item("YFWay") = "02" Then
-                        KFYF = Single.Parse(CStr(dt.Rows(i).Item("YFYF")))
-                    Else
-                        KFYF = 0.0
-                    End If
-
-                    ' The fee is worked out on the gross of collected goods money and collected
-                    ' freight, before the deducted freight comes off. Example: DSHK 500, DSYF 20,
-                    ' KFYF 10, flat fee 5 gives 520 - 10 - 5 = 505.
-                    YFJE = DSYF + DSHK
-                    dsFee = getLineFee(CStr(dt.Rows(i).Item("DZCode")), YFJE)
-                    ' The fee goes through hjNumber and is parsed back before it is subtracted, so
-                    ' the payable is built from the same fee value the grid shows.
-                    dsFee = Single.Parse(hjNumber(dsFee, 0))
-                    YFJE = YFJE - KFYF - dsFee
+                    PayoutAmounts(dt.Rows(i), DSHK, DSYF, KFYF, dsFee, YFJE)
                     dgView.Rows.Add(True, dt.Rows(i).Item("YDNo"), dt.Rows(i).Item("LNo"), dt.Rows(i).Item("AttachID"), ToShortDate(CDate(dt.Rows(i).Item("shoulitime"))), dt.Rows(i).Item("DZText"), dt.Rows(i).Item("tyUnitName"), dt.Rows(i).Item("shUnitName"), dt.Rows(i).Item("shUnitTel"), hjNumber(DSHK, 1), hjNumber(DSYF, 1), hjNumber(KFYF, 1), hjNumber(dsFee, 1), hjNumber(YFJE, 1))
                 Next
                 ShowTJ()

@@ -17,14 +17,10 @@ Public Class frmHKFFMen
             cmdText += "From dbo.YDT_YDFTable YD JOIN dbo.YDT_HKQSDTable HK On YD.sLtdNo=HK.sLtdNo And YD.YDNo=HK.YDNo And YD.LNo=HK.LNo"
             cmdText += " Where YD.sLtdNo=@sLtdNo And YD.tyUnitName Like @tyUnitName And (YD.ssDSYF>0 Or YD.ssDaishouHK>0)"
             cmdText += " And YD.IsZZ=0 And YD.HKState=1 And YD.HKFState=0 And HK.IsPass=1 Order By YD.tyUnitName,YD.shoulitime"
-            Dim dt As DataTable = frmHKFFBank.QueryTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@tyUnitName", "%" & CleanInput(txtGuest.Text) & "%"))
+            Dim dt As DataTable = New DBClass().getTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@tyUnitName", "%" & CleanInput(txtGuest.Text) & "%"))
             For i = 0 To dt.Rows.Count - 1
                 With dt.Rows(i)
-                    DSHK = .Item("DaishouHK")
-                    DSYF = If(CShort(.Item("DSFType")) = 0, CSng(.Item("DSYF")), 0)
-                    KFYF = If(.Item("YFWay") = "02", CSng(.Item("YFYF")), 0)
-                    dsFee = Single.Parse(hjNumber(frmHKFFBank.getLineFee(CStr(.Item("DZCode")), DSYF + DSHK), 0))
-                    YFJE = DSYF + DSHK - KFYF - dsFee
+                    frmHKFFBank.PayoutAmounts(dt.Rows(i), DSHK, DSYF, KFYF, dsFee, YFJE)
                     dgView.Rows.Add(False, .Item("YDNo"), .Item("LNo"), .Item("AttachID"), ToShortDate(.Item("shoulitime")), .Item("DZText"), .Item("tyUnitName"), .Item("shUnitName"), hjNumber(DSHK, 1), hjNumber(DSYF, 1), hjNumber(KFYF, 1), hjNumber(dsFee, 1), hjNumber(YFJE, 1), .Item("tyUnitNo"))
                 End With
             Next

@@ -11,7 +11,7 @@ Public Class frmHKFFPass
             Dim cmdText As String = "Select YD.YDNo,YD.LNo,YD.AttachID,YD.shoulitime,YD.DZText,YD.tyUnitName,YD.shUnitName,YD.ssDaishouHK,YD.ssDSYF,YD.IsZZ "
             cmdText += "From dbo.YDT_YDFTable YD JOIN dbo.YDT_HKQSDTable HK On YD.sLtdNo=HK.sLtdNo And YD.YDNo=HK.YDNo And YD.LNo=HK.LNo"
             cmdText += " Where YD.sLtdNo=@sLtdNo And (YD.ssDSYF>0 Or YD.ssDaishouHK>0) And YD.HKState=1 And YD.HKFState=0 And HK.IsPass=0 Order By YD.shoulitime"
-            Dim dt As DataTable = frmHKFFBank.QueryTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
+            Dim dt As DataTable = New DBClass().getTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
             For i = 0 To dt.Rows.Count - 1
                 With dt.Rows(i)
                     dgView.Rows.Add(False, .Item("YDNo"), .Item("LNo"), .Item("AttachID"), ToShortDate(.Item("shoulitime")), .Item("DZText"), .Item("tyUnitName"), .Item("shUnitName"), hjNumber(.Item("ssDaishouHK"), 1), hjNumber(.Item("ssDSYF"), 1), If(CShort(.Item("IsZZ")) = 1, "是", "否"))

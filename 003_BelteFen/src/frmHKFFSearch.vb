@@ -13,7 +13,7 @@ Public Class frmHKFFSearch
         Try
             Dim cmdText As String = "Select ZcdNo,HKFFDate,LKRen,ZJHM,sumPiaoshu,sumDaishouHK,sumDaishouYF,sumKFYF,sumDSFee,sumYFJE,UserNo,HKFFNote From dbo.YDT_HKFFZDTable"
             cmdText += " Where sLtdNo=@sLtdNo And HKFFType=@HKFFType And HKFFDate>=@Date1 And HKFFDate<@Date2 Order By HKFFDate Desc,ZcdNo Desc"
-            Dim dt As DataTable = frmHKFFBank.QueryTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@HKFFType", CInt(m_FFType)), _
+            Dim dt As DataTable = New DBClass().getTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@HKFFType", CInt(m_FFType)), _
                 New SqlClient.SqlParameter("@Date1", dtptime1.Value.Date), New SqlClient.SqlParameter("@Date2", dtptime2.Value.Date.AddDays(1)))
             For i = 0 To dt.Rows.Count - 1
                 With dt.Rows(i)

@@ -11,7 +11,7 @@ Public Class frmHKNoZZhang
         Try
             Dim cmdText As String = "Select YDNo,LNo,AttachID,shoulitime,DZText,tyUnitName,tyUnitTel,shUnitName,ssDaishouHK,ssDSYF From dbo.YDT_YDFTable"
             cmdText += " Where sLtdNo=@sLtdNo And (ssDSYF>0 Or ssDaishouHK>0) And IsZZ=0 And HKState=1 And HKFState=0 Order By tyUnitName,shoulitime"
-            Dim dt As DataTable = frmHKFFBank.QueryTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
+            Dim dt As DataTable = New DBClass().getTable(cmdText, New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
             For i = 0 To dt.Rows.Count - 1
                 With dt.Rows(i)
                     dgView.Rows.Add(.Item("YDNo"), .Item("LNo"), .Item("AttachID"), ToShortDate(.Item("shoulitime")), .Item("DZText"), .Item("tyUnitName"), .Item("tyUnitTel"), .Item("shUnitName"), hjNumber(.Item("ssDaishouHK"), 1), hjNumber(.Item("ssDSYF"), 1))
