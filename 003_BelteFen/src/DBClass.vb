@@ -77,7 +77,7 @@ Public Class DBClass
     ''' Next number for "prefix + digits" given the highest such number in the table: the digits are
     ''' its tail plus one, e.g. prefix "0001" and top "0001000041" give "0001000042".
     ''' </summary>
-    Private Function getNextNo(ByVal uPrefix As String, ByVal uTopNo As Object, ByVal uLen As Integer) As String
+    Friend Shared Function getNextNo(ByVal uPrefix As String, ByVal uTopNo As Object, ByVal uLen As Integer) As String
         Dim n As Long = 0
         Dim s As String
         If Not IsDBNull(uTopNo) AndAlso Not uTopNo Is Nothing Then
@@ -154,34 +154,33 @@ Public Class DBClass
                         New SqlParameter("@sLtdNo", If(uLtdNo, "")))
     End Function
 
-    Public Function gethzGroupShortName(ByVal uLtdNo As String, ByVal uCurLtdNo As String) As String
+    ''' <summary>
+    ''' One column of the partner's row in YDT_hzGroups; Nothing when it is not a partner.
+    ''' </summary>
+    Private Function gethzGroupField(ByVal uColumn As String, ByVal uLtdNo As String, ByVal uCurLtdNo As String) As Object
         Dim dt As DataTable
-        dt = getTable("Select LtdShortName From dbo.YDT_hzGroups Where LtdNo=@LtdNo And sLtdNo=@sLtdNo", _
+        dt = getTable("Select " & uColumn & " From dbo.YDT_hzGroups Where LtdNo=@LtdNo And sLtdNo=@sLtdNo", _
                       New SqlParameter("@LtdNo", If(uLtdNo, "")), New SqlParameter("@sLtdNo", If(uCurLtdNo, "")))
-        If dt.Rows.Count = 0 Then Return ""
-        Return CStr(dt.Rows(0)(0))
+        If dt.Rows.Count = 0 Then Return Nothing
+        Return dt.Rows(0)(0)
+    End Function
+
+    Public Function gethzGroupShortName(ByVal uLtdNo As String, ByVal uCurLtdNo As String) As String
+        Return CStr(If(gethzGroupField("LtdShortName", uLtdNo, uCurLtdNo), ""))
     End Function
 
     ''' <summary>
     ''' 到达运费提成比例 (percent) agreed with the partner; 0 when it is not a partner.
     ''' </summary>
     Public Function gethzGroupYFBlin(ByVal uLtdNo As String, ByVal uCurLtdNo As String) As Single
-        Dim dt As DataTable
-        dt = getTable("Select YFBlin From dbo.YDT_hzGroups Where LtdNo=@LtdNo And sLtdNo=@sLtdNo", _
-                      New SqlParameter("@LtdNo", If(uLtdNo, "")), New SqlParameter("@sLtdNo", If(uCurLtdNo, "")))
-        If dt.Rows.Count = 0 Then Return 0
-        Return CSng(dt.Rows(0)(0))
+        Return CSng(If(gethzGroupField("YFBlin", uLtdNo, uCurLtdNo), 0))
     End Function
 
     ''' <summary>
     ''' 发货运费提成比例 (percent) agreed with the partner; 0 when it is not a partner.
     ''' </summary>
     Public Function gethzGroupYFBlout(ByVal uLtdNo As String, ByVal uCurLtdNo As String) As Single
-        Dim dt As DataTable
-        dt = getTable("Select YFBlout From dbo.YDT_hzGroups Where LtdNo=@LtdNo And sLtdNo=@sLtdNo", _
-                      New SqlParameter("@LtdNo", If(uLtdNo, "")), New SqlParameter("@sLtdNo", If(uCurLtdNo, "")))
-        If dt.Rows.Count = 0 Then Return 0
-        Return CSng(dt.Rows(0)(0))
+        Return CSng(If(gethzGroupField("YFBlout", uLtdNo, uCurLtdNo), 0))
     End Function
 
     ''' <summary>

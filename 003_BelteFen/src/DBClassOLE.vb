@@ -68,22 +68,9 @@ Public Class DBClassOLE
     ''' the company is not in the local table.
     ''' </summary>
     Public Function gethzLtdName(ByVal uLtdNo As String) As String
-        Dim myCommand As New OleDb.OleDbCommand("Select LtdShortName From YDT_hzGroups Where LtdNo=?", myConnection)
-        myCommand.Parameters.AddWithValue("@LtdNo", uLtdNo & "")
-        Try
-            myConnection.Open()
-            Dim v As Object = myCommand.ExecuteScalar()
-            If v Is Nothing OrElse IsDBNull(v) Then Return ""
-            Return CStr(v)
-        Catch ex As Exception
-            Throw New AppException("执行sql语句:" & myCommand.CommandText & " " & _
-                "发生错误:" & ex.Message)
-        Finally
-            If myConnection.State <> ConnectionState.Closed Then
-                myConnection.Close()
-            End If
-            myCommand.Dispose()
-        End Try
+        Dim dt As DataTable = ExecuteSqlDt("Select LtdShortName From YDT_hzGroups Where LtdNo=?", uLtdNo & "")
+        If dt Is Nothing Then Return ""
+        Return Convert.ToString(dt.Rows(0)(0))
     End Function
 
 End Class

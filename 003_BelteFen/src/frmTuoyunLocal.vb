@@ -100,7 +100,7 @@ Partial Public Class frmTuoyunLocal
         Dim sNo As String = New DBClass().getTopYDNo(CurrentLtdNo, CurrentUserNo)
         Dim dt As DataTable = New DBClassOLE().ExecuteSqlDt("Select Max(YDNo) From YDT_YDFTable Where YDNo Like ?", CurrentLtdNo & "______")
         If Not IsDBNull(dt.Rows(0)(0)) AndAlso CStr(dt.Rows(0)(0)) >= sNo Then
-            sNo = CurrentLtdNo & Format(CLng(CStr(dt.Rows(0)(0)).Substring(CurrentLtdNo.Length)) + 1, "000000")
+            sNo = DBClass.getNextNo(CurrentLtdNo, dt.Rows(0)(0), 6)
         End If
         Return sNo
     End Function

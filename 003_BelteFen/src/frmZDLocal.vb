@@ -21,11 +21,9 @@ Public Class frmZDLocal
         txtZcdNo.Text = ""
         If cboEndLtd.SelectedIndex < 1 Then Return
         Dim sPrefix As String = CurrentLtdNo & "-" & cboEndLtd.SelectedValue.ToString.Trim & "-"
-        Dim n As Long = 0
         Try
             Dim dt As DataTable = New DBClassOLE().ExecuteSqlDt("Select Max(ZcdNo) From YDT_FCTable Where ZcdNo Like ?", sPrefix & "______")
-            If Not IsDBNull(dt.Rows(0)(0)) Then n = CLng(CStr(dt.Rows(0)(0)).Substring(sPrefix.Length))
-            txtZcdNo.Text = sPrefix & Format(n + 1, "000000")
+            txtZcdNo.Text = DBClass.getNextNo(sPrefix, dt.Rows(0)(0), 6)
         Catch ex As Exception
             MsgBox("错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
