@@ -11,20 +11,11 @@ Public Class frmChangePassword
             MsgBox("两次输入的新密码不一致!", MsgBoxStyle.Exclamation, "提示")
             Return
         End If
-        Dim conn As New SqlConnection(YDTCommon.GetConnString())
-        Dim cmd As New SqlCommand("update dbo.YDT_Users set UPassword=@NewPWD where UserNo=@UserNo and UPassword=@OldPWD", conn)
-        cmd.Parameters.AddWithValue("@NewPWD", txtNewPWD.Text)
-        cmd.Parameters.AddWithValue("@UserNo", CurrentUserNo)
-        cmd.Parameters.AddWithValue("@OldPWD", txtOldPWD.Text)
-        Try
-            conn.Open()
-            If cmd.ExecuteNonQuery() = 0 Then
-                MsgBox("原密码错误!", MsgBoxStyle.Exclamation, "提示")
-                Return
-            End If
-        Finally
-            conn.Close()
-        End Try
+        If New DBClass().ExecuteSql("update dbo.YDT_Users set UPassword=@NewPWD where UserNo=@UserNo and UPassword=@OldPWD", _
+            New SqlParameter("@NewPWD", txtNewPWD.Text), New SqlParameter("@UserNo", CurrentUserNo), New SqlParameter("@OldPWD", txtOldPWD.Text)) = 0 Then
+            MsgBox("原密码错误!", MsgBoxStyle.Exclamation, "提示")
+            Return
+        End If
         MsgBox("密码修改成功!", MsgBoxStyle.Information, "提示")
         Me.Close()
     End Sub

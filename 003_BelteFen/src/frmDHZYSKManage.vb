@@ -58,9 +58,8 @@ Public Class frmDHZYSKManage
         Dim sHKNo As String = selectedHKNo()
         If sHKNo = "" Then Exit Sub
         If MsgBox("确实要注销回款单" & sHKNo & "吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
-        Dim db As New DBClass
-        db.ExecuteSql("Update dbo.YDT_DHTable Set HKState=0,HKUPNo='' Where sLtdNo=@sLtdNo And HKUPNo=@HKNo", New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@HKNo", sHKNo))
-        db.ExecuteSql("Delete From dbo.YDT_ZYHKHTable Where sLtdNo=@sLtdNo And HKNo=@HKNo", New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@HKNo", sHKNo))
+        Call New DBClass().ExecuteSql("Update dbo.YDT_DHTable Set HKState=0,HKUPNo='' Where sLtdNo=@sLtdNo And HKUPNo=@HKNo;" & _
+            "Delete From dbo.YDT_ZYHKHTable Where sLtdNo=@sLtdNo And HKNo=@HKNo", New SqlClient.SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlClient.SqlParameter("@HKNo", sHKNo))
         getSearch()
     End Sub
 

@@ -20,11 +20,8 @@ Public Class frmLogin
     End Sub
 
     Public Shared Function Login(ByVal userNo As String, ByVal password As String) As Boolean
-        Dim dt As New DataTable
-        Dim da As New SqlDataAdapter("select u.UserNo,u.UserName,u.UType,u.QX1,u.QX2,l.* from dbo.YDT_Users u inner join dbo.YDT_LtdGroups l on l.LtdNo=u.LtdNo where u.UserNo=@UserNo and u.UPassword=@UPassword", YDTCommon.GetConnString())
-        da.SelectCommand.Parameters.AddWithValue("@UserNo", userNo)
-        da.SelectCommand.Parameters.AddWithValue("@UPassword", password)
-        da.Fill(dt)
+        Dim dt As DataTable = New DBClass().getTable("select u.UserNo,u.UserName,u.UType,u.QX1,u.QX2,l.* from dbo.YDT_Users u inner join dbo.YDT_LtdGroups l on l.LtdNo=u.LtdNo where u.UserNo=@UserNo and u.UPassword=@UPassword", _
+            New SqlParameter("@UserNo", userNo), New SqlParameter("@UPassword", password))
         If dt.Rows.Count = 0 Then Return False
         Dim r As DataRow = dt.Rows(0)
         CurrentUserNo = r("UserNo").ToString
