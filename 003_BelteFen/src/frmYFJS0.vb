@@ -36,15 +36,13 @@ Public Class frmYFJS0
     End Sub
     Private Sub ShowYFJS()
         Dim i As Integer
-        Dim sumYFYF, sumTFYF, sumZYF, sumYE As Single
-        Dim sumCosts, sumTC, sumYSJE As Single
+        Dim sumYFYF, sumTFYF, sumZYF As Single
+        Dim sumCosts, sumYSJE As Single
 
         sumYFYF = 0.0
         sumTFYF = 0.0
         sumCosts = 0.0
         sumZYF = 0.0
-        sumTC = 0.0
-        sumYE = 0.0
         sumYSJE = 0.0
         i = 0
 
@@ -86,6 +84,20 @@ Public Class frmYFJS0
         txtZYF.Text = strNumber(sumZYF, 1)
 
         sumCosts = Single.Parse(txtTruckFee.Text.Trim)
+        ShowTC(sumYFYF, sumTFYF, sumZYF, sumCosts)
+
+    End Sub
+
+
+    Private Sub frmYFJS0_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        InitControl()
+    End Sub
+
+    ''' <summary>
+    ''' Commission and balance from the freight totals, the transfer fee and the truck fee.
+    ''' </summary>
+    Private Sub ShowTC(ByVal sumYFYF As Single, ByVal sumTFYF As Single, ByVal sumZYF As Single, ByVal sumCosts As Single)
+        Dim sumTC, sumYE As Single
         ' The commission is a percentage of prepaid plus collect, less the transfer fee and the
         ' truck fee. For example, 1000 + 500 - 100 - 200 = 1200, and 1200 * 10 / 100 = 120.
         sumTC = ((sumYFYF + sumTFYF - sumZYF - sumCosts) * m_Bl / 100)
@@ -95,15 +107,9 @@ Public Class frmYFJS0
 
         txtTC.Text = strNumber(sumTC, 1)
         txtYSJE.Text = strNumber(sumYE, 1)
-
     End Sub
 
-
-    Private Sub frmYFJS0_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        InitControl()
-    End Sub
-
-    Private Sub cboEndLtd_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.SelectedIndexChanged
+    Private Sub cboEndLtd_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.SelectedIndexChanged, btngetData.Click
         ' Index 0 clears both grids and loads nothing.
         If cboEndLtd.SelectedIndex = -1 Then Exit Sub
 
@@ -327,19 +333,13 @@ Public Class frmYFJS0
 
     End Sub
 
-    Private Sub btngetData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btngetData.Click
-        cboEndLtd_SelectedIndexChanged(sender, e)
-    End Sub
-
     ''' <summary>
     ''' Works the commission and the balance out again from the totals shown, after the transfer
     ''' fee box has been edited by hand.
     ''' </summary>
     Private Sub btnReJS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnReJS.Click
         Try
-            Dim sumTC As Single = (Single.Parse(txtYFYF.Text) + Single.Parse(txtTFYF.Text) - Single.Parse(txtZYF.Text) - Single.Parse(txtTruckFee.Text)) * m_Bl / 100
-            txtTC.Text = strNumber(sumTC, 1)
-            txtYSJE.Text = strNumber(sumTC - Single.Parse(txtYFYF.Text), 1)
+            ShowTC(Single.Parse(txtYFYF.Text), Single.Parse(txtTFYF.Text), Single.Parse(txtZYF.Text), Single.Parse(txtTruckFee.Text))
         Catch ex As Exception
             MsgBox("金额错误!", MsgBoxStyle.Information, "提示")
         End Try
