@@ -175,16 +175,11 @@ Partial Public Class frmTuoyun0
     Friend Shared Function InsertYD(ByVal uYD As YDDetail) As Integer
         Dim mCols As String = "YDNo,LNo,ShouliTime,AttachID,SourceLtdNo,QyCity,DDCity,DZCode,DZText,EndLtdNo,tyUnitNo,tyUnitName,tyUnitTel,shUnitNo,shUnitName,shUnitTel," & _
             "GoodsName,Jianshu,Package,PackageState,YFWay0,YFYF,YFWay,TFYF,DSYF,DSFType,YFDaozhan,DaishouHK,IsZS,ZSF,ZSFWay,IsBJ,BJF,BJE,IsBack,BackContent,IsZZ,CardNo,Tel,UserNo,YDNote,AddedDate"
-        Using mConn As New SqlConnection(GetConnString())
-            Using mComm As New SqlCommand("Insert Into dbo.YDT_YDFTable(sLtdNo," & mCols & ") values(@sLtdNo,@" & mCols.Replace(",", ",@") & ")", mConn)
-                mComm.Parameters.AddWithValue("@sLtdNo", If(CurrentLtdNo, ""))
-                For Each mCol As String In mCols.Split(","c)
-                    mComm.Parameters.AddWithValue("@" & mCol, If(GetType(YDDetail).GetField(mCol).GetValue(uYD), ""))
-                Next
-                mConn.Open()
-                Return mComm.ExecuteNonQuery()
-            End Using
-        End Using
+        Dim mParas As New List(Of SqlParameter) From {New SqlParameter("@sLtdNo", If(CurrentLtdNo, ""))}
+        For Each mCol As String In mCols.Split(","c)
+            mParas.Add(New SqlParameter("@" & mCol, If(GetType(YDDetail).GetField(mCol).GetValue(uYD), "")))
+        Next
+        Return New DBClass().ExecuteSql("Insert Into dbo.YDT_YDFTable(sLtdNo," & mCols & ") values(@sLtdNo,@" & mCols.Replace(",", ",@") & ")", mParas.ToArray)
     End Function
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
@@ -309,20 +304,13 @@ Partial Public Class frmTuoyun0
         Dim mRow As Int32 = dgView.CurrentCell.RowIndex
         If MsgBox("确实要删除该运单吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Return
         Try
-            Using mConn As New SqlConnection(GetConnString())
-                Using mComm As New SqlCommand("Delete From dbo.YDT_YDFTable Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo And IsZD=0", mConn)
-                    mComm.Parameters.AddWithValue("@sLtdNo", If(CurrentLtdNo, ""))
-                    mComm.Parameters.AddWithValue("@YDNo", dgView.Rows(mRow).Cells(0).Value.ToString)
-                    mComm.Parameters.AddWithValue("@LNo", Int16.Parse(dgView.Rows(mRow).Cells(1).Value.ToString))
-                    mConn.Open()
-                    If mComm.ExecuteNonQuery() = 1 Then
-                        dgView.Rows.RemoveAt(mRow)
-                        MsgBox("删除成功!", MsgBoxStyle.Information, "提示")
-                    Else
-                        MsgBox("删除失败,运单已发车!", MsgBoxStyle.Information, "提示")
-                    End If
-                End Using
-            End Using
+            If New DBClass().ExecuteSql("Delete From dbo.YDT_YDFTable Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo And IsZD=0", New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), _
+                    New SqlParameter("@YDNo", dgView.Rows(mRow).Cells(0).Value.ToString), New SqlParameter("@LNo", CObj(Int16.Parse(dgView.Rows(mRow).Cells(1).Value.ToString)))) = 1 Then
+                dgView.Rows.RemoveAt(mRow)
+                MsgBox("删除成功!", MsgBoxStyle.Information, "提示")
+            Else
+                MsgBox("删除失败,运单已发车!", MsgBoxStyle.Information, "提示")
+            End If
         Catch ex As Exception
             MsgBox("删除失败:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try

@@ -39,25 +39,20 @@ Public Class frmYDFModify0
             mSets.Add(mCol & "=@" & mCol)
         Next
         Try
-            Using mConn As New SqlConnection(GetConnString())
-                Using mComm As New SqlCommand("Update dbo.YDT_YDFTable Set " & String.Join(",", mSets) & " Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo", mConn)
-                    mComm.Parameters.AddRange(getKeys())
-                    For Each mCol As String In m_Cols
-                        If mCol = "Jianshu" Then
-                            mComm.Parameters.AddWithValue("@Jianshu", CInt(txtJianshu.Text))
-                        Else
-                            mComm.Parameters.AddWithValue("@" & mCol, Me.Controls("txt" & mCol).Text.Trim)
-                        End If
-                    Next
-                    mConn.Open()
-                    If mComm.ExecuteNonQuery() = 1 Then
-                        MsgBox("修改成功!", MsgBoxStyle.Information, "提示")
-                        Me.DialogResult = Windows.Forms.DialogResult.OK
-                    Else
-                        MsgBox("修改失败!", MsgBoxStyle.Information, "提示")
-                    End If
-                End Using
-            End Using
+            Dim mParas As New List(Of SqlParameter)(getKeys())
+            For Each mCol As String In m_Cols
+                If mCol = "Jianshu" Then
+                    mParas.Add(New SqlParameter("@Jianshu", CObj(CInt(txtJianshu.Text))))
+                Else
+                    mParas.Add(New SqlParameter("@" & mCol, CObj(Me.Controls("txt" & mCol).Text.Trim)))
+                End If
+            Next
+            If New DBClass().ExecuteSql("Update dbo.YDT_YDFTable Set " & String.Join(",", mSets) & " Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo", mParas.ToArray) = 1 Then
+                MsgBox("修改成功!", MsgBoxStyle.Information, "提示")
+                Me.DialogResult = Windows.Forms.DialogResult.OK
+            Else
+                MsgBox("修改失败!", MsgBoxStyle.Information, "提示")
+            End If
         Catch ex As Exception
             MsgBox("修改失败:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
