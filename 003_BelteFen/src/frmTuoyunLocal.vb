@@ -59,27 +59,14 @@ Partial Public Class frmTuoyunLocal
             cboSourceLtd.DisplayMember = "Name"
             cboSourceLtd.ValueMember = "No"
             cboSourceLtd.DataSource = dt
-            chList(cboDaozhan, mDb.getLines(CurrentLtdNo), "LineName", "LineCode")
+            frmTuoyun0.chCombo(cboDaozhan, mDb.getLines(CurrentLtdNo), "LineCode", "LineName")
             m_dtGuests = mDb.getGuests(CurrentLtdNo)
-            chList(cbotyUnit, m_dtGuests.Copy, "GuestName", "GuestNo")
-            chList(cboshUnit, m_dtGuests, "GuestName", "GuestNo")
+            frmTuoyun0.chCombo(cbotyUnit, m_dtGuests, "GuestNo", "GuestName")
+            frmTuoyun0.chCombo(cboshUnit, m_dtGuests, "GuestNo", "GuestName")
             chGoodsName()
         Catch ex As Exception
             MsgBox("加载数据错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
-    End Sub
-
-    ''' <summary>
-    ''' Binds the list after a blank first row, so index 0 means nothing chosen.
-    ''' </summary>
-    Private Sub chList(ByVal uCbo As ComboBox, ByVal uDt As DataTable, ByVal uDisplay As String, ByVal uValue As String)
-        Dim r As DataRow = uDt.NewRow
-        r(uDisplay) = ""
-        r(uValue) = "0"
-        uDt.Rows.InsertAt(r, 0)
-        uCbo.DisplayMember = uDisplay
-        uCbo.ValueMember = uValue
-        uCbo.DataSource = uDt
     End Sub
 
     Private Sub chGoodsName()
@@ -89,7 +76,7 @@ Partial Public Class frmTuoyunLocal
             dt.Columns.Add("GNo", GetType(String))
             dt.Columns.Add("GName", GetType(String))
         End If
-        chList(cboGoodsName, dt, "GName", "GNo")
+        frmTuoyun0.chCombo(cboGoodsName, dt, "GNo", "GName")
     End Sub
 
     ''' <summary>
