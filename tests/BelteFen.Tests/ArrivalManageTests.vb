@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Arrivals, part 2: arrivals management, stock, transshipment details, pickup records and transfer
 ''' collections. Each test logs in to a branch of its own (with one partner) and removes it at the end.
@@ -17,12 +15,7 @@ Public Class ArrivalManageTests
         m_Db.ExecuteSql("Insert Into dbo.YDT_LtdGroups(LtdNo,LtdName,LtdShortName,City) values('" & m_Ltd & "','测试','测试','本城')")
         m_Db.ExecuteSql("Insert Into dbo.YDT_Users(UserNo,UserName,UPassword,LtdNo,UType) values('" & m_Ltd & "','经办','pw','" & m_Ltd & "',0)")
         m_Db.ExecuteSql("Insert Into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName) values('" & m_Ltd & "','" & m_Partner & "','伙伴')")
-        Dim f As New frmLogin
-        f.Show()
-        f.txtUserNo.Text = m_Ltd
-        f.txtPassword.Text = "pw"
-        Dialogs.Run(Sub() f.btnOK.PerformClick())
-        f.Close()
+        Assert.True(frmLogin.Login(m_Ltd, "pw"))
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -34,36 +27,6 @@ Public Class ArrivalManageTests
         frmLogin.Login("admin", "admin")
     End Sub
 
-    ''' <summary>
-    ''' Runs action; each modal window it opens goes, topmost first, to answer (posted, so that it runs
-    ''' in the window's own loop), except message boxes, which are answered Yes and whose texts are returned.
-    ''' </summary>
-    Private Shared Function Run(ByVal action As Action, Optional ByVal answer As Action(Of Form) = Nothing) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim seen As New HashSet(Of Form)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim f As Form = Application.OpenForms.Cast(Of Form)().LastOrDefault(Function(x) x.Modal)
-                                   If f Is Nothing OrElse Not f.IsHandleCreated OrElse Not seen.Add(f) Then Return
-                                   Dim field As FieldInfo = f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
-                                   If field Is Nothing Then
-                                       f.BeginInvoke(New MethodInvoker(Sub() answer(f)))
-                                   Else
-                                       texts.Add(CStr(field.GetValue(f)))
-                                       f.DialogResult = DialogResult.Yes
-                                       f.Close()
-                                   End If
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-        Return texts
-    End Function
-
     Private Sub AddDH(ByVal no As String, ByVal inNo As String, ByVal cols As String, ByVal values As String)
         m_Db.ExecuteSql("Insert Into dbo.YDT_DHTable(sLtdNo,YDNo,LNo,InNo,AttachID,DZText,shUnitName,Jianshu,YFWay" & cols & ")" & _
                         " values('" & m_Ltd & "','" & no & "',0,'" & inNo & "','" & no & "H','远城','李四',2,'03'" & values & ")")
@@ -73,10 +36,6 @@ Public Class ArrivalManageTests
         m_Db.ExecuteSql("Insert Into dbo.YDT_DHZDTable(sLtdNo,ZcdNo,SendLtdNo,TruckNo,Qstime) values('" & m_Ltd & "','" & zcdNo & "','" & m_Partner & "','京A1','" & qsTime & "')")
     End Sub
 
-    Private Shared Function Col(ByVal g As DataGridView, ByVal c As Integer) As List(Of String)
-        Return g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(c).Value.ToString()).ToList()
-    End Function
-
     <Fact>
     Public Sub ManageListsManifestsByArrivalDateWithTheirWaybillsAndAddsANewManifest()
         AddZcd(m_Ltd & "-A", Today.ToString("yyyy-MM-dd"))
@@ -85,10 +44,10 @@ Public Class ArrivalManageTests
         AddDH(m_Ltd & "02", m_Ltd & "-B", "", "")
         Using f As New frmDHManage
             f.Show()
-            Assert.Equal({m_Ltd & "-A"}, Col(f.dgZcd, 0))
+            Assert.Equal({m_Ltd & "-A"}, Column(f.dgZcd, 0))
             Assert.Equal("伙伴", f.dgZcd.Rows(0).Cells(1).Value)
-            Assert.Equal({m_Ltd & "01"}, Col(f.dgView, 0))
-            Dim shown = Run(Sub() f.tsbNewZcd.PerformClick(), _
+            Assert.Equal({m_Ltd & "01"}, Column(f.dgView, 0))
+            Dim shown = Dialogs.Run(Sub() f.tsbNewZcd.PerformClick(), DialogResult.Yes, fill:= _
                             Sub(d)
                                 Dim z As frmDHZcdNew = CType(d, frmDHZcdNew)
                                 z.cboSourceLtd.SelectedValue = m_Partner
@@ -96,12 +55,12 @@ Public Class ArrivalManageTests
                                 z.btnSave.PerformClick()
                             End Sub)
             Assert.Equal({"保存成功!"}, shown)
-            Assert.Equal({m_Ltd & "-A", m_Partner & "-" & m_Ltd & "-000001"}, Col(f.dgZcd, 0))
+            Assert.Equal({m_Ltd & "-A", m_Partner & "-" & m_Ltd & "-000001"}, Column(f.dgZcd, 0))
             f.dtptime11.Value = Today.AddDays(-10)
             f.btnSearch.PerformClick()
             Assert.Equal(3, f.dgZcd.Rows.Count)
             f.dgZcd.CurrentCell = f.dgZcd.Rows(0).Cells(0)
-            Assert.Equal({m_Ltd & "02"}, Col(f.dgView, 0))
+            Assert.Equal({m_Ltd & "02"}, Column(f.dgView, 0))
         End Using
     End Sub
 
@@ -113,7 +72,7 @@ Public Class ArrivalManageTests
         Dim seen As String = ""
         Using f As New frmDHManage
             f.Show()
-            Dim change = Function(newYF As String, newDSYF As String) Run(Sub() f.tsbChangeAddr.PerformClick(), _
+            Dim change = Function(newYF As String, newDSYF As String) Dialogs.Run(Sub() f.tsbChangeAddr.PerformClick(), DialogResult.Yes, fill:= _
                             Sub(d)
                                 Dim c As frmDHChangeAddr = CType(d, frmDHChangeAddr)
                                 seen = String.Join("/", {c.txtAttachID.Text, c.txtOldCity.Text, c.txtNewCity.Text, c.txtOldYF.Text})
@@ -133,7 +92,7 @@ Public Class ArrivalManageTests
             Assert.Equal({30.0F, 2.0F}, {CSng(r("TFYF")), CSng(r("DSYF"))})
             f.dtptime12.Value = Today.AddDays(-1)
             f.btnSearch.PerformClick()
-            Assert.Equal({"请选择要修改的运单!"}, Run(Sub() f.tsbChangeAddr.PerformClick()))
+            Assert.Equal({"请选择要修改的运单!"}, Dialogs.Run(Sub() f.tsbChangeAddr.PerformClick(), DialogResult.Yes))
         End Using
     End Sub
 
@@ -145,11 +104,11 @@ Public Class ArrivalManageTests
         AddDH(m_Ltd & "04", "x", ",TFYF,IsZY", ",5,1")
         Using f As New frmDHKCView
             f.Show()
-            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Col(f.dgView, 0))
+            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Column(f.dgView, 0))
             Assert.Equal({"2", "4", "20.0", "3.0", "1,100.5"}, {f.txtPiaoshu.Text, f.txtJianshu.Text, f.txtTFYF.Text, f.txtDSYF.Text, f.txtDSHK.Text})
             m_Db.ExecuteSql("Update dbo.YDT_DHTable Set HWState=1 Where sLtdNo='" & m_Ltd & "' And YDNo='" & m_Ltd & "01'")
             f.tsbRefresh.PerformClick()
-            Assert.Equal({m_Ltd & "02"}, Col(f.dgView, 0))
+            Assert.Equal({m_Ltd & "02"}, Column(f.dgView, 0))
             Assert.Equal("8.0", f.txtTFYF.Text)
         End Using
     End Sub
@@ -164,13 +123,13 @@ Public Class ArrivalManageTests
         Using f As New frmDHZYManage
             f.Show()
             f.btnSearch.PerformClick()
-            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Col(f.dgView, 0))
-            Assert.Equal({"伙伴", "别家"}, Col(f.dgView, 4))
-            Assert.Equal({"未回款", "已回款"}, Col(f.dgView, 13))
+            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Column(f.dgView, 0))
+            Assert.Equal({"伙伴", "别家"}, Column(f.dgView, 4))
+            Assert.Equal({"未回款", "已回款"}, Column(f.dgView, 13))
             f.cboEndLtd.SelectedValue = m_Partner
             f.dtptime11.Value = Today.AddDays(-10)
             f.btnSearch.PerformClick()
-            Assert.Equal({m_Ltd & "03", m_Ltd & "01"}, Col(f.dgView, 0))
+            Assert.Equal({m_Ltd & "03", m_Ltd & "01"}, Column(f.dgView, 0))
         End Using
     End Sub
 
@@ -184,13 +143,13 @@ Public Class ArrivalManageTests
         Using f As New frmTHSearch2
             f.Show()
             f.btnSearch.PerformClick()
-            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Col(f.dgView, 0))
+            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Column(f.dgView, 0))
             Assert.Equal(Today.ToString("yyyy-MM-dd"), f.dgView.Rows(0).Cells(3).Value)
             f.txtNo.Text = m_Ltd & "02H"
             f.btnSearch.PerformClick()
-            Assert.Equal({m_Ltd & "02"}, Col(f.dgView, 0))
+            Assert.Equal({m_Ltd & "02"}, Column(f.dgView, 0))
             f.txtNo.Text = m_Ltd & "04"
-            Assert.Equal({"没有符合条件的提货记录!"}, Run(Sub() f.btnSearch.PerformClick()))
+            Assert.Equal({"没有符合条件的提货记录!"}, Dialogs.Run(Sub() f.btnSearch.PerformClick(), DialogResult.Yes))
         End Using
     End Sub
 
@@ -205,7 +164,7 @@ Public Class ArrivalManageTests
         Dim totals As String = ""
         Using f As New frmDHZYSKManage
             f.Show()
-            Dim shown = Run(Sub() f.tsbNewZcd.PerformClick(), _
+            Dim shown = Dialogs.Run(Sub() f.tsbNewZcd.PerformClick(), DialogResult.Yes, fill:= _
                             Sub(d)
                                 If TypeOf d Is frmDHZYHKAddDialog Then
                                     Dim p As frmDHZYHKAddDialog = CType(d, frmDHZYHKAddDialog)
@@ -230,7 +189,7 @@ Public Class ArrivalManageTests
             Assert.Equal({"请选择转运单位!", "请添加回款的运单!", "此运单代收款及费用已经结清!", "该运单已添加!", "保存成功!"}, shown)
             Assert.Equal(hkNo & "/经办", seen)
             Assert.Equal("2/150.0/5.0/30.0/185.0", totals)
-            Assert.Equal({hkNo}, Col(f.dgView, 0))
+            Assert.Equal({hkNo}, Column(f.dgView, 0))
             Assert.Equal({"2", "150", "5", "30", "185", "经办", "转运回款"}, Enumerable.Range(2, 7).Select(Function(c) f.dgView.Rows(0).Cells(c).Value.ToString))
         End Using
         Dim dt As DataTable = m_Db.ExecuteSqlDt("Select YDNo,HKState,HKUPNo From dbo.YDT_DHTable Where sLtdNo='" & m_Ltd & "' Order By YDNo")
@@ -246,22 +205,17 @@ Public Class ArrivalManageTests
         Using f As New frmDHZYSKManage
             f.Show()
             f.btnSearch.PerformClick()
-            Assert.Equal({hkNo}, Col(f.dgView, 0))
+            Assert.Equal({hkNo}, Column(f.dgView, 0))
             Dim detail As Integer = 0
-            Run(Sub() f.tsbZcdView.PerformClick(), Sub(d)
-                                                      detail = CType(d.Controls(0), DataGridView).Rows.Count
-                                                      d.Close()
-                                                  End Sub)
+            Dialogs.Run(Sub() f.tsbZcdView.PerformClick(), DialogResult.Yes, fill:= _
+                            Sub(d)
+                                detail = CType(d.Controls(0), DataGridView).Rows.Count
+                                d.Close()
+                            End Sub)
             Assert.Equal(1, detail)
-            Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
-            Directory.CreateDirectory(folder)
-            Dim before As String() = Directory.GetFiles(folder)
-            f.tsbPrintZcd.PerformClick()
-            Dim printed As String = Directory.GetFiles(folder).Except(before).Single()
-            Assert.Contains(m_Ltd & "01", File.ReadAllText(printed))
-            File.Delete(printed)
-            Assert.Equal({"确实要注销回款单" & hkNo & "吗?"}, Run(Sub() f.tsbDelZcd.PerformClick()))
-            Assert.Empty(Col(f.dgView, 0))
+            Assert.Contains(m_Ltd & "01", Prints.Run(Sub() f.tsbPrintZcd.PerformClick()).Values.Single())
+            Assert.Equal({"确实要注销回款单" & hkNo & "吗?"}, Dialogs.Run(Sub() f.tsbDelZcd.PerformClick(), DialogResult.Yes))
+            Assert.Empty(Column(f.dgView, 0))
         End Using
         Assert.Equal("0/", m_Db.ExecuteSqlDt("Select HKState,HKUPNo From dbo.YDT_DHTable Where sLtdNo='" & m_Ltd & "'").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString & "/" & r(1).ToString).Single())
     End Sub

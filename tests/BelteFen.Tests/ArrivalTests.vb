@@ -9,12 +9,7 @@ Public Class ArrivalTests
     Private ReadOnly m_Db As New DBClass
 
     Public Sub New()
-        Dim f As New frmLogin
-        f.Show()
-        f.txtUserNo.Text = "admin"
-        f.txtPassword.Text = "admin"
-        Dialogs.Run(Sub() f.btnOK.PerformClick())
-        f.Close()
+        Assert.True(frmLogin.Login("admin", "admin"))
         m_Db.ExecuteSql("Insert Into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName) values('0001','" & m_Ltd & "','测试" & m_Ltd & "')")
     End Sub
 
@@ -32,44 +27,20 @@ Public Class ArrivalTests
         Next
     End Sub
 
-    ''' <summary>Runs action; the first modal T it opens gets fill (whose own message boxes are answered).</summary>
-    Private Shared Function WithDialog(Of T As Form)(ByVal action As Action, ByVal fill As Action(Of T)) As List(Of String)
-        Dim texts As New List(Of String)
-        Dim timer As New Timer With {.Interval = 50}
-        AddHandler timer.Tick, Sub()
-                                   Dim f As T = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(x) x.Modal)
-                                   If f IsNot Nothing Then
-                                       timer.Stop()
-                                       texts.AddRange(Dialogs.Run(Sub() fill(f)))
-                                   End If
-                               End Sub
-        timer.Start()
-        Try
-            action()
-        Finally
-            timer.Stop()
-            timer.Dispose()
-        End Try
-        Return texts
-    End Function
-
     Private Sub AddWaybill(ByVal sLtdNo As String, ByVal no As String, ByVal endLtdNo As String, ByVal isZD As Integer, ByVal tfyf As Single, ByVal dshk As Single)
         m_Db.ExecuteSql(String.Format("Insert Into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,AttachID,SourceLtdNo,EndLtdNo,DZText,tyUnitName,shUnitName,GoodsName,Jianshu,YFWay,TFYF,YFYF,DaishouHK,IsZD,outNo)" & _
             " values('{0}','{1}',0,'{1}H','{0}','{2}','北京','张三','李四','电器',3,'03',{3},5,{4},{5},'')", sLtdNo, no, endLtdNo, tfyf, dshk, isZD))
     End Sub
 
-    Private Function Rows(ByVal g As DataGridView, ByVal col As Integer) As List(Of String)
-        Return g.Rows.Cast(Of DataGridViewRow)().Select(Function(r) r.Cells(col).Value.ToString()).ToList()
-    End Function
-
     ''' <summary>Makes this partner's next arrival manifest in frmDHZcdNew, opened by the screen's button.</summary>
     Private Sub NewArrivalManifest(ByVal btnNewZcd As Button)
-        Assert.Contains("保存成功!", WithDialog(Of frmDHZcdNew)(Sub() btnNewZcd.PerformClick(), _
-                                                                Sub(d)
-                                                                    d.cboSourceLtd.SelectedValue = m_Ltd
-                                                                    d.txtTruck.Text = "京A12345"
-                                                                    d.btnSave.PerformClick()
-                                                                End Sub))
+        Assert.Contains("保存成功!", Dialogs.Run(Sub() btnNewZcd.PerformClick(), fill:= _
+                                                 Sub(d)
+                                                     Dim z As frmDHZcdNew = CType(d, frmDHZcdNew)
+                                                     z.cboSourceLtd.SelectedValue = m_Ltd
+                                                     z.txtTruck.Text = "京A12345"
+                                                     z.btnSave.PerformClick()
+                                                 End Sub))
     End Sub
 
     <Fact>
@@ -83,12 +54,12 @@ Public Class ArrivalTests
             NewArrivalManifest(f.btnNewZcd)
             Dim zcdNo As String = m_Ltd & "-0001-000001"
             Assert.Equal(zcdNo, f.cboZcdNo.SelectedValue)
-            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Rows(f.dgView, 1))
+            Assert.Equal({m_Ltd & "01", m_Ltd & "02"}, Column(f.dgView, 1))
             f.dgView.CurrentCell = f.dgView.Rows(0).Cells(1)
             f.dgView.Rows(0).Cells(0).Value = True
             f.dgView.Rows(1).Cells(0).Value = True
             Assert.Equal({"签收成功!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
-            Assert.Equal(New String() {}, Rows(f.dgView, 1))
+            Assert.Equal(New String() {}, Column(f.dgView, 1))
             Dim dt As DataTable = m_Db.ExecuteSqlDt("Select YDNo,SourceLtdNo,TFYF,DaishouHK,IsDown From dbo.YDT_DHTable Where sLtdNo='0001' And InNo='" & zcdNo & "' Order By YDNo")
             Assert.Equal(2, dt.Rows.Count)
             Assert.Equal(m_Ltd, dt.Rows(0)("SourceLtdNo"))
@@ -115,7 +86,7 @@ Public Class ArrivalTests
             f.txtDSHK.Text = "200"
             Assert.Equal({"保存成功!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
             Assert.Equal("", f.txtYDNo.Text)
-            Assert.Equal({m_Ltd & "11"}, Rows(f.dgView, 0))
+            Assert.Equal({m_Ltd & "11"}, Column(f.dgView, 0))
             Dim dt As DataTable = m_Db.ExecuteSqlDt("Select * From dbo.YDT_DHTable Where sLtdNo='0001' And YDNo='" & m_Ltd & "11'")
             Assert.Equal(zcdNo, dt.Rows(0)("InNo"))
             Assert.Equal(m_Ltd, dt.Rows(0)("SourceLtdNo"))
@@ -143,7 +114,7 @@ Public Class ArrivalTests
             Assert.Equal({"请先查询要提货的运单!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             f.txtNo.Text = no & "H"
             Assert.Equal(New String() {}, Dialogs.Run(Sub() f.btnSearch.PerformClick()))
-            Assert.Equal({no}, Rows(f.dgView, 0))
+            Assert.Equal({no}, Column(f.dgView, 0))
             Assert.Equal("115.0", f.txtHJ.Text)
             Assert.Equal({"应收合计:115.0元,确认提货吗?", "提货成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             Assert.Equal(0, f.dgView.Rows.Count)
@@ -172,16 +143,17 @@ Public Class ArrivalTests
             f.cboEndLtd.SelectedValue = m_Ltd
             f.txtTruck.Text = "京B54321"
             Assert.Equal({"保存成功!"}, Dialogs.Run(Sub() f.btnNew.PerformClick()))
-            Dim row As Integer = Rows(f.dgView, 0).IndexOf(zcdNo)
+            Dim row As Integer = Column(f.dgView, 0).IndexOf(zcdNo)
             f.dgView.CurrentCell = f.dgView.Rows(row).Cells(0)
-            Dim shown = WithDialog(Of frmZDAppendYD)(Sub() f.btnAppend.PerformClick(), _
-                                                     Sub(d)
-                                                         Assert.Equal(2, d.dgView.Rows.Count)
-                                                         d.tsbSellect.PerformClick()
-                                                         d.btnOK.PerformClick()
-                                                     End Sub)
+            Dim shown = Dialogs.Run(Sub() f.btnAppend.PerformClick(), fill:= _
+                                    Sub(d)
+                                        Dim a As frmZDAppendYD = CType(d, frmZDAppendYD)
+                                        Assert.Equal(2, a.dgView.Rows.Count)
+                                        a.tsbSellect.PerformClick()
+                                        a.btnOK.PerformClick()
+                                    End Sub)
             Assert.Contains("保存成功!", shown)
-            row = Rows(f.dgView, 0).IndexOf(zcdNo)
+            row = Column(f.dgView, 0).IndexOf(zcdNo)
             Assert.Equal("2", f.dgView.Rows(row).Cells(5).Value.ToString)
             Assert.Equal("20", f.dgView.Rows(row).Cells(8).Value.ToString)
         End Using

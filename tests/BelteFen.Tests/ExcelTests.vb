@@ -30,12 +30,8 @@ Public Class ExcelTests
             Assert.Equal(line, lines(2).Split(vbTab)(0))
             IO.File.Delete(file)
 
-            Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
-            Dim before As String() = If(Directory.Exists(folder), Directory.GetFiles(folder), {})
-            Assert.Empty(Dialogs.Run(Sub() f.tsbPrint.PerformClick()))
-            Dim printed As String = Directory.GetFiles(folder).Except(before).Single()
-            Assert.StartsWith("日期：", IO.File.ReadAllLines(printed)(0))
-            IO.File.Delete(printed)
+            Dim printed As String = Prints.Run(Sub() Assert.Empty(Dialogs.Run(Sub() f.tsbPrint.PerformClick()))).Values.Single()
+            Assert.StartsWith("日期：", New StringReader(printed).ReadLine())
         Finally
             f.Close()
             db.ExecuteSql("delete from dbo.YDT_Lines where sLtdNo='0001' and LineName='" & line & "'")

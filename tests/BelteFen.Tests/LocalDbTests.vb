@@ -61,8 +61,7 @@ Public Class LocalDbTests
             Assert.Equal({"添加成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             Assert.Equal("电器", f.dgView.Rows(0).Cells(1).Value)
 
-            f.dgView.CurrentCell = f.dgView.Rows(0).Cells(0)
-            DoubleClick(f.dgView)
+            DoubleClick(f.dgView, 0)
             f.txtEDName.Text = "家电"
             Assert.Equal({"修改成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             Assert.Equal("家电", f.dgView.Rows(0).Cells(1).Value)
@@ -170,19 +169,6 @@ Public Class LocalDbTests
     Private Shared Sub AddWaybill(ByVal ydNo As String, ByVal endLtdNo As String, ByVal jianshu As Integer, ByVal yfyf As Single)
         Call New DBClassOLE().ExecuteSql("Insert Into YDT_YDFTable(YDNo,shoulitime,SourceLtdNo,EndLtdNo,DZText,tyUnitName,shUnitName,GoodsName,Jianshu,YFYF,YFWay,UserNo) values('" &
             ydNo & "','2024-05-01 10:30:00','0001','" & endLtdNo & "','北京','甲','乙','电器'," & jianshu & "," & yfyf & ",'01','07')")
-    End Sub
-
-    ''' <summary>A double-click on the grid, which has no public way to raise it.</summary>
-    Private Shared Sub DoubleClick(ByVal grid As DataGridView)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
-    End Sub
-
-    ''' <summary>Ticks the row's check box as a click does: an edit of the cell that ends.</summary>
-    Private Shared Sub Tick(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(0)
-        grid.BeginEdit(False)
-        DirectCast(grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
-        grid.EndEdit()
     End Sub
 
 End Class

@@ -19,12 +19,7 @@ Public Class LocalReceivingTests
             IO.File.Delete(file)
         End Try
         m_Local = New DBClassOLE
-        Dim login As New frmLogin
-        login.Show()
-        login.txtUserNo.Text = "admin"
-        login.txtPassword.Text = "admin"
-        Dialogs.Run(Sub() login.btnOK.PerformClick())
-        login.Close()
+        Assert.True(frmLogin.Login("admin", "admin"))
         Call New DBClass().ExecuteSql("Insert Into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName) values('0001','" & m_Ltd & "','测试分部')")
     End Sub
 
@@ -99,22 +94,16 @@ Public Class LocalReceivingTests
             f.txtTruck.Text = "粤A12345"
             f.txtCYRen.Text = "张三"
             f.txtFee.Text = "300"
-            Dim shown As List(Of String) = Nothing
             Dim dialogNo As String = ""
-            Dim timer As New Timer With {.Interval = 50}
-            AddHandler timer.Tick, Sub()
-                                       Dim d As frmZDAppendYDLocal = Application.OpenForms.OfType(Of frmZDAppendYDLocal)().FirstOrDefault()
-                                       If d Is Nothing OrElse Not d.Visible Then Return
-                                       timer.Stop()
-                                       dialogNo = d.lblNo.Text
-                                       For i As Integer = 0 To d.dgView.Rows.Count - 1
-                                           If d.dgView.Rows(i).Cells(1).Value.ToString.StartsWith(m_Ltd) Then Tick(d.dgView, i)
-                                       Next
-                                       shown = Dialogs.Run(Sub() d.btnOK.PerformClick())
-                                   End Sub
-            timer.Start()
-            f.btnSave.PerformClick()
-            timer.Dispose()
+            Dim shown As List(Of String) = Dialogs.Run(Sub() f.btnSave.PerformClick(), fill:= _
+                                                       Sub(d)
+                                                           Dim a As frmZDAppendYDLocal = CType(d, frmZDAppendYDLocal)
+                                                           dialogNo = a.lblNo.Text
+                                                           For i As Integer = 0 To a.dgView.Rows.Count - 1
+                                                               If a.dgView.Rows(i).Cells(1).Value.ToString.StartsWith(m_Ltd) Then Tick(a.dgView, i)
+                                                           Next
+                                                           a.btnOK.PerformClick()
+                                                       End Sub)
             Assert.Equal(zcdNo, dialogNo)
             Assert.Contains("保存成功!", shown)
             Assert.Equal("", f.txtZcdNo.Text)
@@ -183,22 +172,8 @@ Public Class LocalReceivingTests
 
     ''' <summary>The text of the print the action makes: the new file of that report naming key.</summary>
     Private Shared Function Printed(ByVal report As String, ByVal key As String, ByVal print As Action) As String
-        Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
-        Directory.CreateDirectory(folder)
-        Dim before As New HashSet(Of String)(Directory.GetFiles(folder, report & "-*"))
-        Assert.Empty(Dialogs.Run(print))
-        Dim made As String = Directory.GetFiles(folder, report & "-*").Where(Function(p) Not before.Contains(p)).Single(Function(p) File.ReadAllText(p).Contains(key))
-        Dim text As String = File.ReadAllText(made)
-        File.Delete(made)
-        Return text
+        Dim made As Dictionary(Of String, String) = Prints.Run(Sub() Assert.Empty(Dialogs.Run(print)))
+        Return made.Where(Function(p) p.Key.StartsWith(report & "-")).Single(Function(p) p.Value.Contains(key)).Value
     End Function
-
-    ''' <summary>Ticks the row's check box as a click does: an edit of the cell that ends.</summary>
-    Private Shared Sub Tick(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(0)
-        grid.BeginEdit(False)
-        DirectCast(grid.CurrentCell, DataGridViewCheckBoxCell).EditingCellFormattedValue = True
-        grid.EndEdit()
-    End Sub
 
 End Class

@@ -10,12 +10,7 @@ Public Class PayoutTests
     Private ReadOnly p As String = "P" & (DateTime.Now.Ticks Mod 1000000000).ToString
 
     Public Sub New()
-        Dim f As New frmLogin
-        f.Show()
-        f.txtUserNo.Text = "admin"
-        f.txtPassword.Text = "admin"
-        Dialogs.Run(Sub() f.btnOK.PerformClick())
-        f.Close()
+        Assert.True(frmLogin.Login("admin", "admin"))
         If fMain Is Nothing OrElse Not fMain.Visible Then
             fMain = New frmMain
             Dialogs.Run(Sub() fMain.Show())
@@ -48,10 +43,6 @@ Public Class PayoutTests
                       p & no & "',1,'" & p & "','杭州','" & p & guestNo & "','客户" & p & guestNo & "','收货人'," & "'" & yfWay & "'," & yfyf & "," & dsyf & "," & dsyf & "," & dsfType & "," & dshk & "," & dshk & "," & isZZ & ",1,0)")
         db.ExecuteSql("insert into dbo.YDT_HKQSDTable(sLtdNo,YDNo,LNo,IsPass) values('0001','" & p & no & "',1," & isPass & ")")
     End Sub
-
-    Private Function Value(ByVal sql As String) As Object
-        Return db.ExecuteSqlDt(sql).Rows(0)(0)
-    End Function
 
     Private Shared Function GridRows(ByVal dg As DataGridView, ByVal col As Integer, ByVal prefix As String) As List(Of DataGridViewRow)
         Return dg.Rows.Cast(Of DataGridViewRow).Where(Function(r) CStr(r.Cells(col).Value & "").StartsWith(prefix)).ToList()

@@ -3,15 +3,9 @@
 ''' </summary>
 Public Class PrintTests
 
+    ''' <summary>The text of the one file the print makes.</summary>
     Private Shared Function Printed(ByVal print As Action) As String
-        Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
-        Directory.CreateDirectory(folder)
-        Dim before As New HashSet(Of String)(Directory.GetFiles(folder))
-        print()
-        Dim made As String = Directory.GetFiles(folder).Single(Function(f) Not before.Contains(f))
-        Dim text As String = File.ReadAllText(made)
-        File.Delete(made)
-        Return text
+        Return Prints.Run(print).Values.Single()
     End Function
 
     Private Shared Function Waybill(ByVal cod As Single, ByVal copy As Short) As PrintClass

@@ -1,5 +1,3 @@
-Imports System.Reflection
-
 ''' <summary>
 ''' Freight settlement (ucCWManage, part 1) on rows of its own: partner T14A of branch 0001, its
 ''' manifests and waybills numbered T14…, removed before and after each test.
@@ -10,12 +8,7 @@ Public Class SettlementTests
     Private Const ZcdNo As String = "0001-T14A-000001"
 
     Public Sub New()
-        Dim f As New frmLogin
-        f.Show()
-        f.txtUserNo.Text = "admin"
-        f.txtPassword.Text = "admin"
-        Dialogs.Run(Sub() f.btnOK.PerformClick())
-        f.Close()
+        Assert.True(frmLogin.Login("admin", "admin"))
         Cleanup()
         Exec("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdName,LtdShortName,YFBlout) values('0001','T14A','T14A','T14甲',10)")
     End Sub
@@ -41,19 +34,10 @@ Public Class SettlementTests
         Return New DBClass().ExecuteSql(sql)
     End Function
 
-    Private Shared Function Value(ByVal sql As String) As Object
-        Return New DBClass().ExecuteSqlDt(sql).Rows(0)(0)
-    End Function
-
     ''' <summary>A waybill of branch 0001 on manifest outNo.</summary>
     Private Shared Sub AddYD(ByVal ydNo As String, ByVal outNo As String, ByVal yfWay As String, ByVal yfyf As Single, ByVal tfyf As Single, ByVal zyf As Single, Optional ByVal fwState As Short = 0, Optional ByVal dzCode As String = "440100")
         Exec(String.Format("insert into dbo.YDT_YDFTable(sLtdNo,YDNo,LNo,outNo,IsZD,DZCode,DZText,YFWay,YFWay0,YFYF,TFYF,ZYF,FWState) values('0001','{0}',1,'{1}',1,'{8}','广州','{2}',{3},{4},{5},{6},{7})", _
                            ydNo, outNo, yfWay, YDTCommon.strYFWayToYFWay0(yfWay), yfyf, tfyf, zyf, fwState, dzCode))
-    End Sub
-
-    Private Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(2)
-        GetType(Control).GetMethod("OnDoubleClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, New Object() {EventArgs.Empty})
     End Sub
 
     <Fact>
@@ -68,7 +52,7 @@ Public Class SettlementTests
         Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
         f.cboEndLtd.SelectedValue = "T14A"
         Assert.Equal(1, f.dgZYData.Rows.Count)
-        DoubleClick(f.dgZYData, 0)
+        DoubleClick(f.dgZYData, 0, 2)
         ' The free waybill is left out and the half-paid one counts half: 300 + 50 paid, 500 collect,
         ' commission (350 + 500 - 50 - 100) * 10% = 70, balance 70 - 350.
         Assert.Equal({"350.0", "500.0", "50.0", "70.0", "-280.0"}, {f.txtYFYF.Text, f.txtTFYF.Text, f.txtZYF.Text, f.txtTC.Text, f.txtYSJE.Text})
@@ -95,7 +79,7 @@ Public Class SettlementTests
         Dim f As New frmYFJS1
         f.Show()
         f.cboEndLtd.SelectedValue = "T14A"
-        DoubleClick(f.dgZYData, 0)
+        DoubleClick(f.dgZYData, 0, 2)
         ' 10% of 300 and of 500 on the agreed line, nothing off it; the free waybill is shown but left out:
         ' commission (400 + 500 - 80 - 100) * 10% = 72.
         Assert.Equal({"30.0", "50.0", "20.0", "0.0"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(10).Value)).ToArray)
@@ -194,10 +178,6 @@ Public Class SettlementTests
         ' The day's route total loses the old freight and gains the new one.
         Assert.Equal(20, CSng(Value("select sumYFYFout from dbo.YDT_LineYFDay where LineName='T14线'")))
     End Sub
-
-    Private Shared Function Column(ByVal grid As DataGridView, ByVal col As Integer) As String()
-        Return grid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(col).Value)).ToArray
-    End Function
 
     <Fact>
     Public Sub TransshipmentSettlesTheBranchsCodFreightLessItsTransferFeeAllOrNothing()

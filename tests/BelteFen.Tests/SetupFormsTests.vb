@@ -12,12 +12,7 @@ Public Class SetupFormsTests
     Public Sub New()
         m_Db.ExecuteSql("insert into dbo.YDT_LtdGroups(LtdNo,LtdName,LtdShortName,IsPass) values('" & m_Ltd & "','测试公司','测试',1)")
         m_Db.ExecuteSql("insert into dbo.YDT_Users(UserNo,UserName,UPassword,LtdNo,UType) values('u" & m_Ltd & "','测试','pw','" & m_Ltd & "',0)")
-        Dim f As New frmLogin
-        f.Show()
-        f.txtUserNo.Text = "u" & m_Ltd
-        f.txtPassword.Text = "pw"
-        f.btnOK.PerformClick()
-        f.Close()
+        Assert.True(frmLogin.Login("u" & m_Ltd, "pw"))
         Assert.Equal(m_Ltd, CurrentLtdNo)
     End Sub
 
@@ -39,12 +34,6 @@ Public Class SetupFormsTests
     Private Shared Function RowValues(ByVal grid As DataGridView, ByVal row As Integer, ByVal ParamArray cells() As Integer) As Object()
         Return cells.Select(Function(c) grid.Rows(row).Cells(c).Value).ToArray()
     End Function
-
-    ''' <summary>A double-click on the grid's row, which has no public way to raise it.</summary>
-    Private Shared Sub DoubleClick(ByVal grid As DataGridView, ByVal row As Integer)
-        grid.CurrentCell = grid.Rows(row).Cells(0)
-        GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
-    End Sub
 
     Private Shared Function Delete(ByVal grid As DataGridView, ByVal button As Button) As List(Of String)
         grid.CurrentCell = grid.Rows(0).Cells(0)
@@ -445,13 +434,7 @@ Public Class SetupFormsTests
             f.cboState.SelectedValue = "1"
             f.btnSearch.PerformClick()
             Assert.Equal(z, f.dgView.Rows(0).Cells(0).Value)
-            Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
-            Directory.CreateDirectory(folder)
-            Dim before As String() = Directory.GetFiles(folder)
-            f.btnPrint1.PerformClick()
-            Dim printed As String = Directory.GetFiles(folder).Except(before).Single()
-            Assert.Contains(z, IO.File.ReadAllText(printed))
-            IO.File.Delete(printed)
+            Assert.Contains(z, Prints.Run(Sub() f.btnPrint1.PerformClick()).Values.Single())
         End Using
         Assert.Equal(1S, Cell("select IsJZ from dbo.YDT_YFJSTable where sLtdNo=@Ltd"))
     End Sub

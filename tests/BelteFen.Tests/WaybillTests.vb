@@ -119,31 +119,24 @@ Public Class WaybillTests
 
     <Fact>
     Public Sub SavingWithPrintingWritesTheWaybillAndItsLabels()
-        Dim folder As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "print")
-        Directory.CreateDirectory(folder)
-        Dim before As String() = Directory.GetFiles(folder)
-        Using f As New frmTuoyun0
-            f.Show()
-            f.chkPrintXP.Checked = True
-            f.chkPrintBQ.Checked = True
-            f.txtBQSL.Text = "2"
-            Assert.Empty(Enter(f, "李四", "5", "031", "100", "30"))
-        End Using
-        Dim made As String() = Directory.GetFiles(folder).Except(before).ToArray
-        Try
-            Dim yd As String() = File.ReadAllLines(made.Single(Function(p) Path.GetFileName(p).StartsWith("CrtYDOne-")))
-            Assert.Contains("txtYDNo: W9000001", yd)
-            Assert.Contains("txtshUnit: 李四", yd)
-            Assert.Contains("txtYF: 130.0 (壹佰叁拾元整)", yd)
-            Assert.Contains("txtYFWay: 现付+提付", yd)
-            Dim bq As String() = File.ReadAllLines(made.Single(Function(p) Path.GetFileName(p).StartsWith("CrtBiaoQian-")))
-            Assert.Equal("TSC TTP-244 Plus", bq(0))
-            Assert.Equal(2, bq.Count(Function(l) l = "txtDaozhan: 杭州"))
-        Finally
-            For Each p As String In made
-                File.Delete(p)
-            Next
-        End Try
+        Dim made As Dictionary(Of String, String) = Prints.Run(Sub()
+                                                                   Using f As New frmTuoyun0
+                                                                       f.Show()
+                                                                       f.chkPrintXP.Checked = True
+                                                                       f.chkPrintBQ.Checked = True
+                                                                       f.txtBQSL.Text = "2"
+                                                                       Assert.Empty(Enter(f, "李四", "5", "031", "100", "30"))
+                                                                   End Using
+                                                               End Sub)
+        Dim lines As Func(Of String, String()) = Function(name) made.Single(Function(p) p.Key.StartsWith(name)).Value.Split({vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+        Dim yd As String() = lines("CrtYDOne-")
+        Assert.Contains("txtYDNo: W9000001", yd)
+        Assert.Contains("txtshUnit: 李四", yd)
+        Assert.Contains("txtYF: 130.0 (壹佰叁拾元整)", yd)
+        Assert.Contains("txtYFWay: 现付+提付", yd)
+        Dim bq As String() = lines("CrtBiaoQian-")
+        Assert.Equal("TSC TTP-244 Plus", bq(0))
+        Assert.Equal(2, bq.Count(Function(l) l = "txtDaozhan: 杭州"))
     End Sub
 
     <Fact>
