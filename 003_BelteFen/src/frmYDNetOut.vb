@@ -9,11 +9,12 @@ Public Class frmYDNetOut
         Dim objData As New DBClass
         dgView.Rows.Clear()
         Try
-            Dim myDt As DataTable = objData.getTable("Select * From dbo.YDT_FCTable Where sLtdNo=@sLtdNo And IsYFJS=0 Order By ZDTime Desc", _
+            Dim myDt As DataTable = objData.getTable("Select F.*,H.LtdShortName From dbo.YDT_FCTable F Left Join dbo.YDT_hzGroups H On H.LtdNo=F.EndLtdNo And H.sLtdNo=F.sLtdNo" & _
+                " Where F.sLtdNo=@sLtdNo And F.IsYFJS=0 Order By F.ZDTime Desc", _
                 New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
             For i As Integer = 0 To myDt.Rows.Count - 1
                 With myDt.Rows(i)
-                    dgView.Rows.Add(.Item("ZcdNo"), objData.gethzGroupShortName(.Item("EndLtdNo"), CurrentLtdNo), _
+                    dgView.Rows.Add(.Item("ZcdNo"), Convert.ToString(.Item("LtdShortName")), _
                         If(IsDBNull(.Item("FCTime")), .Item("ZDTime"), .Item("FCTime")), .Item("TruckNo"), .Item("CYRen"), .Item("Piaoshu"), .Item("Jianshu"), _
                         strNumber(.Item("YFYF")), strNumber(.Item("TFYF")), strNumber(.Item("DaishouYF")), strNumber(.Item("DaishouHK")))
                 End With

@@ -21,8 +21,12 @@ Public Class frmZDManageLocal
             dt = New DBClassOLE().ExecuteSqlDt("Select * From YDT_FCTable Where ZDTime>=? And ZDTime<? Order By ZcdNo", _
                 dtpStart.Value.Date, dtpEnd.Value.Date.AddDays(1))
             If dt Is Nothing Then Return
+            Dim names As New Dictionary(Of String, String)
+            For Each h As DataRow In mDb.gethzGroups(CurrentLtdNo).Rows
+                names(CStr(h("LtdNo"))) = CStr(h("LtdShortName"))
+            Next
             For Each r As DataRow In dt.Rows
-                dgView.Rows.Add(r("ZcdNo"), getShortTime1(r("ZDTime")), mDb.gethzGroupShortName(r("EndLtdNo"), CurrentLtdNo), _
+                dgView.Rows.Add(r("ZcdNo"), getShortTime1(r("ZDTime")), If(names.ContainsKey(CStr(r("EndLtdNo"))), names(CStr(r("EndLtdNo"))), ""), _
                     r("TruckNo"), r("CYRen"), strNumber(r("TruckFee")), r("Piaoshu"), r("Jianshu"), strNumber(r("YFYF")), _
                     strNumber(r("TFYF")), strNumber(r("DaishouYF")), strNumber(r("DaishouHK")), strNumber(r("ZSF")), strNumber(r("BJF")))
             Next
