@@ -9,7 +9,8 @@
 '
 ' Blank lines and lines starting with # are skipped; "[name]" starts a section; "name=text" adds a
 ' text object (name and default text, both trimmed) to the current section. Names are unique in a
-' report. PrintToPrinter writes the filled report as text into the print folder (PrintFolder.vb).
+' report. PrintToPrinter writes the filled report as text into the print folder
+' (stubs/Shared/PrintFolder.vb).
 Option Strict On
 Imports System.IO
 Imports System.Text
