@@ -1,6 +1,6 @@
 ' Stand-in for Excel (Microsoft.Office.Interop.Excel), used only to run this program without it:
-' a rectangle of cells on a worksheet. Values go to the worksheet's cells; formats are kept but
-' change nothing in the text the worksheet writes.
+' a rectangle of cells on a worksheet. Values go to the worksheet's cells; formats are only
+' properties of the Range object and change nothing in the text the worksheet writes.
 Option Strict On
 
 Namespace Global.Microsoft.Office.Interop.Excel
@@ -95,128 +95,31 @@ Namespace Global.Microsoft.Office.Interop.Excel
             Return Nothing
         End Function
 
-        Public ReadOnly Property Interior() As Interior
-            Get
-                Return New Interior(Me)
-            End Get
-        End Property
+        ' Formats: plain properties of this Range object, not stored in the cells (each
+        ' Cells(...) or Range(...) is a new Range), so they change nothing in the text the
+        ' worksheet writes.
 
-        Public ReadOnly Property Font() As Font
-            Get
-                Return New Font(Me)
-            End Get
-        End Property
-
-        Public ReadOnly Property Borders() As Borders
-            Get
-                Return New Borders(Me)
-            End Get
-        End Property
-
+        Public ReadOnly Property Interior() As New Interior()
+        Public ReadOnly Property Font() As New Font()
+        Public ReadOnly Property Borders() As New Borders()
         Public Property NumberFormatLocal() As Object
-            Get
-                Return Sheet.GetFormat(Me, "NumberFormatLocal")
-            End Get
-            Set(ByVal v As Object)
-                Sheet.SetFormat(Me, "NumberFormatLocal", v)
-            End Set
-        End Property
-
         Public Property HorizontalAlignment() As Object
-            Get
-                Return Sheet.GetFormat(Me, "HorizontalAlignment")
-            End Get
-            Set(ByVal v As Object)
-                Sheet.SetFormat(Me, "HorizontalAlignment", v)
-            End Set
-        End Property
-
         Public Property VerticalAlignment() As Object
-            Get
-                Return Sheet.GetFormat(Me, "VerticalAlignment")
-            End Get
-            Set(ByVal v As Object)
-                Sheet.SetFormat(Me, "VerticalAlignment", v)
-            End Set
-        End Property
-
         Public Property MergeCells() As Object
-            Get
-                Return Sheet.GetFormat(Me, "MergeCells")
-            End Get
-            Set(ByVal v As Object)
-                Sheet.SetFormat(Me, "MergeCells", v)
-            End Set
-        End Property
-
         Public Property ShrinkToFit() As Object
-            Get
-                Return Sheet.GetFormat(Me, "ShrinkToFit")
-            End Get
-            Set(ByVal v As Object)
-                Sheet.SetFormat(Me, "ShrinkToFit", v)
-            End Set
-        End Property
     End Class
 
     Public Class Interior
-        Private ReadOnly m_Range As Range
-
-        Friend Sub New(ByVal r As Range)
-            m_Range = r
-        End Sub
-
         Public Property ColorIndex() As Object
-            Get
-                Return m_Range.Sheet.GetFormat(m_Range, "Interior.ColorIndex")
-            End Get
-            Set(ByVal v As Object)
-                m_Range.Sheet.SetFormat(m_Range, "Interior.ColorIndex", v)
-            End Set
-        End Property
     End Class
 
     Public Class Font
-        Private ReadOnly m_Range As Range
-
-        Friend Sub New(ByVal r As Range)
-            m_Range = r
-        End Sub
-
         Public Property Bold() As Object
-            Get
-                Return m_Range.Sheet.GetFormat(m_Range, "Font.Bold")
-            End Get
-            Set(ByVal v As Object)
-                m_Range.Sheet.SetFormat(m_Range, "Font.Bold", v)
-            End Set
-        End Property
-
         Public Property Size() As Object
-            Get
-                Return m_Range.Sheet.GetFormat(m_Range, "Font.Size")
-            End Get
-            Set(ByVal v As Object)
-                m_Range.Sheet.SetFormat(m_Range, "Font.Size", v)
-            End Set
-        End Property
     End Class
 
     Public Class Borders
-        Private ReadOnly m_Range As Range
-
-        Friend Sub New(ByVal r As Range)
-            m_Range = r
-        End Sub
-
         Public Property LineStyle() As Object
-            Get
-                Return m_Range.Sheet.GetFormat(m_Range, "Borders.LineStyle")
-            End Get
-            Set(ByVal v As Object)
-                m_Range.Sheet.SetFormat(m_Range, "Borders.LineStyle", v)
-            End Set
-        End Property
     End Class
 
 End Namespace

@@ -15,7 +15,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
 
         Private ReadOnly m_Name As String
         Private ReadOnly m_Values As New Dictionary(Of Long, Object)()
-        Private ReadOnly m_Formats As New List(Of FormatEntry)()
         Private ReadOnly m_PageSetup As New PageSetup()
 
         Friend Sub New(ByVal name As String)
@@ -144,27 +143,6 @@ Namespace Global.Microsoft.Office.Interop.Excel
                 text = Convert.ToString(v, CultureInfo.CurrentCulture)
             End If
             Return text.Replace(vbCrLf, " ").Replace(vbCr, " ").Replace(vbLf, " ").Replace(vbTab, " ")
-        End Function
-
-        ' ---- formats (kept so they read back; they do not change the text output) ----
-
-        Private Class FormatEntry
-            Public Row1, Col1, Row2, Col2 As Integer
-            Public Name As String
-            Public Value As Object
-        End Class
-
-        Friend Sub SetFormat(ByVal r As Global.Microsoft.Office.Interop.Excel.Range, ByVal name As String, ByVal value As Object)
-            m_Formats.Add(New FormatEntry With {.Row1 = r.Row1, .Col1 = r.Col1, .Row2 = r.Row2, .Col2 = r.Col2, .Name = name, .Value = value})
-        End Sub
-
-        ''' <summary>The format last set on a range holding the range's first cell, or Nothing.</summary>
-        Friend Function GetFormat(ByVal r As Global.Microsoft.Office.Interop.Excel.Range, ByVal name As String) As Object
-            For i As Integer = m_Formats.Count - 1 To 0 Step -1
-                Dim f As FormatEntry = m_Formats(i)
-                If f.Name = name AndAlso r.Row1 >= f.Row1 AndAlso r.Row1 <= f.Row2 AndAlso r.Col1 >= f.Col1 AndAlso r.Col1 <= f.Col2 Then Return f.Value
-            Next
-            Return Nothing
         End Function
 
     End Class
