@@ -24,33 +24,9 @@ Namespace Global.OleDb
             Return m_Inner.Read()
         End Function
 
-        Public ReadOnly Property HasRows() As Boolean
-            Get
-                Return m_Inner.HasRows
-            End Get
-        End Property
-
         Public ReadOnly Property FieldCount() As Integer
             Get
                 Return m_Inner.FieldCount
-            End Get
-        End Property
-
-        Public ReadOnly Property IsClosed() As Boolean
-            Get
-                Return m_Inner.IsClosed
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal ordinal As Integer) As Object
-            Get
-                Return GetValue(ordinal)
-            End Get
-        End Property
-
-        Default Public ReadOnly Property Item(ByVal name As String) As Object
-            Get
-                Return GetValue(GetOrdinal(name))
             End Get
         End Property
 
@@ -58,16 +34,8 @@ Namespace Global.OleDb
             Return m_Inner.GetName(ordinal)
         End Function
 
-        Public Function GetOrdinal(ByVal name As String) As Integer
-            Return m_Inner.GetOrdinal(name)
-        End Function
-
         Public Function GetFieldType(ByVal ordinal As Integer) As Type
             Return m_Inner.GetFieldType(ordinal)
-        End Function
-
-        Public Function IsDBNull(ByVal ordinal As Integer) As Boolean
-            Return m_Inner.IsDBNull(ordinal)
         End Function
 
         ''' <summary>The value as the column's type, or DBNull.</summary>
@@ -81,31 +49,10 @@ Namespace Global.OleDb
             End Try
         End Function
 
-        Public Function GetString(ByVal ordinal As Integer) As String
-            Return CStr(GetValue(ordinal))
-        End Function
-
-        Public Function GetInt32(ByVal ordinal As Integer) As Integer
-            Return Convert.ToInt32(GetValue(ordinal), CultureInfo.InvariantCulture)
-        End Function
-
-        Public Function GetDecimal(ByVal ordinal As Integer) As Decimal
-            Return Convert.ToDecimal(GetValue(ordinal), CultureInfo.InvariantCulture)
-        End Function
-
-        Public Function GetDateTime(ByVal ordinal As Integer) As DateTime
-            Dim v As Object = GetValue(ordinal)
-            If TypeOf v Is DateTime Then Return DirectCast(v, DateTime)
-            Return CDate(FromText(Convert.ToString(v, CultureInfo.InvariantCulture), GetType(DateTime)))
-        End Function
-
-        Public Sub Close()
+        ''' <summary>Closes the reader and disposes of its command.</summary>
+        Public Sub Dispose() Implements IDisposable.Dispose
             m_Inner.Close()
             m_Command.Dispose()
-        End Sub
-
-        Public Sub Dispose() Implements IDisposable.Dispose
-            Close()
         End Sub
 
         ''' <summary>The declared type of a result column, "" for an expression.</summary>
