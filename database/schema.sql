@@ -450,7 +450,6 @@ CREATE INDEX ON dbo.YDT_HKQSDTable (sLtdNo, YDNo, LNo);
 -- Procedures. Each adds the passed amounts to its statistics row, creating the row when missing
 -- (negative amounts subtract: frmYFModify passes the old amounts negated, then the new ones).
 -- sDate/CYear/CMonth pick the row; only the day of sDate counts. Each returns 0, like a T-SQL return status.
--- The text overloads take sDate as text (a parameter sent as a string) and hand on to the timestamp versions.
 
 -- Daily totals per route: YDT_LineYFDay (sLtdNo, LineName, day).
 CREATE FUNCTION dbo.yd_UpdateLineYFDay(
@@ -477,6 +476,9 @@ BEGIN
     RETURN 0;
 END $$;
 
+-- frmYFModify passes sDate from its editable date box as a string parameter, so it can be ''; the
+-- stand-in sends parameters untyped, and with this overload present they resolve to it, which takes
+-- '' (or blanks) as no date, i.e. today, instead of failing as ''::timestamp would.
 CREATE FUNCTION dbo.yd_UpdateLineYFDay(
     LineName varchar,
     sLtdNo varchar,
@@ -524,19 +526,6 @@ BEGIN
         DSFJEout = t.DSFJEout + EXCLUDED.DSFJEout;
     RETURN 0;
 END $$;
-
-CREATE FUNCTION dbo.yd_UpdatehzGroupDay(
-    LtdNo varchar,
-    sLtdNo varchar,
-    sumPSout int,
-    sumYFYFout real,
-    sumTFYFout real,
-    DSKJEout real,
-    DSFJEout real,
-    sDate text)
-RETURNS integer LANGUAGE sql AS $$
-    SELECT dbo.yd_UpdatehzGroupDay($1, $2, $3, $4, $5, $6, $7, nullif(trim($8), '')::timestamp);
-$$;
 
 -- Monthly totals per partner: YDT_hzGroups_Month (sLtdNo, partner, CYear, CMonth). The YE (balance)
 -- columns grow with the amounts here and are reduced by whatever settles them.
