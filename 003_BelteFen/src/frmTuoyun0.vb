@@ -170,7 +170,8 @@ Partial Public Class frmTuoyun0
     End Function
 
     ''' <summary>
-    ''' Writes the waybill into dbo.YDT_YDFTable for the current branch; returns the rows written.
+    ''' Writes the waybill into dbo.YDT_YDFTable for the current branch and, once written, adds it to
+    ''' its route's day totals; returns the rows written.
     ''' </summary>
     Friend Shared Function InsertYD(ByVal uYD As YDDetail) As Integer
         Dim mCols As String = "YDNo,LNo,ShouliTime,AttachID,SourceLtdNo,QyCity,DDCity,DZCode,DZText,EndLtdNo,tyUnitNo,tyUnitName,tyUnitTel,shUnitNo,shUnitName,shUnitTel," & _
@@ -179,8 +180,20 @@ Partial Public Class frmTuoyun0
         For Each mCol As String In mCols.Split(","c)
             mParas.Add(New SqlParameter("@" & mCol, If(GetType(YDDetail).GetField(mCol).GetValue(uYD), "")))
         Next
-        Return New DBClass().ExecuteSql("Insert Into dbo.YDT_YDFTable(sLtdNo," & mCols & ") values(@sLtdNo,@" & mCols.Replace(",", ",@") & ")", mParas.ToArray)
+        Dim mRows As Integer = New DBClass().ExecuteSql("Insert Into dbo.YDT_YDFTable(sLtdNo," & mCols & ") values(@sLtdNo,@" & mCols.Replace(",", ",@") & ")", mParas.ToArray)
+        If mRows = 1 Then UpdateLineYFDay(uYD.DZText, uYD.YFYF, uYD.TFYF, uYD.ShouliTime, 1)
+        Return mRows
     End Function
+
+    ''' <summary>
+    ''' Adds one waybill (uSign 1) to its route's day totals, or takes it off (uSign -1), through
+    ''' dbo.yd_UpdateLineYFDay as frmYFModify calls it.
+    ''' </summary>
+    Private Shared Sub UpdateLineYFDay(ByVal uDZText As String, ByVal uYFYF As Single, ByVal uTFYF As Single, ByVal uDate As Date, ByVal uSign As Integer)
+        Call New DBClass().ExecuteSql("Exec dbo.yd_UpdateLineYFDay @LineName=@LineName,@sLtdNo=@sLtdNo,@sumYFYFout=@sumYFYFout,@sumTFYFout=@sumTFYFout,@sDate=@sDate,@sumPSout=@sumPSout", _
+            New SqlParameter("@LineName", If(uDZText, "")), New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), New SqlParameter("@sumYFYFout", CObj(uSign * uYFYF)), _
+            New SqlParameter("@sumTFYFout", CObj(uSign * uTFYF)), New SqlParameter("@sDate", uDate), New SqlParameter("@sumPSout", CObj(uSign)))
+    End Sub
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
         Dim mYD As New YDDetail
@@ -297,15 +310,19 @@ Partial Public Class frmTuoyun0
     End Sub
 
     ''' <summary>
-    ''' Deletes the grid's current waybill unless it is already on a departure manifest (IsZD=1).
+    ''' Deletes the grid's current waybill unless it is already on a departure manifest (IsZD=1), and
+    ''' takes it off its route's day totals.
     ''' </summary>
     Private Sub DeleteYD()
         If dgView.Rows.Count = 0 OrElse dgView.CurrentCell Is Nothing Then Return
         Dim mRow As Int32 = dgView.CurrentCell.RowIndex
         If MsgBox("确实要删除该运单吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Return
+        Dim mKeys As Func(Of SqlParameter()) = Function() {New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), _
+                    New SqlParameter("@YDNo", dgView.Rows(mRow).Cells(0).Value.ToString), New SqlParameter("@LNo", CObj(Int16.Parse(dgView.Rows(mRow).Cells(1).Value.ToString)))}
         Try
-            If New DBClass().ExecuteSql("Delete From dbo.YDT_YDFTable Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo And IsZD=0", New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")), _
-                    New SqlParameter("@YDNo", dgView.Rows(mRow).Cells(0).Value.ToString), New SqlParameter("@LNo", CObj(Int16.Parse(dgView.Rows(mRow).Cells(1).Value.ToString)))) = 1 Then
+            Dim mDT As DataTable = New DBClass().getTable("Select DZText,YFYF,TFYF,ShouliTime From dbo.YDT_YDFTable Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo", mKeys())
+            If New DBClass().ExecuteSql("Delete From dbo.YDT_YDFTable Where sLtdNo=@sLtdNo And YDNo=@YDNo And LNo=@LNo And IsZD=0", mKeys()) = 1 Then
+                UpdateLineYFDay(mDT.Rows(0)("DZText").ToString, CSng(mDT.Rows(0)("YFYF")), CSng(mDT.Rows(0)("TFYF")), CDate(mDT.Rows(0)("ShouliTime")), -1)
                 dgView.Rows.RemoveAt(mRow)
                 MsgBox("删除成功!", MsgBoxStyle.Information, "提示")
             Else

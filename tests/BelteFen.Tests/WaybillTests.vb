@@ -17,6 +17,7 @@ Public Class WaybillTests
     Public Sub Dispose() Implements IDisposable.Dispose
         Dim db As New DBClass
         db.ExecuteSql("delete from dbo.YDT_YDFTable where sLtdNo='W9'")
+        db.ExecuteSql("delete from dbo.YDT_LineYFDay where sLtdNo='W9'")
         db.ExecuteSql("delete from dbo.YDT_Lines where sLtdNo='W9'")
         db.ExecuteSql("delete from dbo.YDT_Users where UserNo='w9op'")
         db.ExecuteSql("delete from dbo.YDT_LtdGroups where LtdNo='W9'")
@@ -100,6 +101,23 @@ Public Class WaybillTests
             Call New DBClass().ExecuteSql("update dbo.YDT_YDFTable set IsZD=1 where sLtdNo='W9'")
             Assert.Equal({"确实要删除该运单吗?", "删除失败,运单已发车!"}, Dialogs.Run(Sub() f.tsmdelete.PerformClick(), DialogResult.Yes))
             Assert.Equal(1, Rows("").Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub SavedWaybillsAddToTheirRoutesDayTotalsAndADeleteTakesOneOff()
+        Dim day As Func(Of Object()) = Function()
+                                           Dim r As DataRow = New DBClass().getTable("select * from dbo.YDT_LineYFDay where sLtdNo='W9'").Rows.Cast(Of DataRow).Single()
+                                           Return {r("LineName"), CDate(r("AddedDate")), CInt(r("sumPSout")), CSng(r("sumYFYFout")), CSng(r("sumTFYFout"))}
+                                       End Function
+        Using f As New frmTuoyun0
+            f.Show()
+            Enter(f, "李四", "5", "031", "100", "30")
+            Enter(f, "王五", "3", "01", "50", "0")
+            Assert.Equal({"杭州", Today, 2, 150.0F, 30.0F}, day())
+            f.dgView.CurrentCell = f.dgView.Rows(0).Cells(0)
+            Assert.Equal({"确实要删除该运单吗?", "删除成功!"}, Dialogs.Run(Sub() f.tsmdelete.PerformClick(), DialogResult.Yes))
+            Assert.Equal({"杭州", Today, 1, 50.0F, 0.0F}, day())
         End Using
     End Sub
 
