@@ -44,6 +44,7 @@ Public Class frmLogin
         CurrentLen = CShort(r("Len"))
         CurrentLowYF = CSng(r("LowYF"))
         CurrentBJV = CSng(r("BJV"))
+        PrintType = CShort(r("PrintType"))
         CurrentDay = Now.Date
         CurrentYear = CurrentDay.Year
         CurrentMonth = CurrentDay.Month

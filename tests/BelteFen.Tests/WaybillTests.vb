@@ -158,6 +158,25 @@ Public Class WaybillTests
     End Sub
 
     <Fact>
+    Public Sub ACompanyWithPrintTypeOnePrintsTheTwoCopyWaybill()
+        Call New DBClass().ExecuteSql("update dbo.YDT_LtdGroups set PrintType=1 where LtdNo='W9'")
+        Assert.True(frmLogin.Login("w9op", "pw"))
+        Dim made As Dictionary(Of String, String) = Prints.Run(Sub()
+                                                                   Using f As New frmTuoyun0
+                                                                       f.Show()
+                                                                       f.chkPrintXP.Checked = True
+                                                                       Assert.Empty(Enter(f, "李四", "5", "031", "100", "30"))
+                                                                   End Using
+                                                               End Sub)
+        Dim yd As String() = made.Single().Value.Split({vbCrLf, vbLf, vbCr}, StringSplitOptions.None)
+        Assert.StartsWith("CrtYDTwo1-", made.Single().Key)
+        Assert.Contains("txtYDNo: W9000001", yd)
+        Assert.Contains("txtYDNo1: W9000001", yd)
+        Assert.Contains("txtshUnit1: 李四", yd)
+        Assert.Contains("txtYF: 130.0 (壹佰叁拾元整)", yd)
+    End Sub
+
+    <Fact>
     Public Sub SecondScreenRefusesAMissingDestinationAndSavesAndListsTheWaybill()
         Using f As New frmTuoyun1
             f.Show()
