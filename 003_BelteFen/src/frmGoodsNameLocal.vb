@@ -204,6 +204,21 @@ Public Class frmGoodsNameLocal
       SaveED()
    End Sub
 
+   Private Sub btnDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDel.Click
+      If dgView.CurrentCell Is Nothing Then Exit Sub
+      Dim rowIndex As Integer = dgView.CurrentCell.RowIndex
+      If MsgBox("确实要删除该货物名称吗?", MsgBoxStyle.Information + MsgBoxStyle.YesNo, "提示") <> MsgBoxResult.Yes Then Exit Sub
+      Try
+         Call New DBClassOLE().ExecuteSql("Delete From YDT_GoodsName Where GNo=?", dgView.Rows(rowIndex).Cells(0).Value)
+         dgView.Rows.RemoveAt(rowIndex)
+         ResetControl()
+         mAction = 0
+         MsgBox("删除成功!", MsgBoxStyle.Information, "提示")
+      Catch ex As Exception
+         MsgBox("删除失败:" + ex.Message, MsgBoxStyle.Information, "提示")
+      End Try
+   End Sub
+
    Private Sub btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnClose.Click
       Close()
    End Sub

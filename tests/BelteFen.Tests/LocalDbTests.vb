@@ -71,6 +71,22 @@ Public Class LocalDbTests
     End Sub
 
     <Fact>
+    Public Sub GoodsNameFormDeletesTheSelectedNameOnlyWhenConfirmed()
+        Dim db As New DBClassOLE
+        db.ExecuteSql("Insert Into YDT_GoodsName(GNo,GName,GNote,XuHao) values('0701','电器','',1)")
+        db.ExecuteSql("Insert Into YDT_GoodsName(GNo,GName,GNote,XuHao) values('0702','家具','',2)")
+        Using f As New frmGoodsNameLocal
+            f.Show()
+            f.dgView.CurrentCell = f.dgView.Rows(1).Cells(0)
+            Assert.Equal({"确实要删除该货物名称吗?"}, Dialogs.Run(Sub() f.btnDel.PerformClick(), DialogResult.No))
+            Assert.Equal(2, f.dgView.Rows.Count)
+            Assert.Equal({"确实要删除该货物名称吗?", "删除成功!"}, Dialogs.Run(Sub() f.btnDel.PerformClick(), DialogResult.Yes))
+            Assert.Equal({"0701"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value.ToString))
+        End Using
+        Assert.Equal({"0701"}, db.ExecuteSqlDt("Select GNo From YDT_GoodsName").Rows.Cast(Of DataRow).Select(Function(r) r(0).ToString))
+    End Sub
+
+    <Fact>
     Public Sub AppendPutsTheTickedWaybillsOnTheManifest()
         AddWaybill("YD1", "0002", 2, 10)
         AddWaybill("YD2", "0002", 3, 20)
