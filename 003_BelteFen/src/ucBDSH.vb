@@ -55,7 +55,7 @@ Public Class ucBDSH
             ' The match is by window title, so this string must stay identical to the title given
             ' to the new window below; note it differs from the button caption.
             If f.Text = "本地收货业务" Then
-                f.Focus()
+                f.Activate()
                 ' Show makes a hidden child visible again, and Exit Sub keeps a second copy from
                 ' being created.
                 f.Show()
@@ -78,7 +78,7 @@ Public Class ucBDSH
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim f As Form = fMain.MdiChildren.GetValue(i)
             If f.Text = "发车制单" Then
-                f.Focus()
+                f.Activate()
                 f.Show()
                 Exit Sub
             End If
@@ -96,7 +96,7 @@ Public Class ucBDSH
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim f As Form = fMain.MdiChildren.GetValue(i)
             If f.Text = "清单管理" Then
-                f.Focus()
+                f.Activate()
                 f.Show()
                 Exit Sub
             End If
@@ -114,7 +114,7 @@ Public Class ucBDSH
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim f As Form = fMain.MdiChildren.GetValue(i)
             If f.Text = "运单上传" Then
-                f.Focus()
+                f.Activate()
                 f.Show()
                 Exit Sub
             End If
@@ -132,7 +132,7 @@ Public Class ucBDSH
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim f As Form = fMain.MdiChildren.GetValue(i)
             If f.Text = "运单查询" Then
-                f.Focus()
+                f.Activate()
                 f.Show()
                 Exit Sub
             End If

@@ -94,7 +94,7 @@ Public Class ucCWManage
             If frm.Text = "运费结算-按实际值" Then
                 ' Brings the open window forward. Leaving early keeps a single window of each
                 ' kind.
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -116,7 +116,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "运费结算-按协议结算" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -133,7 +133,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "到达货运费结算" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -150,7 +150,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "大客户月结运费" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -167,7 +167,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "柜员日清查询(全部)" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -184,7 +184,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "到达货转运运费结算" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -201,7 +201,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "代收款发放复核" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If
@@ -229,7 +229,7 @@ Public Class ucCWManage
             For i = 0 To fMain.MdiChildren.Length - 1
                 Dim frm As Form = fMain.MdiChildren.GetValue(i)
                 If frm.Text = "代收款银行转帐" Then
-                    frm.Focus()
+                    frm.Activate()
                     frm.Show()
                     Exit Sub
                 End If
@@ -253,7 +253,7 @@ Public Class ucCWManage
             For i = 0 To fMain.MdiChildren.Length - 1
                 Dim frm As Form = fMain.MdiChildren.GetValue(i)
                 If frm.Text = "代收款手工发放" Then
-                    frm.Focus()
+                    frm.Activate()
                     frm.Show()
                     Exit Sub
                 End If
@@ -277,7 +277,7 @@ Public Class ucCWManage
         For i = 0 To fMain.MdiChildren.Length - 1
             Dim frm As Form = fMain.MdiChildren.GetValue(i)
             If frm.Text = "代收运费结算" Then
-                frm.Focus()
+                frm.Activate()
                 frm.Show()
                 Exit Sub
             End If

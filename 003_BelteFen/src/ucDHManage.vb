@@ -87,7 +87,7 @@ Public Class ucDHManage
             For index As Integer = 0 To fMain.MdiChildren.Length - 1
                 Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
                 If mdiChildForm.Text = "运单联网签收" Then
-                    mdiChildForm.Focus()
+                    mdiChildForm.Activate()
                     ' Show also brings back a child that was hidden rather than closed.
                     mdiChildForm.Show()
                     ' Exit Sub stops at the first match, so at most one existing window is brought
@@ -112,7 +112,7 @@ Public Class ucDHManage
             For index As Integer = 0 To fMain.MdiChildren.Length - 1
                 Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
                 If mdiChildForm.Text = "运单手工录入" Then
-                    mdiChildForm.Focus()
+                    mdiChildForm.Activate()
                     mdiChildForm.Show()
                     Exit Sub
                 End If
@@ -135,7 +135,7 @@ Public Class ucDHManage
         For index As Integer = 0 To fMain.MdiChildren.Length - 1
             Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
             If mdiChildForm.Text = "到达货管理" Then
-                mdiChildForm.Focus()
+                mdiChildForm.Activate()
                 mdiChildForm.Show()
                 Exit Sub
             End If
@@ -154,7 +154,7 @@ Public Class ucDHManage
         For index As Integer = 0 To fMain.MdiChildren.Length - 1
             Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
             If mdiChildForm.Text = "到达货库存管理" Then
-                mdiChildForm.Focus()
+                mdiChildForm.Activate()
                 mdiChildForm.Show()
                 Exit Sub
             End If
@@ -171,7 +171,7 @@ Public Class ucDHManage
             For index As Integer = 0 To fMain.MdiChildren.Length - 1
                 Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
                 If mdiChildForm.Text = "提货业务受理" Then
-                    mdiChildForm.Focus()
+                    mdiChildForm.Activate()
                     mdiChildForm.Show()
                     Exit Sub
                 End If
@@ -191,7 +191,7 @@ Public Class ucDHManage
             For index As Integer = 0 To fMain.MdiChildren.Length - 1
                 Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
                 If mdiChildForm.Text = "到达货转运明细" Then
-                    mdiChildForm.Focus()
+                    mdiChildForm.Activate()
                     mdiChildForm.Show()
                     Exit Sub
                 End If
@@ -211,7 +211,7 @@ Public Class ucDHManage
             For index As Integer = 0 To fMain.MdiChildren.Length - 1
                 Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
                 If mdiChildForm.Text = "运单联网分发" Then
-                    mdiChildForm.Focus()
+                    mdiChildForm.Activate()
                     mdiChildForm.Show()
                     Exit Sub
                 End If
@@ -233,7 +233,7 @@ Public Class ucDHManage
             For index As Integer = 0 To fMain.MdiChildren.Length - 1
                 Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
                 If mdiChildForm.Text = "提货记录查询(方式二)" Then
-                    mdiChildForm.Focus()
+                    mdiChildForm.Activate()
                     mdiChildForm.Show()
                     Exit Sub
                 End If
@@ -260,7 +260,7 @@ Public Class ucDHManage
         For index As Integer = 0 To fMain.MdiChildren.Length - 1
             Dim mdiChildForm As Form = CType(fMain.MdiChildren.GetValue(index), Form)
             If mdiChildForm.Text = "转运货物回款管理" Then
-                mdiChildForm.Focus()
+                mdiChildForm.Activate()
                 mdiChildForm.Show()
                 Exit Sub
             End If

@@ -37,6 +37,32 @@ Public Class ArrivalManageTests
     End Sub
 
     <Fact>
+    Public Sub PanelButtonBringsItsOpenScreenToTheFront()
+        If fMain Is Nothing OrElse Not fMain.Visible Then
+            fMain = New frmMain
+            Dialogs.Run(Sub() fMain.Show())
+        End If
+        Dim panel As New ucDHManage
+        Try
+            Dialogs.Run(Sub()
+                            fMain.ShowPanel(panel)
+                            panel.btnDHSearch.PerformClick()
+                        End Sub)
+            Dim screen As Form = fMain.ActiveMdiChild
+            Assert.Equal("到达货管理", screen.Text)
+            panel.FindForm().Activate()
+            Assert.NotSame(screen, fMain.ActiveMdiChild)
+            Dialogs.Run(Sub() panel.btnDHSearch.PerformClick())
+            Assert.Same(screen, fMain.ActiveMdiChild)
+            Assert.Single(fMain.MdiChildren.OfType(Of frmDHManage))
+        Finally
+            For Each f As Form In fMain.MdiChildren
+                f.Close()
+            Next
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ManageListsManifestsByArrivalDateWithTheirWaybillsAndAddsANewManifest()
         AddZcd(m_Ltd & "-A", Today.ToString("yyyy-MM-dd"))
         AddZcd(m_Ltd & "-B", m_Old)
