@@ -22,6 +22,7 @@ Public Class Form1
             txtMsg.Text = "程序复制成功 ." & vbCrLf & vbCrLf
         Catch ex As Exception
             txtMsg.Text = "程序复制失败,请重新操作!" & ex.Message & vbCrLf & vbCrLf
+            If exeBackup <> "" AndAlso IO.File.Exists(exeBackup) Then IO.File.Move(exeBackup, Application.StartupPath & "\BelteFen.exe")
             Return
         End Try
 

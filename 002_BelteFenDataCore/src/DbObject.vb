@@ -21,6 +21,7 @@ Public Class DbObject
         Set(ByVal Value As String)
             If Value.Trim <> "" Then
                 myConnectionString = Value
+                myConnection.ConnectionString = Value
             End If
         End Set
     End Property
@@ -213,6 +214,7 @@ Public Class DbObject
             Dim myReader As SqlDataReader = myCommand.ExecuteReader(CommandBehavior.CloseConnection)
             Return myReader
         Catch ex As Exception
+            myConnection.Close()
             Throw New AppException("执行sql语句:" & sql & " " & _
                 "发生错误:" & ex.Message)
         Finally
@@ -238,14 +240,17 @@ Public Class DbObject
     '=================================================================
     Protected Function RunProcedure(ByVal StoredProcName As String, ByVal parameters() As IDataParameter, ByRef rowsAffected As Integer) As Integer
         myConnection.Open()
-        Dim command As SqlCommand = BuildIntCommand(StoredProcName, parameters)
-        rowsAffected = command.ExecuteNonQuery()
-        Dim result As Integer
-        ' The procedure's RETURN value is available only after execution has finished. The
-        ' name must match the one set in BuildIntCommand.
-        result = CType(command.Parameters("ReturnValue").Value, Integer)
-        myConnection.Close()
-        Return result
+        Try
+            Dim command As SqlCommand = BuildIntCommand(StoredProcName, parameters)
+            rowsAffected = command.ExecuteNonQuery()
+            Dim result As Integer
+            ' The procedure's RETURN value is available only after execution has finished. The
+            ' name must match the one set in BuildIntCommand.
+            result = CType(command.Parameters("ReturnValue").Value, Integer)
+            Return result
+        Finally
+            myConnection.Close()
+        End Try
     End Function
 
 
@@ -254,28 +259,39 @@ Public Class DbObject
         myCommand.CommandType = CommandType.StoredProcedure
         Dim returnReader As SqlDataReader
         myConnection.Open()
-        returnReader = myCommand.ExecuteReader(CommandBehavior.CloseConnection)
+        Try
+            returnReader = myCommand.ExecuteReader(CommandBehavior.CloseConnection)
+        Catch
+            myConnection.Close()
+            Throw
+        End Try
         Return returnReader
     End Function
 
     Protected Function RunProcedure(ByVal StoredProcName As String, ByVal Paras() As IDataParameter, ByVal tableName As String) As DataSet
         Dim DataS As New DataSet()
         myConnection.Open()
-        Dim adapter As New SqlDataAdapter()
-        adapter.SelectCommand = BuildQueryCommand(StoredProcName, Paras)
-        ' Fill leaves an already open connection open, so it has to be closed explicitly.
-        adapter.Fill(DataS, tableName)
-        myConnection.Close()
+        Try
+            Dim adapter As New SqlDataAdapter()
+            adapter.SelectCommand = BuildQueryCommand(StoredProcName, Paras)
+            ' Fill leaves an already open connection open, so it has to be closed explicitly.
+            adapter.Fill(DataS, tableName)
+        Finally
+            myConnection.Close()
+        End Try
         Return DataS
     End Function
 
     Protected Sub RunProcedure(ByVal StoredProcName As String, ByVal Paras() As IDataParameter, ByVal tableName As String, _
         ByVal DataS As DataSet)
         myConnection.Open()
-        Dim adapter As New SqlDataAdapter()
-        adapter.SelectCommand = BuildIntCommand(StoredProcName, Paras)
-        adapter.Fill(DataS, tableName)
-        myConnection.Close()
+        Try
+            Dim adapter As New SqlDataAdapter()
+            adapter.SelectCommand = BuildIntCommand(StoredProcName, Paras)
+            adapter.Fill(DataS, tableName)
+        Finally
+            myConnection.Close()
+        End Try
     End Sub
 
     ''' <summary>

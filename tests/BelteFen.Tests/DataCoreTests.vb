@@ -11,6 +11,12 @@ Public Class DataCoreTests
         Public Sub New()
             MyBase.New(YDTCommon.GetConnString())
         End Sub
+        Public Function Reader(ByVal name As String) As SqlDataReader
+            Return RunProcedure(name, New IDataParameter() {})
+        End Function
+        Public Function Run(ByVal name As String) As Integer
+            Return RunProcedure(name, New IDataParameter() {}, 0)
+        End Function
         Public Function UpdateLineYFDay(ByVal lineName As String, ByVal amount As Single) As Integer
             Dim rows As Integer
             Dim paras() As IDataParameter = {New SqlParameter("@LineName", lineName), New SqlParameter("@sLtdNo", "T3"),
@@ -47,6 +53,17 @@ Public Class DataCoreTests
         Dim ex As AppException = Assert.Throws(Of AppException)(Function() db.ExecuteSql("update dbo.YDT_NoSuchTable set a=1"))
         Assert.Contains("ydt_nosuchtable", ex.Message.ToLower())
         Assert.Equal(0, db.ExecuteCount("select count(*) from dbo.YDT_GoodsName where GNo='T399'"))
+        ' A failed reader or procedure leaves the shared connection closed for the next call.
+        Assert.Throws(Of AppException)(Function() db.ExecuteSqlReader("select a from dbo.YDT_NoSuchTable"))
+        Assert.Equal(0, db.ExecuteCount("select count(*) from dbo.YDT_GoodsName where GNo='T399'"))
+        Dim procs As New ProcedureDb
+        Assert.ThrowsAny(Of SqlException)(Function() procs.Reader("dbo.yd_NoSuchProc"))
+        Assert.ThrowsAny(Of SqlException)(Function() procs.Run("dbo.yd_NoSuchProc"))
+        Assert.Equal(0, procs.ExecuteCount("select count(*) from dbo.YDT_GoodsName where GNo='T399'"))
+        ' A new connection string is the one the next call uses.
+        Dim moved As New DbObject("Data Source=127.0.0.1,1;Initial Catalog=none;User ID=sa;Password=x;Connect Timeout=2")
+        moved.ConnectionString = YDTCommon.GetConnString()
+        Assert.Equal(0, moved.ExecuteCount("select count(*) from dbo.YDT_GoodsName where GNo='T399'"))
     End Sub
 
     <Fact>
