@@ -15,14 +15,17 @@ Public Class frmMsg
         Dim p1 As PointF = New PointF(0, Me.Height / 2)
         Dim brush As System.Drawing.Drawing2D.LinearGradientBrush = New System.Drawing.Drawing2D.LinearGradientBrush(p, p1, Color.LightBlue, Color.RoyalBlue)
         e.Graphics.FillRectangle(brush, 0, 0, Me.Width, CSng(Me.Height / 2))
+        brush.Dispose()
         p = New PointF(0, 0)
         p1 = New PointF(0, Me.Height / 2 + 1)
         brush = New System.Drawing.Drawing2D.LinearGradientBrush(p, p1, Color.Navy, Color.RoyalBlue)
         ' Starts one pixel above the midline so the two bands overlap and no seam shows.
         e.Graphics.FillRectangle(brush, 0, CSng(Me.Height / 2 - 1), Me.Width, CSng(Me.Height / 2 + 1))
+        brush.Dispose()
         Dim f As Font = New Font("宋体", 12)
         ' Centring assumes each character is about one font height wide.
         e.Graphics.DrawString(MSGT, f, Brushes.White, Me.Width / 2 - (MSGT.Length * f.Height / 2), Me.Height / 2 - (f.Height / 2))
+        f.Dispose()
     End Sub
 
     Private Sub frmMsg_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

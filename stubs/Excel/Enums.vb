@@ -12,6 +12,10 @@ Namespace Global.Microsoft.Office.Interop.Excel
         xlHAlignCenter
     End Enum
 
+    Public Enum XlFileFormat
+        xlExcel8 = 56
+    End Enum
+
     Public Enum XlVAlign
         xlVAlignBottom
     End Enum

@@ -76,8 +76,9 @@ Public Class EmportData
         Dim myrow As Integer = 0
         Dim mycol As Integer = 0
 
+        Dim vvn As ApplicationClass = Nothing
         Try
-            Dim vvn As New ApplicationClass()
+            vvn = New ApplicationClass()
             If vvn Is Nothing Then
                 msgFrm.Close()
                 MsgBox("无法创建Excel对象,可能你的电脑上没有安装Excel!", MsgBoxStyle.Information, "提示")
@@ -152,8 +153,9 @@ Public Class EmportData
             If IO.File.Exists(m_SaveFileName) = True Then
                 IO.File.Delete(m_SaveFileName)
             End If
-            ' Missing leaves every optional SaveAs argument at Excel's default.
-            xs.SaveAs(m_SaveFileName, miss, _
+            ' The .xls name is saved in the Excel 97-2003 format; Missing leaves every other optional
+            ' SaveAs argument at Excel's default.
+            xs.SaveAs(m_SaveFileName, XlFileFormat.xlExcel8, _
                 miss, miss, _
                 miss, miss, _
                 miss, miss, miss, _
@@ -167,6 +169,7 @@ Public Class EmportData
             MsgBox("导出成功!", MsgBoxStyle.Information, "提示")
         Catch ex As Exception
             msgFrm.Close()
+            If vvn IsNot Nothing Then vvn.Quit()
             MsgBox("导出文件错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
     End Sub
@@ -192,8 +195,9 @@ Public Class EmportData
         Dim myrow As Integer = 0
         Dim mycol As Integer = 0
 
+        Dim vvn As ApplicationClass = Nothing
         Try
-            Dim vvn As New ApplicationClass()
+            vvn = New ApplicationClass()
             If vvn Is Nothing Then
                 msgFrm.Close()
                 MsgBox("无法创建Excel对象,可能你的电脑上没有安装Excel!", MsgBoxStyle.Information, "提示")
@@ -268,7 +272,7 @@ Public Class EmportData
                 IO.File.Delete(m_SaveFileName)
             End If
 
-            xs.SaveAs(m_SaveFileName, miss, _
+            xs.SaveAs(m_SaveFileName, XlFileFormat.xlExcel8, _
             miss, miss, _
             miss, miss, _
             miss, miss, miss, _
@@ -285,6 +289,7 @@ Public Class EmportData
             MsgBox("导出成功!", MsgBoxStyle.Information, "提示")
         Catch ex As Exception
             msgFrm.Close()
+            If vvn IsNot Nothing Then vvn.Quit()
             MsgBox("导出文件错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
@@ -403,6 +408,7 @@ Public Class EmportData
 
         Catch ex As Exception
             msgFrm.Close()
+            If vvn IsNot Nothing Then vvn.Quit()
             MsgBox("打印错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
