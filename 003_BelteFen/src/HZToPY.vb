@@ -13,7 +13,8 @@ Public Class HZToPY
 
     Public Function GetPYChar(ByVal c As String) As String
         Dim array() As Byte = New Byte(1) {}
-        array = System.Text.Encoding.Default.GetBytes(c)
+        array = System.Text.Encoding.GetEncoding("GB2312").GetBytes(c)
+        If array.Length < 2 Then Return "*"
         Dim i As Integer = CInt(Fix(array(0))) * 256 + CInt(Fix(array(1)))
 
         If i >= 45217 AndAlso i <= 45252 Then

@@ -107,9 +107,9 @@ Public Class frmGoodsNameLocal
             ' Single quotes are doubled so names and notes can contain them inside the SQL
             ' literals.
             msql = "Insert Into YDT_GoodsName(GNo,GName,GNote,XuHao) values('"
-            ' XuHao is the number after the user prefix, read back from the code's last two
-            ' characters. For example, "0705" gives 5.
-            msql &= EDNo.Replace("'", "''") & "','" & EDName.Replace("'", "''") & "','" & Note.Replace("'", "''") & "'," & CStr(Integer.Parse(Strings.Right(EDNo, 2))) & ")"
+            ' XuHao is the number after the user prefix, read back from the code. For example,
+            ' user number "07" and "0705" give 5, "07100" gives 100.
+            msql &= EDNo.Replace("'", "''") & "','" & EDName.Replace("'", "''") & "','" & Note.Replace("'", "''") & "'," & CStr(Integer.Parse(EDNo.Substring(CurrentUserNo.Length))) & ")"
 
             DE = DBC.ExecuteSql(msql)
             ' Only exactly one affected row counts as success. The form is reset only then, so a

@@ -68,6 +68,17 @@ Public Class LocalDbTests
         End Using
         Dim dt As DataTable = New DBClassOLE().ExecuteSqlDt("Select GNo,GName,GNote,XuHao From YDT_GoodsName")
         Assert.Equal({"0701", "家电", "易碎", 1L}, dt.Rows(0).ItemArray)
+
+        ' After the 99th name the numbers go on with three digits.
+        Call New DBClassOLE().ExecuteSql("Update YDT_GoodsName Set GNo='0799',XuHao=99")
+        Using f As New frmGoodsNameLocal
+            f.Show()
+            f.btnNew.PerformClick()
+            f.txtEDName.Text = "灯具"
+            Assert.Equal({"添加成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
+            f.btnNew.PerformClick()
+            Assert.Equal("07101", f.txtEDNo.Text)
+        End Using
     End Sub
 
     <Fact>

@@ -82,6 +82,7 @@ Public Class SetupFormsTests
             Assert.Equal({"请选择线路!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             f.cboLineName.Text = "正定开发区"
             Assert.Equal("L001", f.lblLineCode.Text)
+            Assert.Equal("zd*kfq", New HZToPY().GetPYString("正定 开发区"))
             f.chkIsFee.Checked = True
             Assert.Equal({"请选择手续费收取方式!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             f.cboFeeType.SelectedIndex = 2
@@ -256,6 +257,16 @@ Public Class SetupFormsTests
 
             Assert.Equal({"确实要删除该货物名称吗?", "删除成功!"}, Delete(f.dgView, f.btnDel))
             Assert.Equal(0, f.dgView.Rows.Count)
+
+            ' After the 99th name the numbers go on with three digits.
+            m_Db.ExecuteSql("insert into dbo.YDT_GoodsName(GNo,GName,sLtdNo,UserNo) values('u" & m_Ltd & "99','灯具','" & m_Ltd & "','u" & m_Ltd & "')")
+            f.btnNew.PerformClick()
+            Assert.Equal("u" & m_Ltd & "100", f.txtEDNo.Text)
+            f.txtEDName.Text = "箱包"
+            Assert.Equal({"添加成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
+            f.btnNew.PerformClick()
+            Assert.Equal("u" & m_Ltd & "101", f.txtEDNo.Text)
+            m_Db.ExecuteSql("delete from dbo.YDT_GoodsName where sLtdNo='" & m_Ltd & "'")
         End Using
         Assert.Null(Cell("select GNo from dbo.YDT_GoodsName where sLtdNo=@Ltd"))
     End Sub
