@@ -30,6 +30,7 @@ Public Class frmLineSet
             introw = dgView.Rows.Add("", "共" & lrCount.ToString & "条记录")
             dgView.Rows(introw).DefaultCellStyle.BackColor = Color.LightBlue
         Catch ee As Exception
+            If dr IsNot Nothing Then dr.Close()
             MsgBox("加载数据错误!", MsgBoxStyle.Information, "提示")
         End Try
     End Sub
@@ -62,6 +63,7 @@ Public Class frmLineSet
             introw = dgView.Rows.Add("", "共" & lrCount.ToString & "条记录")
             dgView.Rows(introw).DefaultCellStyle.BackColor = Color.LightBlue
         Catch ee As Exception
+            If dr IsNot Nothing Then dr.Close()
             MsgBox("加载数据错误!", MsgBoxStyle.Information, "提示")
         End Try
     End Sub
@@ -118,7 +120,7 @@ Public Class frmLineSet
 
             End With
         Catch ee As Exception
-
+            MsgBox("加载合作单位错误!", MsgBoxStyle.Information, "提示")
         End Try
     End Sub
     Private Sub chLines()
@@ -268,15 +270,18 @@ Public Class frmLineSet
         If RowIndex < 0 Then Exit Sub
         ' Skips the count row, whose Tag and disabled cell are empty.
         If dgView.Rows(RowIndex).Cells(0).Value.ToString.Trim.Length > 0 Then
-            cboEndLtdNo.SelectedValue = dgView.Rows(RowIndex).Cells(0).Value.ToString.Trim
-            cboLines.SelectedValue = dgView.Rows(RowIndex).Cells(2).Value.ToString.Trim
-            cboLineType.SelectedValue = dgView.Rows(RowIndex).Cells(4).Tag.ToString.Trim
             ' The row's original partner and line code are kept apart from the combos, because the
-            ' edit may change both and the update must still find the old row.
+            ' edit may change both and the update must still find the old row. The row is read
+            ' before the partner combo changes, since that reloads the grid.
             m_LtdNo = dgView.Rows(RowIndex).Cells(0).Value.ToString.Trim
             m_LineCode = dgView.Rows(RowIndex).Cells(2).Value.ToString.Trim
+            Dim uLineType As String = dgView.Rows(RowIndex).Cells(4).Tag.ToString.Trim
+            Dim uStop As String = dgView.Rows(RowIndex).Cells(5).Value.ToString.Trim
+            cboEndLtdNo.SelectedValue = m_LtdNo
+            cboLines.SelectedValue = m_LineCode
+            cboLineType.SelectedValue = uLineType
             ' Any text other than 是 in the disabled column unchecks the box.
-            If dgView.Rows(RowIndex).Cells(5).Value.ToString.Trim = "是" Then
+            If uStop = "是" Then
                 chkStop.Checked = True
             Else
                 chkStop.Checked = False

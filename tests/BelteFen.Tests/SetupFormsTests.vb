@@ -317,6 +317,16 @@ Public Class SetupFormsTests
             Assert.Equal("共0条记录", f.dgView.Rows(0).Cells(1).Value)
         End Using
         Assert.Null(Cell("select LtdNo from dbo.YDT_Group_Lines where sLtdNo=@Ltd"))
+
+        ' A row of another partner than the one chosen is edited as it was listed.
+        m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName) values('" & m_Ltd & "','Q" & m_Ltd & "','通达')")
+        m_Db.ExecuteSql("insert into dbo.YDT_Group_Lines(sLtdNo,LtdNo,LineCode,LineType) values('" & m_Ltd & "','Q" & m_Ltd & "','130100',1)")
+        m_Db.ExecuteSql("insert into dbo.YDT_Group_Lines(sLtdNo,LtdNo,LineCode,LineType,IsStop) values('" & m_Ltd & "','" & p & "','130200',2,1)")
+        Using f As New frmLineSet
+            f.Show()
+            DoubleClick(f.dgView, Column(f.dgView, 0).IndexOf("Q" & m_Ltd))
+            Assert.Equal({"Q" & m_Ltd, "130100", "1", False}, {f.cboEndLtdNo.SelectedValue, f.cboLines.SelectedValue, f.cboLineType.SelectedValue, f.chkStop.Checked})
+        End Using
     End Sub
 
     <Fact>
@@ -361,6 +371,16 @@ Public Class SetupFormsTests
             Assert.Equal("共0条记录", f.dgView.Rows(0).Cells(1).Value)
         End Using
         Assert.Null(Cell("select Bl from dbo.YDT_DHBl where sLtdNo=@Ltd"))
+
+        ' A row of another company than the one chosen is edited as it was listed.
+        m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName) values('" & m_Ltd & "','Q" & m_Ltd & "','通达')")
+        m_Db.ExecuteSql("insert into dbo.YDT_DHBl(sLtdNo,LtdNo,LineCode,Bl) values('" & m_Ltd & "','Q" & m_Ltd & "','130100',20)")
+        m_Db.ExecuteSql("insert into dbo.YDT_DHBl(sLtdNo,LtdNo,LineCode,Bl) values('" & m_Ltd & "','" & p & "','130200',30)")
+        Using f As New frmDHBl
+            f.Show()
+            DoubleClick(f.dgView, Column(f.dgView, 0).IndexOf("Q" & m_Ltd))
+            Assert.Equal({"Q" & m_Ltd, "130100", "20"}, {f.cboEndLtdNo.SelectedValue, f.cboLines.SelectedValue, f.txtbL.Text})
+        End Using
     End Sub
 
     <Fact>
