@@ -27,7 +27,7 @@ Public Class frmDHYFJS
             chhz.chhzGroups(CurrentLtdNo, cboEndLtd)
 
         Catch ex As Exception
-
+            MsgBox("加载合作单位错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
     End Sub
@@ -122,6 +122,9 @@ Public Class frmDHYFJS
         Dim ZCID As Integer = 0
         Dim EndLtdNo As String
         dgZYData.Rows.Clear()
+        ' A manifest opened under the previous partner is cleared, so it is not saved at this
+        ' partner's rate.
+        ResetControl()
 
         Try
             EndLtdNo = cboEndLtd.SelectedValue.ToString.Trim
@@ -267,7 +270,10 @@ Public Class frmDHYFJS
 
         sqlConn = GetConnString()
         Dim myconn As New SqlClient.SqlConnection(sqlConn)
-        myconn.Open()
+        Try
+            myconn.Open()
+        Catch
+        End Try
         If myconn.State <> ConnectionState.Open Then
             If myconn.State <> ConnectionState.Closed Then
                 myconn.Close()
@@ -323,9 +329,10 @@ Public Class frmDHYFJS
                     myTrans.Commit()
                     msg.Close()
                     MsgBox("保存成功", MsgBoxStyle.Information, "提示")
-                    ' Removes the manifest row that is current now, then clears the form for the
-                    ' next one.
-                    dgZYData.Rows.RemoveAt(dgZYData.CurrentCell.RowIndex)
+                    ' Removes the saved manifest's row, then clears the form for the next one.
+                    For r As Integer = dgZYData.Rows.Count - 1 To 0 Step -1
+                        If Convert.ToString(dgZYData.Rows(r).Cells(2).Value).Trim = txtZcdNo.Text.Trim Then dgZYData.Rows.RemoveAt(r)
+                    Next
                     ResetControl()
                 Else
                     myTrans.Rollback()

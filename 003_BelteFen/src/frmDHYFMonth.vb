@@ -54,11 +54,11 @@ Public Class frmDHYFMonth
         Dim k As Int32 = 0
         Dim sql As String
         Dim dt As DataTable
-        Dim sumYFYF, sumZYF, sumTC, sumTFYF, sumDFJE, sumXSJE As Single
-        Dim sumYSJE, sumYFJE As Single
+        Dim sumYFYF, sumZYF, sumTC, sumTFYF, sumDFJE, sumXSJE As Double
+        Dim sumYSJE, sumYFJE As Double
         sumTC = 0
         sumTFYF = 0
-        Dim sumTruckFee As Single
+        Dim sumTruckFee As Double
         sumZYF = 0
         sumXSJE = 0
         sumYFYF = 0
@@ -109,7 +109,7 @@ Public Class frmDHYFMonth
                 Next
                 ' After the loop i equals the row count, so an empty result still gets a totals
                 ' row reading zero.
-                k = dgView.Rows.Add("", "合计共" & i.ToString & "票", strNumber(sumYFYF, 1), strNumber(sumTFYF, 1), strNumber(sumTruckFee, 1), strNumber(sumZYF, 1), strNumber(sumDFJE, 1), strNumber(sumXSJE, 1), strNumber(sumTC, 1), strNumber(sumYSJE, 1), strNumber(sumYFJE, 1))
+                k = dgView.Rows.Add("", "合计共" & i.ToString & "票", sumYFYF.ToString("F1"), sumTFYF.ToString("F1"), sumTruckFee.ToString("F1"), sumZYF.ToString("F1"), sumDFJE.ToString("F1"), sumXSJE.ToString("F1"), sumTC.ToString("F1"), sumYSJE.ToString("F1"), sumYFJE.ToString("F1"))
                 dgView.Rows(k).DefaultCellStyle.BackColor = Color.LightBlue
             End If
             msg.Close()

@@ -7,13 +7,12 @@ Public Class frmLineYFTJ
     Private Sub InitControl()
         Dim dbclass As New DBClass
         Try
-            ' A load failure is ignored, so the combo stays unbound.
             m_dtLines = dbclass.getLines(CurrentLtdNo)
 
             Call chLines()
 
         Catch ex As Exception
-
+            MsgBox("加载线路错误!", MsgBoxStyle.Information, "提示")
         End Try
     End Sub
 
@@ -65,9 +64,9 @@ Public Class frmLineYFTJ
         ' Old rows, including the earlier totals row, are cleared first so ShowTJ does not add
         ' them in again.
         dgView.Rows.Clear()
+        Dim dr As SqlDataReader = Nothing
         Try
             Dim strSql As String = ""
-            Dim dr As SqlDataReader
             strSql = "Select LineName,sumPSout,sumYFYFout,sumTFYFout,AddedDate From dbo.YDT_LineYFDay Where sLtdNo='" + CurrentLtdNo.Replace("'", "''") + "'"
             ' Both DateDiff tests count whole days, so the time of day on the pickers is ignored.
             ' A range from the 3rd to the 5th returns rows added on the 3rd, 4th and 5th.
@@ -88,6 +87,7 @@ Public Class frmLineYFTJ
             ' The wait message is closed on both the success and the error path.
             frm.Close()
         Catch ex As Exception
+            If dr IsNot Nothing Then dr.Close()
             frm.Close()
             MsgBox("查询错误!", MsgBoxStyle.Information, "提示")
         End Try
@@ -145,7 +145,7 @@ Public Class frmLineYFTJ
             frm.EDGView = dgView
             frm.RunEmport(0)
         Catch ex As Exception
-
+            MsgBox("错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
     End Sub
 End Class

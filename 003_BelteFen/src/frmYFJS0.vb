@@ -10,7 +10,7 @@ Public Class frmYFJS0
         Try
             MyDB.chhzGroups(CurrentLtdNo, cboEndLtd)
         Catch ex As Exception
-
+            MsgBox("加载合作单位错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
     End Sub
@@ -127,6 +127,9 @@ Public Class frmYFJS0
         Dim sSql As String
 
         dgZYData.Rows.Clear()
+        ' A manifest opened under the previous partner is cleared, so it is not saved at this
+        ' partner's rate.
+        ResetControl()
         Try
             sEndLtdNo = cboEndLtd.SelectedValue.ToString.Trim
             m_Bl = MyDB.gethzGroupYFBlout(sEndLtdNo, CurrentLtdNo)
@@ -145,7 +148,7 @@ Public Class frmYFJS0
             End If
 
         Catch ex As Exception
-
+            MsgBox("加载数据错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
     End Sub
@@ -243,9 +246,11 @@ Public Class frmYFJS0
 
         cn = GetConnString()
         Dim Connection1 As New SqlClient.SqlConnection(cn)
-        ' The connection is opened outside the Try, so a failure here is not reported through the
-        ' message boxes below.
-        Connection1.Open()
+        ' A failed open leaves the connection closed, which the check below reports.
+        Try
+            Connection1.Open()
+        Catch
+        End Try
         If Connection1.State <> ConnectionState.Open Then
             If Connection1.State <> ConnectionState.Closed Then Connection1.Close()
             frmW.Close()

@@ -66,7 +66,7 @@ Public Class frmYFJS1
     Private Sub cboEndLtd_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles cboEndLtd.SelectedIndexChanged
         If cboEndLtd.SelectedIndex = -1 Then Exit Sub
         dgZYData.Rows.Clear()
-        dgView.Rows.Clear()
+        ResetControl()
         If cboEndLtd.SelectedIndex = 0 Then Exit Sub
 
         Dim db As New DBClass
@@ -140,7 +140,12 @@ Public Class frmYFJS1
         Dim ysje As Single = Single.Parse(txtYSJE.Text)
 
         Using conn As New SqlConnection(GetConnString())
-            conn.Open()
+            Try
+                conn.Open()
+            Catch ex As Exception
+                MsgBox("不能连接到数据库,请检查数据连接!", MsgBoxStyle.Information, "提示")
+                Exit Sub
+            End Try
             Dim trans As SqlTransaction = conn.BeginTransaction()
             Try
                 Dim cmd As New SqlCommand("Update dbo.YDT_FCTable Set IsYFJS=1 Where ZcdNo=@ZcdNo And sLtdNo=@sLtdNo And IsYFJS=0", conn, trans)

@@ -2,7 +2,7 @@ Imports System.Reflection
 
 ''' <summary>
 ''' Small helpers the tests share: actions on a grid that have no public way to raise them, a
-''' column's texts, and the first value a query gives.
+''' column's texts, the first value a query gives, and a run with the database out of reach.
 ''' </summary>
 Public Module Grids
 
@@ -23,6 +23,25 @@ Public Module Grids
     ''' <summary>The texts of the grid's column col, top to bottom.</summary>
     Public Function Column(ByVal grid As DataGridView, ByVal col As Integer) As List(Of String)
         Return grid.Rows.Cast(Of DataGridViewRow)().Select(Function(r) Convert.ToString(r.Cells(col).Value)).ToList()
+    End Function
+
+    ''' <summary>
+    ''' Runs action (through Dialogs.Run) while the SQL Server connection string names a port where
+    ''' nothing listens; the messages it showed. No wait window may stay open. The setting is
+    ''' changed in Mono's loaded configuration, which builds AppSettings anew at each read.
+    ''' </summary>
+    Public Function Offline(ByVal action As Action) As List(Of String)
+        Dim loaded As String = Configuration.ConfigurationManager.AppSettings("ConnString")
+        Dim system As Object = GetType(Configuration.ConfigurationManager).GetField("configSystem", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing)
+        Dim config As Configuration.Configuration = system.GetType().GetField("cfg", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(system)
+        Dim setting As Configuration.KeyValueConfigurationElement = config.AppSettings.Settings("ConnString")
+        setting.Value = "Data Source=127.0.0.1,1;Initial Catalog=BelteFen;User ID=sa;Password=x;Connect Timeout=2"
+        Try
+            Return Dialogs.Run(action)
+        Finally
+            setting.Value = loaded
+            Assert.Empty(Application.OpenForms.OfType(Of frmMsg)())
+        End Try
     End Function
 
     ''' <summary>The first value of the first row the query gives (which must give one).</summary>

@@ -10,7 +10,7 @@ Public Class SettlementTests
     Public Sub New()
         Assert.True(frmLogin.Login("admin", "admin"))
         Cleanup()
-        Exec("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdName,LtdShortName,YFBlout) values('0001','T14A','T14A','T14甲',10)")
+        Exec("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdName,LtdShortName,YFBlout) values('0001','T14A','T14A','T14甲',10),('0001','T14Y','T14Y','T14乙',30)")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -56,9 +56,15 @@ Public Class SettlementTests
         ' The free waybill is left out and the half-paid one counts half: 300 + 50 paid, 500 collect,
         ' commission (350 + 500 - 50 - 100) * 10% = 70, balance 70 - 350.
         Assert.Equal({"350.0", "500.0", "50.0", "70.0", "-280.0"}, {f.txtYFYF.Text, f.txtTFYF.Text, f.txtZYF.Text, f.txtTC.Text, f.txtYSJE.Text})
+        ' Another partner's rate never settles the open manifest.
+        f.cboEndLtd.SelectedValue = "T14Y"
+        Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        f.cboEndLtd.SelectedValue = "T14A"
+        DoubleClick(f.dgZYData, 0, 2)
         f.txtZYF.Text = "150.0"
         f.btnReJS.PerformClick()
         Assert.Equal({"60.0", "-290.0"}, {f.txtTC.Text, f.txtYSJE.Text})
+        Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() f.btnSave.PerformClick()))
         Assert.Equal({"保存成功"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
         Assert.Equal(0, f.dgZYData.Rows.Count)
         f.Close()
@@ -84,6 +90,11 @@ Public Class SettlementTests
         ' commission (400 + 500 - 80 - 100) * 10% = 72.
         Assert.Equal({"30.0", "50.0", "20.0", "0.0"}, f.dgView.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(10).Value)).ToArray)
         Assert.Equal({"400.0", "500.0", "80.0", "72.0", "-328.0"}, {f.txtYFYF.Text, f.txtTFYF.Text, f.txtZYF.Text, f.txtTC.Text, f.txtYSJE.Text})
+        Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() f.btnSave.PerformClick()))
+        f.cboEndLtd.SelectedValue = "T14Y"
+        Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+        f.cboEndLtd.SelectedValue = "T14A"
+        DoubleClick(f.dgZYData, 0, 2)
         Assert.Equal({"保存成功"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
         Assert.Equal(0, f.dgZYData.Rows.Count)
         f.Close()

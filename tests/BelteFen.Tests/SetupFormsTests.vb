@@ -417,8 +417,16 @@ Public Class SetupFormsTests
     Public Sub ArrivalFreightSettlementMarksTheManifestAndRecordsTheResult()
         Dim p As String = AddPartnerAndLines(10)
         Dim z As String = AddArrivalManifest(p)
+        Dim z2 As String = p & "-" & m_Ltd & "-000002"
+        m_Db.ExecuteSql("insert into dbo.YDT_DHZDTable(sLtdNo,ZcdNo,SendLtdNo,TruckFee) values('" & m_Ltd & "','" & z2 & "','" & p & "',0)")
+        m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName,YFBlin) values('" & m_Ltd & "','Q" & m_Ltd & "','通达',30)")
         Using f As New frmDHYFJS
             f.Show()
+            Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
+            ' Another partner's rate never settles the open manifest.
+            f.cboEndLtd.SelectedValue = p
+            DoubleClick(f.dgZYData, 0)
+            f.cboEndLtd.SelectedValue = "Q" & m_Ltd
             Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
             f.cboEndLtd.SelectedValue = p
             Assert.Equal({"未结算", z}, RowValues(f.dgZYData, 0, 0, 2))
@@ -429,12 +437,15 @@ Public Class SetupFormsTests
             Assert.Equal({"1000.0", "500.0", "250.0", "200.0", "450.0", "115.0", "-135.0"}, totals())
             f.btnReJS.PerformClick()
             Assert.Equal({"1000.0", "500.0", "250.0", "200.0", "450.0", "115.0", "-135.0"}, totals())
+            Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() f.btnSave.PerformClick()))
+            ' The saved manifest leaves the list, whichever row is selected.
+            f.dgZYData.CurrentCell = f.dgZYData.Rows(1).Cells(0)
             Assert.Equal({"保存成功"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
-            Assert.Equal(0, f.dgZYData.Rows.Count)
+            Assert.Equal({z2}, Column(f.dgZYData, 2))
             f.btngetData.PerformClick()
-            Assert.Equal(0, f.dgZYData.Rows.Count)
+            Assert.Equal({z2}, Column(f.dgZYData, 2))
         End Using
-        Assert.Equal(1S, Cell("select IsYFJS from dbo.YDT_DHZDTable where sLtdNo=@Ltd"))
+        Assert.Equal(1S, Cell("select IsYFJS from dbo.YDT_DHZDTable where sLtdNo=@Ltd and ZcdNo='" & z & "'"))
         Assert.Equal(New Object() {p, 10.0F, 115.0F, 0.0F, 135.0F, 1S, 0S}, m_Db.ExecuteSqlDt("select hzLtdNo,TCBl,sumTC,YSJE,YFJE,YDType,IsJZ from dbo.YDT_YFJSTable where sLtdNo='" & m_Ltd & "' and ZcdNo='" & z & "'").Rows(0).ItemArray)
     End Sub
 
@@ -466,6 +477,13 @@ Public Class SetupFormsTests
             f.btnSearch.PerformClick()
             Assert.Equal(z, f.dgView.Rows(0).Cells(0).Value)
             Assert.Contains(z, Prints.Run(Sub() f.btnPrint1.PerformClick()).Values.Single())
+
+            ' Totals of large amounts keep their cents.
+            m_Db.ExecuteSql("insert into dbo.YDT_DHZDTable(sLtdNo,ZcdNo,SendLtdNo) values('" & m_Ltd & "','Z1','" & p & "'),('" & m_Ltd & "','Z2','" & p & "')")
+            m_Db.ExecuteSql("insert into dbo.YDT_YFJSTable(sLtdNo,ZcdNo,hzLtdNo,sumYFYF,YDType) values('" & m_Ltd & "','Z1','" & p & "',600000.3,1),('" & m_Ltd & "','Z2','" & p & "',600000.3,1)")
+            f.cboState.SelectedValue = "0"
+            f.btnSearch.PerformClick()
+            Assert.Equal({"合计共2票", "1200000.6"}, RowValues(f.dgView, 2, 1, 2))
         End Using
         Assert.Equal(1S, Cell("select IsJZ from dbo.YDT_YFJSTable where sLtdNo=@Ltd"))
     End Sub
