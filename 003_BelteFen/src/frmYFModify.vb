@@ -65,9 +65,14 @@ Public Class frmYFModify
                 Me.mYFWay = mDs.Rows(0).Item("YFWay")
 
                 Me.mtyUnitNo = mDs.Rows(0).Item("tyUnitNo")
+                ' The customer's state (1 = free freight) decides whether method "05" may be chosen.
+                Dim dtGuest As DataTable = mConn.getTable("Select state From dbo.YDT_Guests Where GuestNo=@GuestNo And sLtdNo=@sLtdNo", New SqlParameter("@GuestNo", If(Me.mtyUnitNo, "")), New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
+                If dtGuest.Rows.Count > 0 Then Me.m_PFState = CShort(dtGuest.Rows(0)("state"))
             End If
 
         Catch ex As Exception
+            ' Without the loaded amounts a save could not reverse them, so it is not offered.
+            Button1.Enabled = False
             MsgBox("加载数据错误!", MsgBoxStyle.Information, "提示")
         End Try
     End Sub
@@ -186,12 +191,12 @@ Public Class frmYFModify
 
         End If
 
-        ' Goods payment plus collected freight must cover the originally loaded prepaid amount.
-        ' For example, 100 + 20 = 120 is rejected when mYFYF is 150.
+        ' Goods payment plus collected freight must cover the new prepaid amount. For example,
+        ' 100 + 20 = 120 is rejected when the prepaid freight is 150.
         If sYFWay = "02" Then
             iDsHK = 0
             iDsHK = Single.Parse(txtDsHK.Text.Trim) + Single.Parse(txtDSYF.Text.Trim)
-            If iDsHK < mYFYF Then
+            If iDsHK < iYFYF Then
                 MsgBox("代收款金额太小,运费不能从中扣除,请选择其他付款方式!", MsgBoxStyle.Information, "提示")
                 Me.cboYFWay.Focus()
                 Exit Sub
@@ -233,7 +238,10 @@ Public Class frmYFModify
 
         strCon = YDTCommon.GetConnString
         mConn0 = New SqlConnection(strCon)
-        mConn0.Open()
+        Try
+            mConn0.Open()
+        Catch
+        End Try
 
         If mConn0.State <> ConnectionState.Open Then
             If mConn0.State <> ConnectionState.Closed Then

@@ -175,11 +175,16 @@ Public Class SettlementTests
         f.m_DZText = "T14线"
         f.Show()
         Assert.Equal({"100", "01"}, {f.txtYFYF.Text, f.cboYFWay.SelectedValue})
+        ' Deducting from the collection needs the collection to cover the new freight.
+        f.txtYFYF.Text = "600"
+        f.cboYFWay.SelectedValue = "02"
+        Assert.Equal({"代收款金额太小,运费不能从中扣除,请选择其他付款方式!"}, Dialogs.Run(Sub() f.Button1.PerformClick()))
         f.txtYFYF.Text = "120"
         f.txtNote.Text = "改价"
         f.cboYFWay.SelectedValue = "031"
         Assert.Equal({"请输入提付运费!"}, Dialogs.Run(Sub() f.Button1.PerformClick()))
         f.cboYFWay.SelectedValue = "01"
+        Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() f.Button1.PerformClick()))
         Assert.Equal({"操作成功!"}, Dialogs.Run(Sub() f.Button1.PerformClick()))
         Assert.Equal(DialogResult.OK, f.DialogResult)
         f.Close()
@@ -188,6 +193,21 @@ Public Class SettlementTests
         Assert.Equal({"100", "120", "01", "admin", "改价"}, {CStr(rec("oldYFYF")), CStr(rec("newYFYF")), CStr(rec("newYFWay")), CStr(rec("OPUserNo")), CStr(rec("YFNote"))})
         ' The day's route total loses the old freight and gains the new one.
         Assert.Equal(20, CSng(Value("select sumYFYFout from dbo.YDT_LineYFDay where LineName='T14线'")))
+
+        ' A free-freight customer's waybill may go free within his limit.
+        Exec("update dbo.YDT_YDFTable set tyUnitNo='T14G1' where YDNo='T14000023'")
+        Exec("insert into dbo.YDT_Guests(sLtdNo,GuestNo,GuestName,state,PFJE) values('0001','T14G1','T14客户',1,100)")
+        f = New frmYFModify With {.m_YDNo = "T14000023", .m_LNo = 1, .m_DZText = "T14线"}
+        f.Show()
+        f.cboYFWay.SelectedValue = "05"
+        f.txtYFYF.Text = "150"
+        Assert.Equal({"本次运费金额超出了免费范围,请选择其他付款方式!"}, Dialogs.Run(Sub() f.Button1.PerformClick()))
+        f.Close()
+        ' A waybill that does not load cannot be saved.
+        f = New frmYFModify With {.m_YDNo = "T14999999", .m_LNo = 1}
+        Assert.Equal({"加载数据错误!"}, Dialogs.Run(Sub() f.Show()))
+        Assert.False(f.Button1.Enabled)
+        f.Close()
     End Sub
 
     <Fact>
