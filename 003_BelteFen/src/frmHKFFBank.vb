@@ -116,7 +116,7 @@ Public Class frmHKFFBank
                 Next
             End If
         Catch ex As Exception
-
+            MsgBox("加载客户错误!" + ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
         With Me.cboGuests
@@ -131,7 +131,7 @@ Public Class frmHKFFBank
     Private Sub ShowTJ()
         Dim i, iCount As Integer
         iCount = 0
-        Dim sumDSYF, sumDSHK, sumYJE, sumKFYF, sumFee As Single
+        Dim sumDSYF, sumDSHK, sumYJE, sumKFYF, sumFee As Double
         sumDSYF = 0.0
         sumDSHK = 0.0
         sumKFYF = 0.0
@@ -156,12 +156,13 @@ Public Class frmHKFFBank
         ' btnOK_Click reads this count to refuse a save when no shipment is ticked.
         mPCount = iCount
         txtPiaoshu.Text = iCount.ToString
-        txtDSYF.Text = hjNumber(sumDSYF, 1)
-        txtDSHK.Text = hjNumber(sumDSHK, 1)
-        txtKFYF.Text = hjNumber(sumKFYF, 1)
-        txtdsFee.Text = hjNumber(sumFee, 1)
-        txtYFJE.Text = hjNumber(sumYJE, 1)
-        lblYFJE.Text = hjNumber(sumYJE, 1)
+        ' Written as hjNumber does, from the double totals, so large totals keep their cents.
+        txtDSYF.Text = sumDSYF.ToString("N1")
+        txtDSHK.Text = sumDSHK.ToString("N1")
+        txtKFYF.Text = sumKFYF.ToString("N1")
+        txtdsFee.Text = sumFee.ToString("N1")
+        txtYFJE.Text = sumYJE.ToString("N1")
+        lblYFJE.Text = sumYJE.ToString("N1")
     End Sub
     Private Shared Function getLineFee(ByVal uLineCode As String, ByVal uJE As Single) As Single
         Dim dr As SqlClient.SqlDataReader
@@ -192,7 +193,9 @@ Public Class frmHKFFBank
             End If
             Return tFee
         Catch ex As Exception
-
+            ' The customer load reports the failure rather than paying out without the fee.
+            If dr IsNot Nothing Then dr.Close()
+            Throw
         End Try
     End Function
     ''' <summary>
@@ -330,7 +333,10 @@ Public Class frmHKFFBank
 
         connstr = GetConnString()
         sqlconn = New SqlClient.SqlConnection(connstr)
-        sqlconn.Open()
+        Try
+            sqlconn.Open()
+        Catch
+        End Try
 
         If sqlconn.State <> ConnectionState.Open Then
 

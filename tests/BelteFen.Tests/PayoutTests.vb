@@ -58,6 +58,7 @@ Public Class PayoutTests
         f.cboGuests.SelectedValue = p & "G"
         Assert.Equal(2, f.dgView.Rows.Count)
         Assert.Equal("800.0", f.txtYFJE.Text)
+        Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() f.btnOK.PerformClick()))
         Assert.Equal({"保存成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
         f.Close()
         Assert.Equal(2, Value("select count(*) from dbo.YDT_YDFTable where YDNo like '" & p & "%' and HKFState=1"))
@@ -65,6 +66,16 @@ Public Class PayoutTests
         Assert.Equal(295.0F, Value("select YFJE from dbo.YDT_HKFFTable where FFType=1 and YDNo='" & p & "B'"))
         Dim head As DataRow = db.ExecuteSqlDt("select * from dbo.YDT_HKFFZDTable where GuestNo='" & p & "G'").Rows(0)
         Assert.Equal({2.0F, 800.0F, 1.0F}, {CSng(head("sumPiaoshu")), CSng(head("sumYFJE")), CSng(head("HKFFType"))})
+
+        ' Large totals keep their cents.
+        Guest("H", 1)
+        Waybill("D", "H", 1, 1, 600000.3)
+        Waybill("E", "H", 1, 1, 600000.3)
+        f = New frmHKFFBank
+        f.Show()
+        f.cboGuests.SelectedValue = p & "H"
+        Assert.Equal(1200000.6.ToString("N1"), f.txtDSHK.Text)
+        f.Close()
     End Sub
 
     <Fact>
