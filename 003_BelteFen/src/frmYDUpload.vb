@@ -143,10 +143,10 @@ Public Class frmYDUpload
 
     ''' <summary>
     ''' Booleans are converted with CStr. Other values go through Decimal first. Nothing and DBNull
-    ''' give "".
+    ''' give 0, so the VALUES list stays valid.
     ''' </summary>
     Private Function SqlNumber(ByVal value As Object) As String
-        If value Is Nothing OrElse IsDBNull(value) Then Return ""
+        If value Is Nothing OrElse IsDBNull(value) Then Return "0"
         If TypeOf value Is Boolean Then Return CStr(value)
         Return CStr(CDec(value))
     End Function

@@ -162,7 +162,7 @@ Public Class frmZDAppendYD
         i = 0
         Try
             ' The destination branch is the second "-" segment of the manifest number. If the
-            ' number has no "-", this throws, the Catch swallows it and the grid stays empty.
+            ' number has no "-", this throws, the Catch reports it and the grid stays empty.
             Dim uLtdNo As String = mZcdNo.Split("-")(1)
             ' This lists undispatched waybills of this branch. A waybill qualifies if its
             ' destination is this branch, or if it has no destination ('0') and its DZCode is an
@@ -195,7 +195,7 @@ Public Class frmZDAppendYD
             End If
             ShowTJ()
         Catch ex As Exception
-
+            MsgBox("加载数据错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
     End Sub
 
@@ -206,7 +206,7 @@ Public Class frmZDAppendYD
 
     ''' <summary>
     ''' The checkbox total is refreshed only when its edit ends, not on every click. A parse error
-    ''' cancels the edit.
+    ''' takes the tick off again.
     ''' </summary>
     Private Sub dgView_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles dgView.CellEndEdit
         If e.ColumnIndex = 0 Then
@@ -214,7 +214,11 @@ Public Class frmZDAppendYD
                 ShowTJ()
             Catch ex As Exception
                 MsgBox("错误：" & ex.Message, MsgBoxStyle.Information, "提示")
+                ' The edit has already ended, so the tick is taken off by hand and the totals are
+                ' worked out again without it.
                 dgView.CancelEdit()
+                dgView.Rows(e.RowIndex).Cells(0).Value = False
+                ShowTJ()
             End Try
         End If
     End Sub
@@ -239,7 +243,10 @@ Public Class frmZDAppendYD
 
         Dim strConn As String = GetConnString()
         Dim myConn As New SqlConnection(strConn)
-        myConn.Open()
+        Try
+            myConn.Open()
+        Catch
+        End Try
         If myConn.State <> ConnectionState.Open Then
             If (myConn.State <> ConnectionState.Closed) Then
                 myConn.Close()

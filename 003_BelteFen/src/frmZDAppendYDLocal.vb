@@ -143,8 +143,11 @@ Public Class frmZDAppendYDLocal
                 Call ShowTJ()
             Catch ex As Exception
                 MsgBox("错误：" & ex.Message, MsgBoxStyle.Information, "提示")
-                ' This reverts the tick whose totals could not be computed.
+                ' The edit has already ended, so the tick whose totals could not be computed is
+                ' taken off by hand and the totals are worked out again without it.
                 dgView.CancelEdit()
+                dgView.Rows(e.RowIndex).Cells(0).Value = False
+                Call ShowTJ()
             End Try
         End If
     End Sub
@@ -178,7 +181,10 @@ Public Class frmZDAppendYDLocal
         strDBConn = _
           GetOleDbConnString()
         Dim conn As New OleDb.OleDbConnection(strDBConn)
-        conn.Open()
+        Try
+            conn.Open()
+        Catch
+        End Try
         If conn.State <> ConnectionState.Open Then
             If conn.State <> ConnectionState.Closed Then conn.Close()
             frmmsg.Close()

@@ -144,6 +144,11 @@ Public Class ArrivalTests
             f.txtTruck.Text = "京B54321"
             Assert.Equal({"保存成功!"}, Dialogs.Run(Sub() f.btnNew.PerformClick()))
             Dim row As Integer = Column(f.dgView, 0).IndexOf(zcdNo)
+            Using a As New frmZDAppendYD With {.mZcdNo = zcdNo, .mState = 1, .mFCTime = f.dgView.Rows(row).Cells(2).Value.ToString}
+                a.Show()
+                a.tsbSellect.PerformClick()
+                Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() a.btnOK.PerformClick()))
+            End Using
             f.dgView.CurrentCell = f.dgView.Rows(row).Cells(0)
             Dim shown = Dialogs.Run(Sub() f.btnAppend.PerformClick(), fill:= _
                                     Sub(d)
