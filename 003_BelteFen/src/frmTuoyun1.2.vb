@@ -140,9 +140,10 @@ Partial Public Class frmTuoyun1
     Private Sub txttyUnitTel_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles txttyUnitTel.Leave
         If txttyUnitTel.Text.Trim.Length > 0 Then
             Dim dv As DataView = New DataView(m_dtGuests)
-            ' The match is exact against the telephone column only, so the mobile number is not
-            ' searched. If several guests share the number, the first row in the view wins.
-            dv.RowFilter = "telephone='" + txttyUnitTel.Text.Trim + "'"
+            ' The match is exact against the telephone column, or against the telephone and mobile
+            ' as the selection handler joins them. If several guests share the number, the first
+            ' row in the view wins.
+            dv.RowFilter = "telephone='" + txttyUnitTel.Text.Trim + "' Or telephone + '  ' + mobile='" + txttyUnitTel.Text.Trim + "'"
             If dv.Count > 0 Then
                 cbotyUnit.SelectedValue = dv.Item(0).Item("GuestNo")
             Else

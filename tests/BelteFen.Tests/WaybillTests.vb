@@ -19,6 +19,7 @@ Public Class WaybillTests
         db.ExecuteSql("delete from dbo.YDT_YDFTable where sLtdNo='W9'")
         db.ExecuteSql("delete from dbo.YDT_LineYFDay where sLtdNo='W9'")
         db.ExecuteSql("delete from dbo.YDT_Lines where sLtdNo='W9'")
+        db.ExecuteSql("delete from dbo.YDT_Guests where sLtdNo='W9'")
         db.ExecuteSql("delete from dbo.YDT_Users where UserNo='w9op'")
         db.ExecuteSql("delete from dbo.YDT_LtdGroups where LtdNo='W9'")
     End Sub
@@ -178,6 +179,7 @@ Public Class WaybillTests
 
     <Fact>
     Public Sub SecondScreenRefusesAMissingDestinationAndSavesAndListsTheWaybill()
+        Call New DBClass().ExecuteSql("insert into dbo.YDT_Guests(sLtdNo,GuestNo,GuestName,telephone,mobile) values('W9','W9G1','王五','0571-2','139')")
         Using f As New frmTuoyun1
             f.Show()
             f.cbotyUnit.Text = "张三"
@@ -198,6 +200,12 @@ Public Class WaybillTests
             Dim r As DataRow = Rows("").Rows(0)
             Assert.Equal({"2", "01", "完好", "杭州", "w9op"}, {r("YFWay0").ToString, r("YFWay"), r("PackageState"), r("YFDaozhan"), r("UserNo")})
             Assert.Equal("W9000002", f.lblYDNo.Text)
+
+            ' A customer picked from the list stays picked when his phone box is left.
+            f.cbotyUnit.SelectedValue = "W9G1"
+            Assert.Equal("0571-2  139", f.txttyUnitTel.Text)
+            GetType(Control).GetMethod("OnLeave", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.txttyUnitTel, {EventArgs.Empty})
+            Assert.Equal("W9G1", f.cbotyUnit.SelectedValue)
         End Using
     End Sub
 
