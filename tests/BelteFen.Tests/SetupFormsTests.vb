@@ -119,6 +119,14 @@ Public Class SetupFormsTests
             f.txtBl.Text = "7.5"
             Assert.Equal({"修改成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
             Assert.Equal({"支线", 7.5F}, m_Db.ExecuteSqlDt("select TypeName,ZYL from dbo.YDT_LineType where sLtdNo='" & m_Ltd & "' and TypeID=1").Rows(0).ItemArray)
+            ' A ratio with two decimals survives an edit of the name alone.
+            DoubleClick(f.dgView, 0)
+            f.txtBl.Text = "7.25"
+            Assert.Equal({"修改成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
+            DoubleClick(f.dgView, 0)
+            f.txtClassName.Text = "干线"
+            Assert.Equal({"修改成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
+            Assert.Equal(7.25F, Cell("select ZYL from dbo.YDT_LineType where sLtdNo=@Ltd"))
 
             Assert.Equal({"确实要删除该分类吗?", "删除成功!"}, Delete(f.dgView, f.btnDel))
             Assert.Equal(0, f.dgView.Rows.Count)
