@@ -81,6 +81,8 @@ Public Class frmhzGroups
             End If
         Catch ex As Exception
             MsgBox("错误:" & ex.Message, MsgBoxStyle.Information, "提示")
+            ' No number is proposed, so none that is taken can be saved.
+            Return ""
         End Try
         ' With no matching rows mNo stays 0, so the first number is CurrentLtdID followed by
         ' "0001". If the top suffix is 0012, the next is CurrentLtdID & "0013". Past 9999 the
@@ -124,6 +126,7 @@ Public Class frmhzGroups
                 .SelectedIndex = 0
             End With
         Catch ex As Exception
+            MsgBox("加载省份错误!", MsgBoxStyle.Information, "提示")
         End Try
 
     End Sub
@@ -374,7 +377,10 @@ Public Class frmhzGroups
         Dim cn As New SqlConnection(strCnn)
         Dim cmd As SqlCommand
         Dim ets As SqlTransaction
-        cn.Open()
+        Try
+            cn.Open()
+        Catch
+        End Try
         If cn.State <> ConnectionState.Open Then
             If cn.State <> ConnectionState.Closed Then
                 cn.Close()
@@ -482,11 +488,16 @@ Public Class frmhzGroups
             Dim uRow As Integer
             Dim ocode As String
             Try
-                ' The grid selection must still be on the row that was double-clicked. Its Code is
-                ' the city code before the edit, used to find the old line row.
+                ' The edited unit's row, found by its number whatever row is selected now. Its Code
+                ' is the city code before the edit, used to find the old line row.
                 uRow = dgView.CurrentCell.RowIndex
+                For Each r As DataGridViewRow In dgView.Rows
+                    If Convert.ToString(r.Cells(0).Value).Trim = sLtdNo Then uRow = r.Index
+                Next
                 ocode = dgView.Rows(uRow).Cells(4).Value.ToString.Trim
             Catch ex As Exception
+                ets.Rollback()
+                cn.Close()
                 MsgBox("添加失败!mCode", vbInformation, "提示")
                 Exit Sub
             End Try

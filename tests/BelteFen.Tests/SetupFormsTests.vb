@@ -181,6 +181,19 @@ Public Class SetupFormsTests
         For Each t As String In {"hzGroups", "hzGroups_Month", "Group_Lines"}
             Assert.Null(Cell("select LtdNo from dbo.YDT_" & t & " where sLtdNo=@Ltd"))
         Next
+
+        ' The city replaced is the edited unit's, whichever row is selected when OK is pressed.
+        m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdName,LtdShortName,State,City,Code) values('" & m_Ltd & "','A" & m_Ltd & "','甲物流','甲','河北','石家庄','130100'),('" & m_Ltd & "','B" & m_Ltd & "','乙物流','乙','河北','唐山','130200')")
+        m_Db.ExecuteSql("insert into dbo.YDT_Group_Lines(sLtdNo,LtdNo,LineCode,LineType) values('" & m_Ltd & "','A" & m_Ltd & "','130100',1)")
+        Using f As New frmhzGroups
+            f.Show()
+            DoubleClick(f.dgView, Column(f.dgView, 0).IndexOf("A" & m_Ltd))
+            f.dgView.CurrentCell = f.dgView.Rows(Column(f.dgView, 0).IndexOf("B" & m_Ltd)).Cells(0)
+            f.cboCity.SelectedValue = "130300"
+            Assert.Equal({"不能连接到数据库,请检查数据连接!"}, Offline(Sub() f.btnOK.PerformClick()))
+            Assert.Equal({"修改成功!"}, Dialogs.Run(Sub() f.btnOK.PerformClick()))
+        End Using
+        Assert.Equal("130300", Cell("select LineCode from dbo.YDT_Group_Lines where sLtdNo=@Ltd"))
     End Sub
 
     <Fact>
@@ -240,6 +253,12 @@ Public Class SetupFormsTests
                 shown.AddRange(Dialogs.Run(Sub() f.btnOK.PerformClick()))
             Next
             Assert.Equal({"单位编号不能为空!", "单位名称不能为空!", "单位简称不能为空!", "请选择省份!", "请选择城市!", "请选择合作类型!", "请输入运费提成!"}, shown)
+
+            ' A unit number that does not end in digits stops the numbering; no number is proposed.
+            m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,hzType) values('" & m_Ltd & "','T-ABCD',1)")
+            Assert.StartsWith("错误:", Dialogs.Run(Sub() f.btnNew.PerformClick()).Single())
+            Assert.Equal("", f.txtLtdNo.Text)
+            m_Db.ExecuteSql("delete from dbo.YDT_hzGroups where sLtdNo='" & m_Ltd & "'")
         End Using
         Assert.Null(Cell("select LtdNo from dbo.YDT_hzGroups where sLtdNo=@Ltd"))
     End Sub
