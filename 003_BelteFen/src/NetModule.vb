@@ -54,10 +54,11 @@ Module NetModule
             Dim file As String = "update.txt"
             Dim webVer As String = ""
             Try
-                Dim wc As WebClient = New WebClient
-                Dim s As StreamReader = New StreamReader(wc.OpenRead(dir & file))
-                webVer = s.ReadToEnd
-                s.Close()
+                Using wc As WebClient = New WebClient
+                    Using s As StreamReader = New StreamReader(wc.OpenRead(dir & file))
+                        webVer = s.ReadToEnd
+                    End Using
+                End Using
             Catch ex As Exception
 
             End Try

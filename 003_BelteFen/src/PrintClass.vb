@@ -145,10 +145,13 @@ Public Class PrintClass
 
         ' One copy, collated, pages 1 through 999, which covers every page a single waybill can
         ' produce.
-        m_rptYD.PrintToPrinter(1, True, 1, 999)
-        ' The report is rebuilt on every call. After it is disposed here, m_rptYD still refers to
-        ' the disposed report and must not be reused.
-        m_rptYD.Dispose()
+        ' The report is rebuilt on every call. After it is disposed here, printed or not, m_rptYD
+        ' still refers to the disposed report and must not be reused.
+        Try
+            m_rptYD.PrintToPrinter(1, True, 1, 999)
+        Finally
+            m_rptYD.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -300,10 +303,13 @@ Public Class PrintClass
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtXieyi1")
         tTextObj.Text = CurrentXieyi
 
-        m_rptYD1.PrintToPrinter(1, True, 1, 999)
-        ' The report is rebuilt on every call. After it is disposed here, m_rptYD1 still refers to
-        ' the disposed report and must not be reused.
-        m_rptYD1.Dispose()
+        ' The report is rebuilt on every call. After it is disposed here, printed or not, m_rptYD1
+        ' still refers to the disposed report and must not be reused.
+        Try
+            m_rptYD1.PrintToPrinter(1, True, 1, 999)
+        Finally
+            m_rptYD1.Dispose()
+        End Try
     End Sub
 
     ''' <summary>
@@ -325,9 +331,11 @@ Public Class PrintClass
         ' This is a fixed printer name, so it must match the name of an installed printer exactly.
         m_rptBQ.PrintOptions.PrinterName = "TSC TTP-244 Plus"
         ' uCount is the number of label copies to print. Every copy carries the same text.
-        m_rptBQ.PrintToPrinter(uCount, True, 1, 999)
-
-        m_rptBQ.Dispose()
+        Try
+            m_rptBQ.PrintToPrinter(uCount, True, 1, 999)
+        Finally
+            m_rptBQ.Dispose()
+        End Try
     End Sub
 
 End Class

@@ -33,6 +33,7 @@ Public Class frmDHZYSKManage
         If frm.DialogResult = Windows.Forms.DialogResult.OK Then
             getSearch()
         End If
+        frm.Dispose()
     End Sub
 
     Private Sub tsbClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbClose.Click

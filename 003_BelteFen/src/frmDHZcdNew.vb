@@ -36,7 +36,9 @@ Public Class frmDHZcdNew
         Try
             Me.txtZcdNo.Text = objData.getTopDHNo(CurrentLtdNo, Me.cboSourceLtd.SelectedValue.ToString.Trim)
         Catch ex As Exception
-
+            ' The previous unit's number must not be saved for this one.
+            Me.txtZcdNo.Text = ""
+            MsgBox("获取单据编号错误:" & ex.Message, vbInformation, "提示")
         End Try
 
     End Sub
@@ -93,6 +95,7 @@ Public Class frmDHZcdNew
             dtQS = CDate(String.Concat(td))
 
         Catch ex As Exception
+            MsgBox("日期输入错误!", vbInformation, "提示")
             Exit Sub
         End Try
         objData = New DBClass

@@ -379,6 +379,7 @@ Partial Public Class frmTuoyun0
         Fm.mGDT = m_dtGuests
         Fm.StartPosition = FormStartPosition.CenterParent
         Fm.ShowDialog()
+        Fm.Dispose()
     End Sub
 
     Private Sub tsbNewYD_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tsbNewYD.Click

@@ -4,6 +4,7 @@ Public Class ucQT
         Dim frmChangePWD As New frmChangePassword
         frmChangePWD.StartPosition = FormStartPosition.CenterParent
         frmChangePWD.ShowDialog()
+        frmChangePWD.Dispose()
     End Sub
 
     Private Sub btnLogout_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnLogout.Click
