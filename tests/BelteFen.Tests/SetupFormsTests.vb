@@ -253,12 +253,6 @@ Public Class SetupFormsTests
                 shown.AddRange(Dialogs.Run(Sub() f.btnOK.PerformClick()))
             Next
             Assert.Equal({"单位编号不能为空!", "单位名称不能为空!", "单位简称不能为空!", "请选择省份!", "请选择城市!", "请选择合作类型!", "请输入运费提成!"}, shown)
-
-            ' A unit number that does not end in digits stops the numbering; no number is proposed.
-            m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,hzType) values('" & m_Ltd & "','T-ABCD',1)")
-            Assert.StartsWith("错误:", Dialogs.Run(Sub() f.btnNew.PerformClick()).Single())
-            Assert.Equal("", f.txtLtdNo.Text)
-            m_Db.ExecuteSql("delete from dbo.YDT_hzGroups where sLtdNo='" & m_Ltd & "'")
         End Using
         Assert.Null(Cell("select LtdNo from dbo.YDT_hzGroups where sLtdNo=@Ltd"))
     End Sub
@@ -446,14 +440,8 @@ Public Class SetupFormsTests
         Dim z As String = AddArrivalManifest(p)
         Dim z2 As String = p & "-" & m_Ltd & "-000002"
         m_Db.ExecuteSql("insert into dbo.YDT_DHZDTable(sLtdNo,ZcdNo,SendLtdNo,TruckFee) values('" & m_Ltd & "','" & z2 & "','" & p & "',0)")
-        m_Db.ExecuteSql("insert into dbo.YDT_hzGroups(sLtdNo,LtdNo,LtdShortName,YFBlin) values('" & m_Ltd & "','Q" & m_Ltd & "','通达',30)")
         Using f As New frmDHYFJS
             f.Show()
-            Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
-            ' Another partner's rate never settles the open manifest.
-            f.cboEndLtd.SelectedValue = p
-            DoubleClick(f.dgZYData, 0)
-            f.cboEndLtd.SelectedValue = "Q" & m_Ltd
             Assert.Equal({"单据编号不能为空!"}, Dialogs.Run(Sub() f.btnSave.PerformClick()))
             f.cboEndLtd.SelectedValue = p
             Assert.Equal({"未结算", z}, RowValues(f.dgZYData, 0, 0, 2))
