@@ -7,11 +7,11 @@ Public Class AppException
     Inherits System.Exception
     '未知异常的时候发生
     Public Sub New()
-        logEvent("程序发生错误,未知原因!")
+        LogEvent("程序发生错误,未知原因!")
     End Sub
     Public Sub New(ByVal message As String)
         MyBase.New(message)
-        logEvent(message)
+        LogEvent(message)
     End Sub
     Private Sub LogEvent(ByVal message As String)
         Try

@@ -62,13 +62,13 @@ Public Class DbObject
     Public Function ExecuteSqlDt(ByVal msql As String) As DataTable
 
         '定義一個DataAdapter
-        Dim mycommand As New SqlDataAdapter(msql, myConnection)
+        Dim myAdapter As New SqlDataAdapter(msql, myConnection)
         Dim myds As DataSet
         Dim mydt As New DataTable
         myds = New DataSet
         Try
             myConnection.Open()
-            mycommand.Fill(myds, "dt")
+            myAdapter.Fill(myds, "dt")
             ' A query that returns no rows gives Nothing, not an empty table, so callers must
             ' test for Nothing. The Return still runs Finally, which closes the connection.
             If myds.Tables(0).Rows.Count = 0 Then
@@ -81,7 +81,7 @@ Public Class DbObject
             Throw New AppException("执行sql语句:" & msql & " " & _
                 "发生错误:" & ex.Message)
         Finally
-            mycommand.Dispose()
+            myAdapter.Dispose()
             If myConnection.State <> ConnectionState.Closed Then
                 myConnection.Close()
             End If
@@ -211,8 +211,7 @@ Public Class DbObject
             ' The connection stays open after this returns. The caller must close the reader,
             ' which also closes the connection. Disposing the command in Finally does not
             ' close the reader.
-            Dim myReader As SqlDataReader = myCommand.ExecuteReader(CommandBehavior.CloseConnection)
-            Return myReader
+            Return myCommand.ExecuteReader(CommandBehavior.CloseConnection)
         Catch ex As Exception
             myConnection.Close()
             Throw New AppException("执行sql语句:" & sql & " " & _
@@ -243,11 +242,9 @@ Public Class DbObject
         Try
             Dim command As SqlCommand = BuildIntCommand(StoredProcName, parameters)
             rowsAffected = command.ExecuteNonQuery()
-            Dim result As Integer
             ' The procedure's RETURN value is available only after execution has finished. The
             ' name must match the one set in BuildIntCommand.
-            result = CType(command.Parameters("ReturnValue").Value, Integer)
-            Return result
+            Return CType(command.Parameters("ReturnValue").Value, Integer)
         Finally
             myConnection.Close()
         End Try
