@@ -76,10 +76,10 @@ Public Class EmportData
         Dim myrow As Integer = 0
         Dim mycol As Integer = 0
 
-        Dim vvn As ApplicationClass = Nothing
+        Dim excelApp As ApplicationClass = Nothing
         Try
-            vvn = New ApplicationClass()
-            If vvn Is Nothing Then
+            excelApp = New ApplicationClass()
+            If excelApp Is Nothing Then
                 msgFrm.Close()
                 MsgBox("无法创建Excel对象,可能你的电脑上没有安装Excel!", MsgBoxStyle.Information, "提示")
                 Exit Sub
@@ -88,31 +88,31 @@ Public Class EmportData
             Dim xm As Workbook '工作簿
             Dim xs As Worksheet '工作表
 
-            xms = vvn.Workbooks
+            xms = excelApp.Workbooks
             xm = xms.Add(XlWBATemplate.xlWBATWorksheet)    '生成一个新的工作簿
 
             xs = xm.Sheets(1)     '获取Sheet1的引用
 
-            Dim ShowRa As Range
+            Dim cellRange As Range
 
             For mycol = 0 To m_DataTable.Columns.Count - 1
 
                 xs.Cells(2, mycol + 1) = m_DataTable.Columns.Item(mycol).ToString
-                ShowRa = xs.Cells(2, mycol + 1)
-                ShowRa.Interior.ColorIndex = 15
+                cellRange = xs.Cells(2, mycol + 1)
+                cellRange.Interior.ColorIndex = 15
 
-                ShowRa.Font.Bold = True
+                cellRange.Font.Bold = True
                 ' "@" is the text format, applied to the header cells only.
-                ShowRa.NumberFormatLocal = "@"
+                cellRange.NumberFormatLocal = "@"
 
 
-                ShowRa.EntireColumn.AutoFit()
+                cellRange.EntireColumn.AutoFit()
 
 
-                ShowRa.Borders.LineStyle = 1
+                cellRange.Borders.LineStyle = 1
 
 
-                ShowRa.HorizontalAlignment = XlHAlign.xlHAlignCenter
+                cellRange.HorizontalAlignment = XlHAlign.xlHAlignCenter
             Next
             For myrow = 0 To m_DataTable.Rows.Count - 1
                 ' The progress text counts rows from 0.
@@ -123,13 +123,13 @@ Public Class EmportData
                     ' 3; for example, table row 0, column 0 goes to cell (3, 1).
                     xs.Cells((myrow + 3), (mycol + 1)) = m_DataTable.Rows(myrow).Item(mycol)
 
-                    ShowRa = xs.Cells((myrow + 3), (mycol + 1))
+                    cellRange = xs.Cells((myrow + 3), (mycol + 1))
 
                     ' AutoFit runs after every write, so each column ends up as wide as the widest
                     ' value written to it.
-                    ShowRa.EntireColumn.AutoFit()
+                    cellRange.EntireColumn.AutoFit()
 
-                    ShowRa.Borders.LineStyle = 1
+                    cellRange.Borders.LineStyle = 1
                 Next
             Next
 
@@ -163,13 +163,13 @@ Public Class EmportData
             ' Closes the workbook first, then quits the Excel instance this method started.
             xm.Close(miss, miss, miss)     '关闭工作簿
 
-            vvn.Quit()
+            excelApp.Quit()
 
             msgFrm.Close()
             MsgBox("导出成功!", MsgBoxStyle.Information, "提示")
         Catch ex As Exception
             msgFrm.Close()
-            If vvn IsNot Nothing Then vvn.Quit()
+            If excelApp IsNot Nothing Then excelApp.Quit()
             MsgBox("导出文件错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
     End Sub
@@ -195,10 +195,10 @@ Public Class EmportData
         Dim myrow As Integer = 0
         Dim mycol As Integer = 0
 
-        Dim vvn As ApplicationClass = Nothing
+        Dim excelApp As ApplicationClass = Nothing
         Try
-            vvn = New ApplicationClass()
-            If vvn Is Nothing Then
+            excelApp = New ApplicationClass()
+            If excelApp Is Nothing Then
                 msgFrm.Close()
                 MsgBox("无法创建Excel对象,可能你的电脑上没有安装Excel!", MsgBoxStyle.Information, "提示")
                 Exit Sub
@@ -207,31 +207,31 @@ Public Class EmportData
             Dim xm As Workbook '工作簿
             Dim xs As Worksheet '工作表
 
-            xms = vvn.Workbooks
+            xms = excelApp.Workbooks
             xm = xms.Add(XlWBATemplate.xlWBATWorksheet)    '生成一个新的工作簿
 
             xs = xm.Sheets(1)     '获取Sheet1的引用
 
-            Dim ShowRa As Range
+            Dim cellRange As Range
 
             For mycol = 0 To m_DgView.Columns.Count - 1
 
                 xs.Cells(2, mycol + 1) = m_DgView.Columns(mycol).HeaderText
 
-                ShowRa = xs.Cells(2, mycol + 1)
-                ShowRa.Interior.ColorIndex = 15
+                cellRange = xs.Cells(2, mycol + 1)
+                cellRange.Interior.ColorIndex = 15
 
-                ShowRa.Font.Bold = True
-                ShowRa.NumberFormatLocal = "@"
-
-
-                ShowRa.EntireColumn.AutoFit()
+                cellRange.Font.Bold = True
+                cellRange.NumberFormatLocal = "@"
 
 
-                ShowRa.Borders.LineStyle = 1
+                cellRange.EntireColumn.AutoFit()
 
 
-                ShowRa.HorizontalAlignment = XlHAlign.xlHAlignCenter
+                cellRange.Borders.LineStyle = 1
+
+
+                cellRange.HorizontalAlignment = XlHAlign.xlHAlignCenter
             Next
             For myrow = 0 To m_DgView.Rows.Count - 1
                 msgFrm.MSGT = "正在导出数据,请稍候" & myrow.ToString & "..."
@@ -245,11 +245,11 @@ Public Class EmportData
                         ' grid.
                         xs.Cells((myrow + 3), (mycol + 1)) = "'" & m_DgView.Rows(myrow).Cells(mycol).Value.ToString
 
-                        ShowRa = xs.Cells((myrow + 3), (mycol + 1))
+                        cellRange = xs.Cells((myrow + 3), (mycol + 1))
 
-                        ShowRa.EntireColumn.AutoFit()
+                        cellRange.EntireColumn.AutoFit()
 
-                        ShowRa.Borders.LineStyle = 1
+                        cellRange.Borders.LineStyle = 1
                     End If
 
                 Next
@@ -283,13 +283,13 @@ Public Class EmportData
 
             xm.Close(miss, miss, miss)     '关闭工作簿
 
-            vvn.Quit()
+            excelApp.Quit()
 
             msgFrm.Close()
             MsgBox("导出成功!", MsgBoxStyle.Information, "提示")
         Catch ex As Exception
             msgFrm.Close()
-            If vvn IsNot Nothing Then vvn.Quit()
+            If excelApp IsNot Nothing Then excelApp.Quit()
             MsgBox("导出文件错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
@@ -300,11 +300,11 @@ Public Class EmportData
         If m_DataTable.Rows.Count = 0 Then
             Exit Sub
         End If
-        Dim vvn As Microsoft.Office.Interop.Excel.Application
+        Dim excelApp As Microsoft.Office.Interop.Excel.Application
         Dim xms As Object '工作簿集合
         Dim xm As Workbook '工作簿
         Dim xs As Worksheet '工作表
-        Dim ShowRa As Range
+        Dim cellRange As Range
         Dim msgFrm As New frmMsg
         msgFrm.MSGT = "正在执行打印操作,请稍候..."
         msgFrm.Show()
@@ -313,32 +313,32 @@ Public Class EmportData
         Dim myrow As Integer = 0
         Dim mycol As Integer = 0
         Try
-            vvn = New ApplicationClass()
-            If vvn Is Nothing Then
+            excelApp = New ApplicationClass()
+            If excelApp Is Nothing Then
                 msgFrm.Close()
                 MsgBox("无法创建Excel对象,可能你的电脑上没有安装Excel!", MsgBoxStyle.Information, "提示")
                 Exit Sub
             End If
-            xms = vvn.Workbooks
+            xms = excelApp.Workbooks
             xm = xms.Add(XlWBATemplate.xlWBATWorksheet)    '生成一个新的工作簿
             xs = xm.Sheets(1)     '获取Sheet1的引用
             For mycol = 0 To m_DataTable.Columns.Count - 1
 
                 xs.Cells(2, mycol + 1) = m_DataTable.Columns.Item(mycol).ToString
-                ShowRa = xs.Cells(2, mycol + 1)
-                ShowRa.Interior.ColorIndex = 15
+                cellRange = xs.Cells(2, mycol + 1)
+                cellRange.Interior.ColorIndex = 15
 
-                ShowRa.Font.Bold = True
-                ShowRa.NumberFormatLocal = "@"
-
-
-                ShowRa.EntireColumn.AutoFit()
+                cellRange.Font.Bold = True
+                cellRange.NumberFormatLocal = "@"
 
 
-                ShowRa.Borders.LineStyle = 1
+                cellRange.EntireColumn.AutoFit()
 
 
-                ShowRa.HorizontalAlignment = XlHAlign.xlHAlignCenter
+                cellRange.Borders.LineStyle = 1
+
+
+                cellRange.HorizontalAlignment = XlHAlign.xlHAlignCenter
             Next
             For myrow = 0 To m_DataTable.Rows.Count - 1
                 For mycol = 0 To m_DataTable.Columns.Count - 1
@@ -349,12 +349,12 @@ Public Class EmportData
                         xs.Cells((myrow + 3), (mycol + 1)) = "'" & m_DataTable.Rows(myrow).Item(mycol)
                     End If
 
-                    ShowRa = xs.Cells((myrow + 3), (mycol + 1))
+                    cellRange = xs.Cells((myrow + 3), (mycol + 1))
 
                     ' For printing, text shrinks to fit the cell and column widths are not
                     ' changed.
-                    ShowRa.ShrinkToFit = True
-                    ShowRa.Borders.LineStyle = 1
+                    cellRange.ShrinkToFit = True
+                    cellRange.Borders.LineStyle = 1
 
 
                 Next
@@ -394,21 +394,21 @@ Public Class EmportData
             ' the preview.
             msgFrm.Close()
 
-            vvn.Caption = m_Title
+            excelApp.Caption = m_Title
             ' With alerts off, closing the unsaved workbook and quitting Excel ask no questions.
-            vvn.DisplayAlerts = False
+            excelApp.DisplayAlerts = False
             ' Excel must be visible for the preview to show; it is hidden again once the preview
             ' closes.
-            vvn.Visible = True
-            vvn.ActiveWorkbook.PrintPreview()
-            vvn.Visible = False
+            excelApp.Visible = True
+            excelApp.ActiveWorkbook.PrintPreview()
+            excelApp.Visible = False
             xm.Close(miss, miss, miss)     '关闭工作簿
-            vvn.Quit()
+            excelApp.Quit()
 
 
         Catch ex As Exception
             msgFrm.Close()
-            If vvn IsNot Nothing Then vvn.Quit()
+            If excelApp IsNot Nothing Then excelApp.Quit()
             MsgBox("打印错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
 
