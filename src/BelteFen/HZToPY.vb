@@ -1,21 +1,20 @@
 Public Class HZToPY
     Public Function GetPYString(ByVal str As String) As String
-        Dim str1 As String = ""
+        Dim py As String = ""
         For Each c As Char In str
             If c >= "!"c AndAlso c <= "~"c Then
-                str1 &= c.ToString()
+                py &= c.ToString()
             Else
-                str1 &= GetPYChar(c.ToString())
+                py &= GetPYChar(c.ToString())
             End If
         Next
-        Return str1
+        Return py
     End Function
 
     Public Function GetPYChar(ByVal c As String) As String
-        Dim array() As Byte = New Byte(1) {}
-        array = System.Text.Encoding.GetEncoding("GB2312").GetBytes(c)
-        If array.Length < 2 Then Return "*"
-        Dim i As Integer = CInt(Fix(array(0))) * 256 + CInt(Fix(array(1)))
+        Dim bytes() As Byte = System.Text.Encoding.GetEncoding("GB2312").GetBytes(c)
+        If bytes.Length < 2 Then Return "*"
+        Dim i As Integer = CInt(bytes(0)) * 256 + CInt(bytes(1))
 
         If i >= 45217 AndAlso i <= 45252 Then
             Return "a"

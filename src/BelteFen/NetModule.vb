@@ -86,16 +86,16 @@ Module NetModule
 
     Public Function CVersion() As Integer
         Dim cv As Integer
-        Dim webv As String
-        webv = ""
+        Dim localVer As String
+        localVer = ""
         cv = 0
         Try
             Dim s As StreamReader = New StreamReader(Application.StartupPath & "\update.txt")
-            webv = s.ReadToEnd
+            localVer = s.ReadToEnd
             s.Close()
 
-            If webv.Length > 0 Then
-                cv = Integer.Parse(webv)
+            If localVer.Length > 0 Then
+                cv = Integer.Parse(localVer)
             End If
         Catch ex As Exception
             MsgBox(ex.Message)

@@ -54,12 +54,11 @@ Public Class PrintClass
         m_rptYD = New CrtYDOne
         Dim aSt As String
         Dim xSum As Single
-        Dim strNoYF, strDD, strYF, strDSYF As String
+        Dim strNoYF, strDD, strDSHK, strDSYF As String
         Dim tTextObj As CrystalDecisions.CrystalReports.Engine.TextObject
         tTextObj = m_rptYD.ReportDefinition.ReportObjects("YDTitle")
         tTextObj.Text = m_HeadTitle
 
-        aSt = ""
         aSt = getSourceName(m_YDDetail.SourceLtdNo)
         tTextObj = m_rptYD.ReportDefinition.ReportObjects("txtFaZhan")
         tTextObj.Text = aSt
@@ -114,21 +113,20 @@ Public Class PrintClass
         tTextObj = m_rptYD.ReportDefinition.ReportObjects("txtDSYF")
         tTextObj.Text = strDSYF
 
-        strDD = ""
         strDD = strYFWay(m_YDDetail.YFWay)
         tTextObj = m_rptYD.ReportDefinition.ReportObjects("txtYFWay")
         tTextObj.Text = strDD
 
-        strYF = ""
+        strDSHK = ""
         ' A zero or negative DaishouHK leaves the cash-on-delivery field blank.
         If m_YDDetail.DaishouHK > 0 Then
 
             ' Commas from hjNumber are stripped only for the cash-on-delivery figure. The freight
             ' and fee fields keep whatever separators hjNumber produces.
-            strYF = hjNumber(m_YDDetail.DaishouHK).Replace(",", "") & " (" & getDXJE(m_YDDetail.DaishouHK) & ")"
+            strDSHK = hjNumber(m_YDDetail.DaishouHK).Replace(",", "") & " (" & getDXJE(m_YDDetail.DaishouHK) & ")"
         End If
         tTextObj = m_rptYD.ReportDefinition.ReportObjects("txtDSHK")
-        tTextObj.Text = strYF
+        tTextObj.Text = strDSHK
 
         tTextObj = m_rptYD.ReportDefinition.ReportObjects("txtCard")
         tTextObj.Text = m_YDDetail.CardNo
@@ -164,14 +162,13 @@ Public Class PrintClass
         m_rptYD1 = New CrtYDTwo1
         Dim aSt As String
         Dim xSum As Single
-        Dim strNoYF, strDD, strYF, strDSYF As String
+        Dim strNoYF, strDD, strDSHK, strDSYF As String
         Dim tTextObj As CrystalDecisions.CrystalReports.Engine.TextObject
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("YDTitle")
         tTextObj.Text = m_HeadTitle
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("YDTitle1")
         tTextObj.Text = m_HeadTitle
 
-        aSt = ""
         aSt = getSourceName(m_YDDetail.SourceLtdNo)
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtFaZhan")
         tTextObj.Text = aSt
@@ -267,23 +264,22 @@ Public Class PrintClass
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtDSYF1")
         tTextObj.Text = strDSYF
 
-        strDD = ""
         strDD = strYFWay(m_YDDetail.YFWay)
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtYFWay")
         tTextObj.Text = strDD
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtYFWay1")
         tTextObj.Text = strDD
 
-        strYF = ""
+        strDSHK = ""
         If m_YDDetail.DaishouHK > 0 Then
 
-            strYF = hjNumber(m_YDDetail.DaishouHK).Replace(",", "") & " (" & getDXJE(m_YDDetail.DaishouHK) & ")"
+            strDSHK = hjNumber(m_YDDetail.DaishouHK).Replace(",", "") & " (" & getDXJE(m_YDDetail.DaishouHK) & ")"
 
         End If
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtDSHK")
-        tTextObj.Text = strYF
+        tTextObj.Text = strDSHK
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtDSHK1")
-        tTextObj.Text = strYF
+        tTextObj.Text = strDSHK
 
         tTextObj = m_rptYD1.ReportDefinition.ReportObjects("txtCard")
         tTextObj.Text = m_YDDetail.CardNo

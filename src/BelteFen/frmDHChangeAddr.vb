@@ -47,7 +47,7 @@ Public Class frmDHChangeAddr
             Exit Sub
         End If
 
-        Dim o1 As New DBClass
+        Dim db As New DBClass
         Dim d As Integer = 0
         Try
             Dim mSql As String
@@ -64,7 +64,7 @@ Public Class frmDHChangeAddr
                        "YdState=1,HWState=0 " & _
                        "Where sLtdNo='" & Replace(CurrentLtdNo, "'", "''") & "' And YDNo='" & Replace(mYDNo, "'", "''") & "' And LNo=" & mLNo
             End If
-            d = o1.ExecuteSql(mSql)
+            d = db.ExecuteSql(mSql)
             ' Exactly one row, matched by company, waybill and LNo, counts as success; any other
             ' count, including none, reports failure and leaves the dialog open.
             If d = 1 Then

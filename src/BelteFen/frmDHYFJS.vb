@@ -22,9 +22,9 @@ Public Class frmDHYFJS
 
     '获取合作单位
     Private Sub getEndLtd()
-        Dim chhz As New DBClass
+        Dim db As New DBClass
         Try
-            chhz.chhzGroups(CurrentLtdNo, cboEndLtd)
+            db.chhzGroups(CurrentLtdNo, cboEndLtd)
 
         Catch ex As Exception
             MsgBox("加载合作单位错误:" & ex.Message, MsgBoxStyle.Information, "提示")
@@ -63,8 +63,8 @@ Public Class frmDHYFJS
     '计算要结算的金额
     Private Sub ShowYFJS()
         Dim i As Integer = 0
-        Dim Ztruck As Single = 0.0 '已付车费合计
-        Dim Ztruck1 As Single = 0.0 '提付车费合计
+        Dim ZYFYF As Single = 0.0 '已付运费合计
+        Dim ZTFYF As Single = 0.0 '提付运费合计
         Dim ZTC As Single = 0.0 '提成合计
         Dim ZZYF As Single = 0.0 '中转费合计
         Dim ZKDF As Single = 0.0 '卡垫付合计
@@ -78,15 +78,15 @@ Public Class frmDHYFJS
                 ' Column numbers follow the order of the Rows.Add call in dgZYData_DoubleClick: 7
                 ' paid freight, 9 the waybill's full TFYF, 10 its raw ZYF, 11 the adjusted ZYF and
                 ' 12 the adjusted TFYF. Reordering either side changes the totals.
-                Ztruck = Ztruck + Single.Parse(dgView.Rows(i).Cells(7).Value.ToString) '已付运费
-                Ztruck1 = Ztruck1 + Single.Parse(dgView.Rows(i).Cells(9).Value.ToString) '提付运费
+                ZYFYF = ZYFYF + Single.Parse(dgView.Rows(i).Cells(7).Value.ToString) '已付运费
+                ZTFYF = ZTFYF + Single.Parse(dgView.Rows(i).Cells(9).Value.ToString) '提付运费
                 ZZYF = ZZYF + Single.Parse(dgView.Rows(i).Cells(10).Value.ToString) '中转费
                 ZKDF = ZKDF + Single.Parse(dgView.Rows(i).Cells(11).Value.ToString)
                 ZXSJE = ZXSJE + Single.Parse(dgView.Rows(i).Cells(12).Value.ToString)
             End If
         Next
-        txtYFYF.Text = strNumber(Ztruck, 1)
-        txtTFYF.Text = strNumber(Ztruck1, 1)
+        txtYFYF.Text = strNumber(ZYFYF, 1)
+        txtTFYF.Text = strNumber(ZTFYF, 1)
         txtZYF.Text = strNumber(ZZYF, 1)
         txtDFJE.Text = strNumber(ZKDF, 1)
         txtXSJE.Text = strNumber(ZXSJE, 1)
@@ -97,7 +97,7 @@ Public Class frmDHYFJS
         ' Parse throws if the truck fee box is not numeric.
         ZtruckFee = Single.Parse(txtTruckFee.Text.Trim)
         '计算提成
-        ZTC = (Ztruck + Ztruck1 - ZZYF - ZtruckFee) * m_Bl / 100
+        ZTC = (ZYFYF + ZTFYF - ZZYF - ZtruckFee) * m_Bl / 100
         '计算应收应付金额   
         Zysje = ZTC - (ZXSJE - ZKDF)
         txtTC.Text = strNumber(ZTC, 1)
@@ -162,14 +162,14 @@ Public Class frmDHYFJS
         Dim dt As DataTable
         Dim msg As frmMsg
         Dim i As Integer = 0
-        Dim ZdNo As Integer = -1
-        Dim ToLtdNo As String '目的单位编号
+        Dim rowIndex As Integer = -1
+        Dim sZcdNo As String '装车单号
         Dim TFYF As Single = 0
         Dim ZYF As Single = 0
         Dim YeZYF As Single = 0
         Dim BZ As String = ""  '备注
-        ZdNo = dgZYData.CurrentCell.RowIndex
-        If ZdNo < 0 Then Exit Sub
+        rowIndex = dgZYData.CurrentCell.RowIndex
+        If rowIndex < 0 Then Exit Sub
         msg = New frmMsg
         msg.MSGT = "正在加载数据,请稍候..."
         msg.Show()
@@ -186,14 +186,14 @@ Public Class frmDHYFJS
         Try
 
             ' The manifest number in column 2 is the InNo key for the waybill query.
-            ToLtdNo = dgZYData.Rows(ZdNo).Cells(2).Value.ToString.Trim
+            sZcdNo = dgZYData.Rows(rowIndex).Cells(2).Value.ToString.Trim
             txtEndLtdName.Text = cboEndLtd.Text
-            txtZcdNo.Text = ToLtdNo
+            txtZcdNo.Text = sZcdNo
 
-            txtTruckFee.Text = strNumber(Single.Parse(dgZYData.Rows(ZdNo).Cells(2).Tag.ToString.Trim), 1)
+            txtTruckFee.Text = strNumber(Single.Parse(dgZYData.Rows(rowIndex).Cells(2).Tag.ToString.Trim), 1)
             strSQL = "Select YDNo,LNo,AttachID,shoulitime,DZText,shUnitName,shUnitTel,YFWay0,YFYF,YFWay,TFYF,ZYF,HWState,YDNote From dbo.YDT_DHTable Where InNo=@InNo And sLtdNo=@sLtdNo"
 
-            dt = QueryTable(strSQL, New SqlClient.SqlParameter("@InNo", CObj(ToLtdNo)), New SqlClient.SqlParameter("@sLtdNo", CObj(If(CurrentLtdNo, ""))))
+            dt = QueryTable(strSQL, New SqlClient.SqlParameter("@InNo", CObj(sZcdNo)), New SqlClient.SqlParameter("@sLtdNo", CObj(If(CurrentLtdNo, ""))))
             If Not dt Is Nothing Then
                 For i = 0 To dt.Rows.Count - 1
                     ' Free waybills only get a note here; the tag set below keeps them out of the

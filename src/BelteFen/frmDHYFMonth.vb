@@ -71,7 +71,7 @@ Public Class frmDHYFMonth
             If Me.chkZDTime.Checked = True Then '按结算时间
                 sql = "Select JS.ZcdNo,JS.hzLtdNo,JS.sumYFYF,JS.sumTFYF,JS.sumZYF,JS.sumDFJE,JS.sumXSJE,JS.sumTC,JS.YSJE,JS.YFJE,JS.IsJZ,JS.JSDate,ZD.ZDTime,ZD.TruckFee From dbo.YDT_YFJSTable JS "
                 sql += " JOIN dbo.YDT_DHZDTable ZD On JS.ZcdNo=ZD.ZcdNo And JS.sLtdNo=ZD.sLtdNo "
-                sql += " Where JS.sLtdNo='" & CStr(CurrentLtdNo).Replace("'", "''") & "' And JS.YDType=1 "
+                sql += " Where JS.sLtdNo='" & CurrentLtdNo.Replace("'", "''") & "' And JS.YDType=1 "
                 ' Both DATEDIFF tests count whole days, so a settlement dated anywhere on the
                 ' start or end day is included, whatever time of day the pickers hold.
                 sql += " And  (Datediff(d,JS.JSDate,'" & Me.dtptime11.Value & "')<=0 And Datediff(d,JS.JSDate,'" & Me.dtptime12.Value & "')>=0)" '1 货运 17零担
@@ -80,7 +80,7 @@ Public Class frmDHYFMonth
                 ' returned, and the totals row covers only those.
                 sql = "Select Top 100 JS.ZcdNo,JS.hzLtdNo,JS.sumYFYF,JS.sumTFYF,JS.sumZYF,JS.sumDFJE,JS.sumXSJE,JS.sumTC,JS.YSJE,JS.YFJE,JS.IsJZ,JS.JSDate,ZD.ZDTime,ZD.TruckFee From dbo.YDT_YFJSTable JS "
                 sql += " JOIN dbo.YDT_DHZDTable ZD On JS.ZcdNo=ZD.ZcdNo And JS.sLtdNo=ZD.sLtdNo "
-                sql += " Where JS.sLtdNo='" & CStr(CurrentLtdNo).Replace("'", "''") & "'  And JS.YDType=1 "
+                sql += " Where JS.sLtdNo='" & CurrentLtdNo.Replace("'", "''") & "'  And JS.YDType=1 "
             End If
             If Me.cboEndLtd.SelectedIndex > 0 Then
                 sql += " And JS.hzLtdNo='" & Me.cboEndLtd.SelectedValue.ToString.Trim.Replace("'", "''") & "'"

@@ -101,7 +101,7 @@ Public Class frmGoodsNameLocal
       If mAction = 1 Then
          Dim DBC As New DBClassOLE
          Dim msql As String = ""
-         Dim DE As Integer = 0
+         Dim rowIns As Integer = 0
          Try
 
             ' Single quotes are doubled so names and notes can contain them inside the SQL
@@ -111,10 +111,10 @@ Public Class frmGoodsNameLocal
             ' user number "07" and "0705" give 5, "07100" gives 100.
             msql &= EDNo.Replace("'", "''") & "','" & EDName.Replace("'", "''") & "','" & Note.Replace("'", "''") & "'," & CStr(Integer.Parse(EDNo.Substring(CurrentUserNo.Length))) & ")"
 
-            DE = DBC.ExecuteSql(msql)
+            rowIns = DBC.ExecuteSql(msql)
             ' Only exactly one affected row counts as success. The form is reset only then, so a
             ' failed save keeps the input.
-            If DE = 1 Then
+            If rowIns = 1 Then
                AdddgView(EDNo, EDName, Note)
                ResetControl()
                mAction = 0
@@ -129,13 +129,13 @@ Public Class frmGoodsNameLocal
       ElseIf mAction = 2 Then
          Dim DBC As New DBClassOLE
          Dim UpSql As String = ""
-         Dim DE As Integer = 0
+         Dim rowUpdated As Integer = 0
 
          Try
             UpSql = "Update YDT_GoodsName Set " & "GName='" & EDName.Replace("'", "''") & "',GNote='" & Note.Replace("'", "''") & "'"
             UpSql &= " Where GNo='" & EDNo.Replace("'", "''") & "'"
-            DE = DBC.ExecuteSql(UpSql)
-            If DE = 1 Then
+            rowUpdated = DBC.ExecuteSql(UpSql)
+            If rowUpdated = 1 Then
                ' lblNN holds the grid row index set on double-click. The cells are refreshed from
                ' the database, not from the text boxes.
                UpdateDgview(Integer.Parse(lblNN.Text.Trim), EDNo)
@@ -170,8 +170,8 @@ Public Class frmGoodsNameLocal
       End Try
 
    End Sub
-   Private Sub AdddgView(ByVal uDNo As String, ByVal uDName As String, ByVal DPass As String)
-      dgView.Rows.Add(uDNo, uDName, DPass)
+   Private Sub AdddgView(ByVal uDNo As String, ByVal uDName As String, ByVal uDNote As String)
+      dgView.Rows.Add(uDNo, uDName, uDNote)
    End Sub
 
 #End Region
@@ -184,13 +184,13 @@ Public Class frmGoodsNameLocal
    Private Sub dgView_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles dgView.DoubleClick
       If dgView.Rows.Count = 0 Then Exit Sub
 
-      Dim SelectIp As Integer = -1
-      SelectIp = dgView.CurrentCell.RowIndex
-      If SelectIp < 0 Then Exit Sub
-      lblNN.Text = SelectIp.ToString
-      txtEDNo.Text = dgView.Rows(SelectIp).Cells(0).Value.ToString
-      txtEDName.Text = dgView.Rows(SelectIp).Cells(1).Value.ToString
-      txtNote.Text = dgView.Rows(SelectIp).Cells(2).Value.ToString
+      Dim rowIndex As Integer = -1
+      rowIndex = dgView.CurrentCell.RowIndex
+      If rowIndex < 0 Then Exit Sub
+      lblNN.Text = rowIndex.ToString
+      txtEDNo.Text = dgView.Rows(rowIndex).Cells(0).Value.ToString
+      txtEDName.Text = dgView.Rows(rowIndex).Cells(1).Value.ToString
+      txtNote.Text = dgView.Rows(rowIndex).Cells(2).Value.ToString
       btnOK.Enabled = True
       btnOK.Text = "确定修改"
       mAction = 2

@@ -32,25 +32,24 @@ Public Class frmLineYFTJ
     End Sub
 
     Private Sub ShowTJ()
-        Dim i, j, k, yf As Integer
+        Dim i, j, k, intPiaoshu As Integer
         Dim yffy, tffy As Single
         yffy = 0
         tffy = 0
 
-        yf = 0
+        intPiaoshu = 0
         j = 0
         i = 0
         ' Every grid row is summed, so this runs once, before the totals row is added. Rows with 3
         ' and 5 waybills give a totals row of "2条记录" and 8.
         For i = 0 To dgView.Rows.Count - 1
-            yf = yf + Integer.Parse(dgView.Rows(i).Cells(1).Value.ToString.Trim)
+            intPiaoshu = intPiaoshu + Integer.Parse(dgView.Rows(i).Cells(1).Value.ToString.Trim)
             yffy = yffy + Single.Parse(dgView.Rows(i).Cells(2).Value.ToString.Trim)
             tffy = tffy + Single.Parse(dgView.Rows(i).Cells(3).Value.ToString.Trim)
             j = j + 1
         Next
-        k = 0
         ' The totals row fills only the first four cells and leaves the date cell empty.
-        k = dgView.Rows.Add(j.ToString + "条记录", yf.ToString, YDTCommon.hjNumber(yffy, 2), YDTCommon.hjNumber(tffy, 2), "")
+        k = dgView.Rows.Add(j.ToString + "条记录", intPiaoshu.ToString, YDTCommon.hjNumber(yffy, 2), YDTCommon.hjNumber(tffy, 2), "")
         dgView.Rows(k).DefaultCellStyle.BackColor = Color.LightBlue
     End Sub
 

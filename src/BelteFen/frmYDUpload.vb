@@ -4,12 +4,12 @@ Public Class frmYDUpload
     ''' </summary>
     Private Sub getSearch()
         Dim strSql As String = ""
-        Dim p1 As Integer
-        Dim lrC As New DBClassOLE
+        Dim i As Integer
+        Dim localDb As New DBClassOLE
         Dim dt As DataTable
-        p1 = 0
-        Dim d1 As Integer = 0
-        Dim d2 As Integer = 0
+        i = 0
+        Dim intPiaoshu As Integer = 0
+        Dim intJianshu As Integer = 0
         Dim dgRow As Integer
         dgView.Rows.Clear()
         Try
@@ -17,24 +17,24 @@ Public Class frmYDUpload
             strSql = strSql & "YD.Jianshu,YD.YFYF,YD.YFWay,YD.DSYF,YD.DaishouHK,YD.ZSF,YD.BJF,YD.TFYF,YD.UserNo,YD.YDNote From YDT_YDFTable YD"
             strSql = strSql & "  Where YD.IsUpload=0 And YD.IsZD=0"
             strSql = strSql & " Order by YD.YDNo asc"
-            dt = lrC.ExecuteSqlDt(strSql)
+            dt = localDb.ExecuteSqlDt(strSql)
             If Not dt Is Nothing Then
-                For p1 = 0 To dt.Rows.Count - 1
+                For i = 0 To dt.Rows.Count - 1
                     ' Values are added by position and must follow the designer's column order. A
                     ' null in Jianshu or a money field throws, which stops the load. Rows added so
                     ' far stay and the totals label is not updated.
-                    dgRow = dgView.Rows.Add(YDTCommon.ToShortDate(CDate(dt.Rows(p1).Item("shoulitime"))), dt.Rows(p1).Item("AttachID"), dt.Rows(p1).Item("DZText"), dt.Rows(p1).Item("tyUnitName"), dt.Rows(p1).Item("tyUnitTel"), dt.Rows(p1).Item("shUnitName"), dt.Rows(p1).Item("shUnitTel"), dt.Rows(p1).Item("GoodsName"), dt.Rows(p1).Item("Jianshu"), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("YFYF"), Single)), YDTCommon.strYFWay(CType(dt.Rows(p1).Item("YFWay"), String)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("TFYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("DSYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("DaishouHK"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("ZSF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("BJF"), Single)), dt.Rows(p1).Item("UserNo"), dt.Rows(p1).Item("YDNote"))
+                    dgRow = dgView.Rows.Add(YDTCommon.ToShortDate(CDate(dt.Rows(i).Item("shoulitime"))), dt.Rows(i).Item("AttachID"), dt.Rows(i).Item("DZText"), dt.Rows(i).Item("tyUnitName"), dt.Rows(i).Item("tyUnitTel"), dt.Rows(i).Item("shUnitName"), dt.Rows(i).Item("shUnitTel"), dt.Rows(i).Item("GoodsName"), dt.Rows(i).Item("Jianshu"), YDTCommon.hjNumber(CType(dt.Rows(i).Item("YFYF"), Single)), YDTCommon.strYFWay(CType(dt.Rows(i).Item("YFWay"), String)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("TFYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("DSYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("DaishouHK"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("ZSF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("BJF"), Single)), dt.Rows(i).Item("UserNo"), dt.Rows(i).Item("YDNote"))
                     ' The grid does not show YDNo. Button2_Click reads it back from this tag to
                     ' find each waybill, so cell 0 must keep it.
-                    dgView.Rows(dgRow).Cells(0).Tag = dt.Rows(p1).Item("YDNo")
+                    dgView.Rows(dgRow).Cells(0).Tag = dt.Rows(i).Item("YDNo")
 
-                    d1 = d1 + 1
+                    intPiaoshu = intPiaoshu + 1
                     ' Jianshu must parse as a whole number, or the load fails.
-                    d2 = d2 + Integer.Parse(CStr(dt.Rows(p1).Item("Jianshu")))
+                    intJianshu = intJianshu + Integer.Parse(CStr(dt.Rows(i).Item("Jianshu")))
                 Next
             End If
             ' For example, three waybills with 2, 5 and 1 pieces show 票数:3 and 件数:8.
-            Me.lblInfo.Text = "统计：票数:" & d1.ToString & "  件数:" & d2.ToString
+            Me.lblInfo.Text = "统计：票数:" & intPiaoshu.ToString & "  件数:" & intJianshu.ToString
         Catch ex As Exception
             MsgBox("加载数据错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
@@ -45,29 +45,29 @@ Public Class frmYDUpload
     ''' </summary>
     Private Sub getDataBind()
         Dim strSql As String = ""
-        Dim p1 As Integer
-        Dim lrC As New DBClassOLE
+        Dim i As Integer
+        Dim localDb As New DBClassOLE
         Dim dt As DataTable
-        p1 = 0
-        Dim d1 As Integer = 0
-        Dim d2 As Integer = 0
+        i = 0
+        Dim intPiaoshu As Integer = 0
+        Dim intJianshu As Integer = 0
         Dim dgRow As Integer
         Try
             strSql = "Select YD.YDNo,YD.AttachID,YD.SourceLtdNo,YD.shoulitime,YD.DZText,YD.tyUnitName,YD.tyUnitTel,YD.shUnitName,YD.shUnitTel,YD.GoodsName, "
             strSql = strSql & "YD.Jianshu,YD.YFYF,YD.YFWay,YD.DSYF,YD.DaishouHK,YD.ZSF,YD.BJF,YD.TFYF,YD.UserNo,YD.YDNote From YDT_YDFTable YD"
             strSql = strSql & "  Where YD.IsUpload=0 And YD.IsZD=0"
             strSql = strSql & " Order by YD.YDNo asc"
-            dt = lrC.ExecuteSqlDt(strSql)
+            dt = localDb.ExecuteSqlDt(strSql)
             If Not dt Is Nothing Then
-                For p1 = 0 To dt.Rows.Count - 1
-                    dgRow = dgView.Rows.Add(YDTCommon.ToShortDate(CDate(dt.Rows(p1).Item("shoulitime"))), dt.Rows(p1).Item("AttachID"), dt.Rows(p1).Item("DZText"), dt.Rows(p1).Item("tyUnitName"), dt.Rows(p1).Item("tyUnitTel"), dt.Rows(p1).Item("shUnitName"), dt.Rows(p1).Item("shUnitTel"), dt.Rows(p1).Item("GoodsName"), dt.Rows(p1).Item("Jianshu"), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("YFYF"), Single)), YDTCommon.strYFWay(CType(dt.Rows(p1).Item("YFWay"), String)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("TFYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("DSYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("DaishouHK"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("ZSF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(p1).Item("BJF"), Single)), dt.Rows(p1).Item("UserNo"), dt.Rows(p1).Item("YDNote"))
-                    dgView.Rows(dgRow).Cells(0).Tag = dt.Rows(p1).Item("YDNo")
+                For i = 0 To dt.Rows.Count - 1
+                    dgRow = dgView.Rows.Add(YDTCommon.ToShortDate(CDate(dt.Rows(i).Item("shoulitime"))), dt.Rows(i).Item("AttachID"), dt.Rows(i).Item("DZText"), dt.Rows(i).Item("tyUnitName"), dt.Rows(i).Item("tyUnitTel"), dt.Rows(i).Item("shUnitName"), dt.Rows(i).Item("shUnitTel"), dt.Rows(i).Item("GoodsName"), dt.Rows(i).Item("Jianshu"), YDTCommon.hjNumber(CType(dt.Rows(i).Item("YFYF"), Single)), YDTCommon.strYFWay(CType(dt.Rows(i).Item("YFWay"), String)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("TFYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("DSYF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("DaishouHK"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("ZSF"), Single)), YDTCommon.hjNumber(CType(dt.Rows(i).Item("BJF"), Single)), dt.Rows(i).Item("UserNo"), dt.Rows(i).Item("YDNote"))
+                    dgView.Rows(dgRow).Cells(0).Tag = dt.Rows(i).Item("YDNo")
 
-                    d1 = d1 + 1
-                    d2 = d2 + Integer.Parse(CStr(dt.Rows(p1).Item("Jianshu")))
+                    intPiaoshu = intPiaoshu + 1
+                    intJianshu = intJianshu + Integer.Parse(CStr(dt.Rows(i).Item("Jianshu")))
                 Next
             End If
-            Me.lblInfo.Text = "统计：票数:" & d1.ToString & "  件数:" & d2.ToString
+            Me.lblInfo.Text = "统计：票数:" & intPiaoshu.ToString & "  件数:" & intJianshu.ToString
         Catch ex As Exception
             MsgBox("加载数据错误:" & ex.Message, MsgBoxStyle.Information, "提示")
         End Try
@@ -77,10 +77,10 @@ Public Class frmYDUpload
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Dim lrC As DBClass
-        Dim lrCF As DBClassOLE
+        Dim db As DBClass
+        Dim localDb As DBClassOLE
         Dim dt As DataTable
-        Dim i As Integer, vMRet As Integer
+        Dim i As Integer, rowIns As Integer
         ' An empty grid means there is nothing to upload, so no progress form is shown.
         If Me.dgView.Rows.Count = 0 Then Exit Sub
         Dim msgForm As New frmMsg
@@ -89,37 +89,37 @@ Public Class frmYDUpload
         msgForm.Show()
         msgForm.Refresh()
 
-        lrC = New DBClass
-        lrCF = New DBClassOLE
-        vMRet = 0
+        db = New DBClass
+        localDb = New DBClassOLE
+        rowIns = 0
         Dim sNo As String
-        Dim pszSql As String
+        Dim strSql As String
         Try
             For i = 0 To Me.dgView.Rows.Count - 1
                 sNo = Me.dgView.Rows(i).Cells(0).Tag.ToString
-                pszSql = "Select YDNo,Shoulitime,AttachID,SourceLtdNo,DDCity,DZCode,DZText,EndLtdNo,tyUnitNo,tyUnitName,tyUnitTel,shUnitNo,shUnitName,shUnitTel,GoodsName,Jianshu,Package,"
+                strSql = "Select YDNo,Shoulitime,AttachID,SourceLtdNo,DDCity,DZCode,DZText,EndLtdNo,tyUnitNo,tyUnitName,tyUnitTel,shUnitNo,shUnitName,shUnitTel,GoodsName,Jianshu,Package,"
                 ' The grid holds only display values, so the full waybill is read again from the
                 ' local table.
-                pszSql = pszSql & "YFWay0,YFYF,YFWay,TFYF,DSYF,DSFType,YFDaozhan,DaishouHK,IsZS,ZSF,ZSFWay,IsBJ,BJF,BJE,IsBack,BackContent,IsZZ,CardNo,UserNo,YDNote from YDT_YDFTable where YDNo='" & SqlText(sNo) & "' And IsUpload=0"
-                dt = lrCF.ExecuteSqlDt(pszSql)
+                strSql = strSql & "YFWay0,YFYF,YFWay,TFYF,DSYF,DSFType,YFDaozhan,DaishouHK,IsZS,ZSF,ZSFWay,IsBJ,BJF,BJE,IsBack,BackContent,IsZZ,CardNo,UserNo,YDNote from YDT_YDFTable where YDNo='" & SqlText(sNo) & "' And IsUpload=0"
+                dt = localDb.ExecuteSqlDt(strSql)
                 If Not dt Is Nothing Then
                     ' sLtdNo and qyCity are not in the local row. They are filled from
                     ' CurrentLtdNo and CurrentCity, which record the sending branch and city.
-                    pszSql = "Insert Into YDT_YDFTable(YDNo,sLtdNo,Shoulitime,AttachID,SourceLtdNo,qyCity,DDCity,DZCode,DZText,EndLtdNo,tyUnitNo,tyUnitName,tyUnitTel,shUnitNo,shUnitName,shUnitTel,"
-                    pszSql = pszSql & "GoodsName,Jianshu,Package,YFWay0,YFYF,YFWay,TFYF,DSYF,DSFType,YFDaozhan,DaishouHK,IsZS,ZSF,ZSFWay,IsBJ,BJF,BJE,IsBack,BackContent,IsZZ,CardNo,UserNo,YDNote) values('"
-                    pszSql = pszSql & SqlText(sNo) & "','" & SqlText(CurrentLtdNo) & "','" & SqlText(dt.Rows(0)("ShouliTime")) & "','" & SqlText(dt.Rows(0)("AttachID")) & "','" & SqlText(dt.Rows(0)("SourceLtdNo")) & "','"
-                    pszSql = pszSql & SqlText(CurrentCity) & "','" & SqlText(dt.Rows(0)("DDCity")) & "','" & SqlText(dt.Rows(0)("DZCode")) & "','" & SqlText(dt.Rows(0)("DZText")) & "','" & SqlText(dt.Rows(0)("EndLtdNo")) & "','" & SqlText(dt.Rows(0)("tyUnitNo")) & "','"
-                    pszSql = pszSql & SqlText(dt.Rows(0)("tyUnitName")) & "','" & SqlText(dt.Rows(0)("tyUnitTel")) & "','" & SqlText(dt.Rows(0)("shUnitNo")) & "','" & SqlText(dt.Rows(0)("shUnitName")) & "','" & SqlText(dt.Rows(0)("shUnitTel")) & "','"
-                    pszSql = pszSql & SqlText(dt.Rows(0)("GoodsName")) & "'," & SqlNumber(dt.Rows(0)("Jianshu")) & ",'" & SqlText(dt.Rows(0)("Package")) & "'," & SqlNumber(dt.Rows(0)("YFWay0")) & ","
-                    pszSql = pszSql & SqlNumber(dt.Rows(0)("YFYF")) & ",'" & SqlText(dt.Rows(0)("YFWay")) & "'," & SqlNumber(dt.Rows(0)("TFYF")) & "," & SqlNumber(dt.Rows(0)("DSYF")) & "," & SqlNumber(dt.Rows(0)("DSFType")) & ",'" & SqlText(dt.Rows(0)("YFDaozhan")) & "'," & SqlNumber(dt.Rows(0)("DaishouHK")) & "," & SqlNumber(dt.Rows(0)("IsZS")) & ","
-                    pszSql = pszSql & SqlNumber(dt.Rows(0)("ZSF")) & "," & SqlNumber(dt.Rows(0)("ZSFWay")) & "," & SqlNumber(dt.Rows(0)("IsBJ")) & "," & SqlNumber(dt.Rows(0)("BJF")) & "," & SqlNumber(dt.Rows(0)("BJE")) & ","
-                    pszSql = pszSql & SqlNumber(dt.Rows(0)("IsBack")) & ",'" & SqlText(dt.Rows(0)("BackContent")) & "'," & SqlNumber(dt.Rows(0)("IsZZ")) & ",'" & SqlText(dt.Rows(0)("CardNo")) & "','" & SqlText(dt.Rows(0)("UserNo")) & "','" & SqlText(dt.Rows(0)("YDNote")) & "')"
-                    vMRet = lrC.ExecuteSql(pszSql)
+                    strSql = "Insert Into YDT_YDFTable(YDNo,sLtdNo,Shoulitime,AttachID,SourceLtdNo,qyCity,DDCity,DZCode,DZText,EndLtdNo,tyUnitNo,tyUnitName,tyUnitTel,shUnitNo,shUnitName,shUnitTel,"
+                    strSql = strSql & "GoodsName,Jianshu,Package,YFWay0,YFYF,YFWay,TFYF,DSYF,DSFType,YFDaozhan,DaishouHK,IsZS,ZSF,ZSFWay,IsBJ,BJF,BJE,IsBack,BackContent,IsZZ,CardNo,UserNo,YDNote) values('"
+                    strSql = strSql & SqlText(sNo) & "','" & SqlText(CurrentLtdNo) & "','" & SqlText(dt.Rows(0)("ShouliTime")) & "','" & SqlText(dt.Rows(0)("AttachID")) & "','" & SqlText(dt.Rows(0)("SourceLtdNo")) & "','"
+                    strSql = strSql & SqlText(CurrentCity) & "','" & SqlText(dt.Rows(0)("DDCity")) & "','" & SqlText(dt.Rows(0)("DZCode")) & "','" & SqlText(dt.Rows(0)("DZText")) & "','" & SqlText(dt.Rows(0)("EndLtdNo")) & "','" & SqlText(dt.Rows(0)("tyUnitNo")) & "','"
+                    strSql = strSql & SqlText(dt.Rows(0)("tyUnitName")) & "','" & SqlText(dt.Rows(0)("tyUnitTel")) & "','" & SqlText(dt.Rows(0)("shUnitNo")) & "','" & SqlText(dt.Rows(0)("shUnitName")) & "','" & SqlText(dt.Rows(0)("shUnitTel")) & "','"
+                    strSql = strSql & SqlText(dt.Rows(0)("GoodsName")) & "'," & SqlNumber(dt.Rows(0)("Jianshu")) & ",'" & SqlText(dt.Rows(0)("Package")) & "'," & SqlNumber(dt.Rows(0)("YFWay0")) & ","
+                    strSql = strSql & SqlNumber(dt.Rows(0)("YFYF")) & ",'" & SqlText(dt.Rows(0)("YFWay")) & "'," & SqlNumber(dt.Rows(0)("TFYF")) & "," & SqlNumber(dt.Rows(0)("DSYF")) & "," & SqlNumber(dt.Rows(0)("DSFType")) & ",'" & SqlText(dt.Rows(0)("YFDaozhan")) & "'," & SqlNumber(dt.Rows(0)("DaishouHK")) & "," & SqlNumber(dt.Rows(0)("IsZS")) & ","
+                    strSql = strSql & SqlNumber(dt.Rows(0)("ZSF")) & "," & SqlNumber(dt.Rows(0)("ZSFWay")) & "," & SqlNumber(dt.Rows(0)("IsBJ")) & "," & SqlNumber(dt.Rows(0)("BJF")) & "," & SqlNumber(dt.Rows(0)("BJE")) & ","
+                    strSql = strSql & SqlNumber(dt.Rows(0)("IsBack")) & ",'" & SqlText(dt.Rows(0)("BackContent")) & "'," & SqlNumber(dt.Rows(0)("IsZZ")) & ",'" & SqlText(dt.Rows(0)("CardNo")) & "','" & SqlText(dt.Rows(0)("UserNo")) & "','" & SqlText(dt.Rows(0)("YDNote")) & "')"
+                    rowIns = db.ExecuteSql(strSql)
                     ' The local row is marked sent only when the insert reports exactly one
                     ' affected row. Otherwise it keeps IsUpload=0, so getSearch lists it again on
                     ' the next refresh.
-                    If (vMRet = 1) Then
-                        lrCF.ExecuteSql("Update YDT_YDFTable Set IsUpload=1 Where YDNo='" & SqlText(sNo) & "'")
+                    If (rowIns = 1) Then
+                        localDb.ExecuteSql("Update YDT_YDFTable Set IsUpload=1 Where YDNo='" & SqlText(sNo) & "'")
                     End If
                 End If
             Next

@@ -158,7 +158,6 @@ Public Class frmYFJS0
         If (dgZYData.Rows.Count = 0) Then Exit Sub
 
         Dim index As Integer
-        index = -1
 
         index = dgZYData.CurrentCell.RowIndex
         If index < 0 Then Exit Sub

@@ -20,15 +20,15 @@ Public Class frmYFModify
     ''' throws, the catch shows the load error, and the fields stay empty.
     ''' </summary>
     Private Sub getDatabind()
-        Dim mConn As DBClass
+        Dim db As DBClass
         Dim mDs As DataTable
         Dim sSql As String
 
-        mConn = New DBClass
+        db = New DBClass
         Try
             ' The payment-method list must be filled before SelectedValue is assigned below, or
             ' the stored YFWay code has no item to select.
-            mConn.chYFWay(CurrentLtdNo, CurrentVersion, cboYFWay)
+            db.chYFWay(CurrentLtdNo, CurrentVersion, cboYFWay)
 
             sSql = "Select YDNo,LNo,AttachID,YFYF,TFYF,YFWay,DSYF,DaishouHK,tyUnitNo,shoulitime " & _
                 "From dbo.YDT_YDFTable Where YDNo=@YDNo And LNo=@LNo And sLtdNo=@sLtdNo"
@@ -66,7 +66,7 @@ Public Class frmYFModify
 
                 Me.mtyUnitNo = mDs.Rows(0).Item("tyUnitNo")
                 ' The customer's state (1 = free freight) decides whether method "05" may be chosen.
-                Dim dtGuest As DataTable = mConn.getTable("Select state From dbo.YDT_Guests Where GuestNo=@GuestNo And sLtdNo=@sLtdNo", New SqlParameter("@GuestNo", If(Me.mtyUnitNo, "")), New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
+                Dim dtGuest As DataTable = db.getTable("Select state From dbo.YDT_Guests Where GuestNo=@GuestNo And sLtdNo=@sLtdNo", New SqlParameter("@GuestNo", If(Me.mtyUnitNo, "")), New SqlParameter("@sLtdNo", If(CurrentLtdNo, "")))
                 If dtGuest.Rows.Count > 0 Then Me.m_PFState = CShort(dtGuest.Rows(0)("state"))
             End If
 
@@ -91,7 +91,7 @@ Public Class frmYFModify
     ''' YDT_YDFTable, and inserts a log row.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Dim mConn As DBClass
+        Dim db As DBClass
 
         Dim mfrmMsg As frmMsg
         Dim sYFWay As String
@@ -194,7 +194,6 @@ Public Class frmYFModify
         ' Goods payment plus collected freight must cover the new prepaid amount. For example,
         ' 100 + 20 = 120 is rejected when the prepaid freight is 150.
         If sYFWay = "02" Then
-            iDsHK = 0
             iDsHK = Single.Parse(txtDsHK.Text.Trim) + Single.Parse(txtDSYF.Text.Trim)
             If iDsHK < iYFYF Then
                 MsgBox("代收款金额太小,运费不能从中扣除,请选择其他付款方式!", MsgBoxStyle.Information, "提示")
@@ -211,9 +210,9 @@ Public Class frmYFModify
                     Me.cboYFWay.Focus()
                     Exit Sub
                 Else
-                    mConn = New DBClass
+                    db = New DBClass
                     Try
-                        If Not mConn.getIsPF(CurrentLtdNo, Me.mtyUnitNo, iYFYF) Then
+                        If Not db.getIsPF(CurrentLtdNo, Me.mtyUnitNo, iYFYF) Then
                             MsgBox("本次运费金额超出了免费范围,请选择其他付款方式!", MsgBoxStyle.Information, "提示")
                             Me.cboYFWay.Focus()
                             Exit Sub

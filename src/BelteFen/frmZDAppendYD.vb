@@ -82,13 +82,13 @@ Public Class frmZDAppendYD
         Dim m As Integer = 0
         Dim j As Integer = 0
         Dim JianShuHJ As Integer = 0
-        Dim YFYFHJ, DSKHJ, DSYFHJ, ZhuangXieHJ, BJFHJ, BaojiaHJ As Single
+        Dim YFYFHJ, TFYFHJ, DSHKHJ, DSYFHJ, ZSFHJ, BJFHJ As Single
         YFYFHJ = 0
-        DSKHJ = 0
+        TFYFHJ = 0
+        DSHKHJ = 0
         DSYFHJ = 0
-        ZhuangXieHJ = 0
+        ZSFHJ = 0
         BJFHJ = 0
-        BaojiaHJ = 0
         m = dgView.Rows.Count
         For i = 0 To m - 1
             ' Totals are read by cell index, so the Rows.Add order in getDataBind must match these
@@ -101,33 +101,31 @@ Public Class frmZDAppendYD
                     YFYFHJ = YFYFHJ + Single.Parse(dgView.Rows(i).Cells(13).Value.ToString)
                 End If
                 If dgView.Rows(i).Cells(15).Value.ToString().Trim.Length > 0 Then
-                    DSKHJ = DSKHJ + Single.Parse(dgView.Rows(i).Cells(15).Value.ToString)
+                    TFYFHJ = TFYFHJ + Single.Parse(dgView.Rows(i).Cells(15).Value.ToString)
                 End If
                 If dgView.Rows(i).Cells(17).Value.ToString().Trim.Length > 0 Then
-                    DSYFHJ = DSYFHJ + Single.Parse(dgView.Rows(i).Cells(17).Value.ToString)
+                    DSHKHJ = DSHKHJ + Single.Parse(dgView.Rows(i).Cells(17).Value.ToString)
                 End If
                 If dgView.Rows(i).Cells(16).Value.ToString().Trim.Length > 0 Then
-                    ZhuangXieHJ = ZhuangXieHJ + Single.Parse(dgView.Rows(i).Cells(16).Value.ToString)
+                    DSYFHJ = DSYFHJ + Single.Parse(dgView.Rows(i).Cells(16).Value.ToString)
                 End If
                 If dgView.Rows(i).Cells(18).Value.ToString().Trim.Length > 0 Then
-                    BJFHJ = BJFHJ + Single.Parse(dgView.Rows(i).Cells(18).Value.ToString)
+                    ZSFHJ = ZSFHJ + Single.Parse(dgView.Rows(i).Cells(18).Value.ToString)
                 End If
                 If dgView.Rows(i).Cells(19).Value.ToString().Trim.Length > 0 Then
-                    BaojiaHJ = BaojiaHJ + Single.Parse(dgView.Rows(i).Cells(19).Value.ToString)
+                    BJFHJ = BJFHJ + Single.Parse(dgView.Rows(i).Cells(19).Value.ToString)
                 End If
                 j = j + 1
             End If
         Next
-        ' The accumulator names do not follow the columns, but each box gets its own column. Cell
-        ' 15 goes to txtTFYF, 17 to txtDSHK, 16 to txtDSYF, 18 to txtZSF and 19 to txtBJF.
         txtPiaoshu.Text = j.ToString()
         txtJianshu.Text = JianShuHJ.ToString()
         txtYFYF.Text = strNumber(YFYFHJ, 1)
-        txtTFYF.Text = strNumber(DSKHJ, 1)
-        txtDSHK.Text = strNumber(DSYFHJ, 1)
-        txtDSYF.Text = strNumber(ZhuangXieHJ, 1)
-        txtZSF.Text = strNumber(BJFHJ, 1)
-        txtBJF.Text = strNumber(BaojiaHJ, 1)
+        txtTFYF.Text = strNumber(TFYFHJ, 1)
+        txtDSHK.Text = strNumber(DSHKHJ, 1)
+        txtDSYF.Text = strNumber(DSYFHJ, 1)
+        txtZSF.Text = strNumber(ZSFHJ, 1)
+        txtBJF.Text = strNumber(BJFHJ, 1)
     End Sub
 
     Private Sub InitControl()
@@ -151,7 +149,7 @@ Public Class frmZDAppendYD
     End Sub
 
     Private Sub getDataBind()
-        Dim mySqlConn As New DBClass
+        Dim db As New DBClass
         Dim myDt As DataTable
         Dim i As Int32
         Dim YFYFHJ As Single
@@ -268,7 +266,7 @@ Public Class frmZDAppendYD
         myCommand.Parameters.AddWithValue("@YDNo", "")
 
         Dim strSql As String = ""
-        Dim uSourceLtdNo As String = ""
+        Dim uYDNo As String = ""
         Dim uLNo As Int16 = 0
         Dim uYFYF As Single = 0
         Dim tRe As Int32 = 0
@@ -277,7 +275,7 @@ Public Class frmZDAppendYD
         Try
             For i = 0 To dgView.Rows.Count - 1
                 If CBool(dgView.Rows(i).Cells(0).Value.ToString()) Then
-                    uSourceLtdNo = dgView.Rows(i).Cells(2).Value.ToString().Trim()
+                    uYDNo = dgView.Rows(i).Cells(2).Value.ToString().Trim()
                     uLNo = Int16.Parse(dgView.Rows(i).Cells(3).Value.ToString().Trim())
                     If (dgView.Rows(i).Cells(16).Value.ToString().Trim.Length > 0) Then
                         uYFYF = Single.Parse(dgView.Rows(i).Cells(16).Value.ToString().Trim)
@@ -287,9 +285,7 @@ Public Class frmZDAppendYD
                     strSql = "Update dbo.YDT_YDFTable Set dbo.YDT_YDFTable.IsZD=1,dbo.YDT_YDFTable.outNo=@ZcdNo"
                     strSql = strSql + "  Where dbo.YDT_YDFTable.sLtdNo=@CurLtdNo And dbo.YDT_YDFTable.YDNo=@YDNo"
                     strSql = strSql & " And dbo.YDT_YDFTable.LNo=" & uLNo & " And dbo.YDT_YDFTable.IsZD=0"
-                    ' Cell 2 holds the waybill number, even though the variable is named
-                    ' uSourceLtdNo.
-                    myCommand.Parameters("@YDNo").Value = uSourceLtdNo
+                    myCommand.Parameters("@YDNo").Value = uYDNo
                     myCommand.CommandText = strSql
                     tRe = myCommand.ExecuteNonQuery()
                     ' The IsZD=0 condition means a waybill that was dispatched after the grid
@@ -301,7 +297,7 @@ Public Class frmZDAppendYD
                             myConn.Close()
                         End If
                         myfrm.Close()
-                        MsgBox("保存失败!" & uSourceLtdNo, MsgBoxStyle.Information, "提示")
+                        MsgBox("保存失败!" & uYDNo, MsgBoxStyle.Information, "提示")
                         Exit Sub
                     End If
                 End If

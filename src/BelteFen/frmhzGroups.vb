@@ -317,7 +317,6 @@ Public Class frmhzGroups
         Dim sLtdNo$, sLtdName$
         Dim strSql As String = ""
 
-        sLtdName = ""
         sLtdNo = txtLtdNo.Text.Trim
         sLtdName = txtLtdName.Text.Trim
         If sLtdNo.Length = 0 Then
@@ -376,7 +375,7 @@ Public Class frmhzGroups
         strCnn = GetConnString()
         Dim cn As New SqlConnection(strCnn)
         Dim cmd As SqlCommand
-        Dim ets As SqlTransaction
+        Dim trans As SqlTransaction
         Try
             cn.Open()
         Catch
@@ -389,11 +388,11 @@ Public Class frmhzGroups
             Exit Sub
         End If
         cmd = New SqlCommand
-        ets = cn.BeginTransaction
+        trans = cn.BeginTransaction
         With cmd
             .Connection = cn
             .CommandType = CommandType.Text
-            .Transaction = ets
+            .Transaction = trans
         End With
         Affects = 0
         ' Every statement runs in the same transaction. Any count other than exactly one row
@@ -418,7 +417,7 @@ Public Class frmhzGroups
                     cmd.CommandText = strSql
                     Affects = cmd.ExecuteNonQuery
                     If Affects <> 1 Then
-                        ets.Rollback()
+                        trans.Rollback()
                         If cn.State <> ConnectionState.Closed Then
                             cn.Close()
                         End If
@@ -433,7 +432,7 @@ Public Class frmhzGroups
                 cmd.CommandText = strSql
                 Affects = cmd.ExecuteNonQuery
                 If Affects <> 1 Then
-                    ets.Rollback()
+                    trans.Rollback()
                     If cn.State <> ConnectionState.Closed Then
                         cn.Close()
                     End If
@@ -446,7 +445,7 @@ Public Class frmhzGroups
                 cmd.CommandText = strSql
                 Affects = cmd.ExecuteNonQuery
                 If Affects <> 1 Then
-                    ets.Rollback()
+                    trans.Rollback()
                     If cn.State <> ConnectionState.Closed Then
                         cn.Close()
                     End If
@@ -463,11 +462,11 @@ Public Class frmhzGroups
                 Affects = cmd.ExecuteNonQuery
                 ' Exit Sub inside the Try still runs Finally, which closes the connection.
                 If Affects <> 1 Then
-                    ets.Rollback()
+                    trans.Rollback()
                     MsgBox("添加失败!", MsgBoxStyle.Information, "提示")
                     Exit Sub
                 End If
-                ets.Commit()
+                trans.Commit()
                 MsgBox("添加成功!", vbInformation, "提示")
                 ResetControl()
                 ' Reload errors are swallowed so the outer Catch never rolls back a transaction
@@ -477,7 +476,7 @@ Public Class frmhzGroups
                 Catch ex As Exception
                 End Try
             Catch ex As Exception
-                ets.Rollback()
+                trans.Rollback()
                 MsgBox("添加失败:" & ex.Message, vbInformation, "提示")
             Finally
                 If cn.State <> ConnectionState.Closed Then
@@ -496,7 +495,7 @@ Public Class frmhzGroups
                 Next
                 ocode = dgView.Rows(uRow).Cells(4).Value.ToString.Trim
             Catch ex As Exception
-                ets.Rollback()
+                trans.Rollback()
                 cn.Close()
                 MsgBox("添加失败!mCode", vbInformation, "提示")
                 Exit Sub
@@ -519,7 +518,7 @@ Public Class frmhzGroups
                     cmd.CommandText = strSql
                     Affects = cmd.ExecuteNonQuery
                     If Affects <> 1 Then
-                        ets.Rollback()
+                        trans.Rollback()
                         If cn.State <> ConnectionState.Closed Then
                             cn.Close()
                         End If
@@ -547,11 +546,11 @@ Public Class frmhzGroups
                 cmd.CommandText = strSql
                 Affects = cmd.ExecuteNonQuery
                 If Affects <> 1 Then
-                    ets.Rollback()
+                    trans.Rollback()
                     MsgBox("修改失败!", MsgBoxStyle.Information, "提示")
                     Exit Sub
                 End If
-                ets.Commit()
+                trans.Commit()
                 MsgBox("修改成功!", vbInformation, "提示")
                 ResetControl()
                 ' Errors here are swallowed for the same reason as after the add.
@@ -561,7 +560,7 @@ Public Class frmhzGroups
                 End Try
 
             Catch ex As Exception
-                ets.Rollback()
+                trans.Rollback()
                 MsgBox("修改失败:" & ex.Message, vbInformation, "提示")
             Finally
                 If cn.State <> ConnectionState.Closed Then

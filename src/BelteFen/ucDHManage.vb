@@ -95,13 +95,13 @@ Public Class ucDHManage
                     Exit Sub
                 End If
             Next
-            Dim gydwInfo As New frmGetYD
-            gydwInfo.Text = "运单联网签收"
+            Dim getydInfo As New frmGetYD
+            getydInfo.Text = "运单联网签收"
             ' MdiParent is set before Show so the form opens inside fMain rather than as a
             ' top-level window.
-            gydwInfo.MdiParent = fMain
-            gydwInfo.WindowState = FormWindowState.Maximized
-            gydwInfo.Show()
+            getydInfo.MdiParent = fMain
+            getydInfo.WindowState = FormWindowState.Maximized
+            getydInfo.Show()
         Else
             MsgBox("您没有权限执行此操作!", MsgBoxStyle.Information, "提示")
         End If
@@ -117,11 +117,11 @@ Public Class ucDHManage
                     Exit Sub
                 End If
             Next
-            Dim gydwInfo As New frmGetYDMen
-            gydwInfo.Text = "运单手工录入"
-            gydwInfo.MdiParent = fMain
-            gydwInfo.WindowState = FormWindowState.Maximized
-            gydwInfo.Show()
+            Dim getydMenInfo As New frmGetYDMen
+            getydMenInfo.Text = "运单手工录入"
+            getydMenInfo.MdiParent = fMain
+            getydMenInfo.WindowState = FormWindowState.Maximized
+            getydMenInfo.Show()
         Else
             MsgBox("您没有权限执行此操作!", MsgBoxStyle.Information, "提示")
         End If
